@@ -1,0 +1,208 @@
+Imports Localization
+
+Namespace WordCount_Mini
+Partial Public Class frmMain
+    Inherits Form
+
+    Private _comRange As Object
+
+#Region "MS Word Functions"
+    Private Sub CountWordsInDocument()
+        ResetTotals()
+
+        Try
+
+            ' The automation object is created once and reused for later files. The property set
+            ' below runs only at creation.
+            If _comRange Is Nothing Then
+                _comRange = CreateObject(StringTable.GetString924(), StringTable.GetString81())
+                CallByName(CallByName(_comRange, StringTable.GetString893(), CallType.Get), StringTable.GetString844(), CallType.Let, False)
+            End If
+
+            CallByName(_comRange, StringTable.GetString846(), CallType.Method, _filePath, True, False, 3)
+
+            For i As Integer = 1 To CInt(CallByName(CallByName(CallByName(_comRange, StringTable.GetString869(), CallType.Get), StringTable.GetString193(), CallType.Get), StringTable.GetString843(), CallType.Get))
+
+                For Each wr As Object In CallByName(CallByName(CallByName(_comRange, StringTable.GetString869(), CallType.Get), StringTable.GetString193(), CallType.Get, i), StringTable.GetString870(), CallType.Get)
+                    ' Only ranges of type 1, 17 or 15 are counted. Any other type is skipped.
+                    If CallByName(wr, StringTable.GetString875(), CallType.Get) = 1 Or CallByName(wr, StringTable.GetString875(), CallType.Get) = 17 Then
+                        ' Words are the separators removed plus one. An 11-character text that is
+                        ' 9 characters after removing a one-character separator counts 3 words.
+                        ' Every counted range adds at least 1, even when empty.
+                        _totalWords = _totalWords + Len(CallByName(CallByName(CallByName(wr, StringTable.GetString871(), CallType.Get), StringTable.GetString873(), CallType.Get), StringTable.GetString877(), CallType.Get)) - Len(Replace(CallByName(CallByName(CallByName(wr, StringTable.GetString871(), CallType.Get), StringTable.GetString873(), CallType.Get), StringTable.GetString877(), CallType.Get), StringTable.GetString878(), StringTable.GetString81())) + 1
+                        _charactersNoSpaces = _charactersNoSpaces + Len(Replace(CallByName(CallByName(CallByName(wr, StringTable.GetString871(), CallType.Get), StringTable.GetString873(), CallType.Get), StringTable.GetString877(), CallType.Get), StringTable.GetString878(), StringTable.GetString81()))
+                        _charCount2 = _charCount2 + Len(CallByName(CallByName(CallByName(wr, StringTable.GetString871(), CallType.Get), StringTable.GetString873(), CallType.Get), StringTable.GetString877(), CallType.Get))
+                    End If
+                    ' Type 15 reads its text through a different property than types 1 and 17.
+                    If CallByName(wr, StringTable.GetString875(), CallType.Get) = 15 Then
+                        _totalWords = _totalWords + Len(CallByName(CallByName(wr, StringTable.GetString876(), CallType.Get), StringTable.GetString877(), CallType.Get)) - Len(Replace(CallByName(CallByName(wr, StringTable.GetString876(), CallType.Get), StringTable.GetString877(), CallType.Get), StringTable.GetString878(), StringTable.GetString81())) + 1
+                        _charactersNoSpaces = _charactersNoSpaces + Len(Replace(CallByName(CallByName(wr, StringTable.GetString876(), CallType.Get), StringTable.GetString877(), CallType.Get), StringTable.GetString878(), StringTable.GetString81()))
+                        _charCount2 = _charCount2 + Len(CallByName(CallByName(wr, StringTable.GetString876(), CallType.Get), StringTable.GetString877(), CallType.Get))
+                    End If
+                Next
+
+            Next
+
+            UpdateAverages()
+            Me.UpdateTabTotals(StringTable.GetString779())
+
+            CallByName(CallByName(_comRange, StringTable.GetString869(), CallType.Get), StringTable.GetString179(), CallType.Method)
+        Catch ex As Exception
+            ' The error goes into column 4 of the current row. The flag stays set for the caller.
+            Me.SetControlText2(ResultsList, _selectedItem.SubItems(4), ex.Message)
+            _hasError = True
+        End Try
+    End Sub
+
+    Private Sub CountWordsInPdf(ByRef oWord As Object)
+        Dim str As String = StringTable.GetString81()
+
+        ResetTotals()
+
+        Try
+            ' Totals were reset before the try, so a file that fails here leaves partial counts
+            ' and skips the averages.
+            Dim oDoc = org.pdfbox.pdmodel.PDDocument.load(_filePath)
+
+            Dim numberOfPages = oDoc.getNumberOfPages()
+            Dim pagenum = 0
+
+            While pagenum < numberOfPages
+                pagenum = pagenum + 1
+                CallByName(oWord, StringTable.GetString925(), CallType.Method, pagenum)
+                ' Text is pulled in blocks of at most 100 pages. For 250 pages the blocks are
+                ' 1-100, 101-200 and 201-250.
+                If pagenum + 100 > numberOfPages Then
+                    pagenum = numberOfPages
+                Else
+                    pagenum = pagenum + 99
+                End If
+                CallByName(oWord, StringTable.GetString926(), CallType.Method, pagenum)
+
+                str = CStr(CallByName(oWord, StringTable.GetString927(), CallType.Get, oDoc))
+
+                ' Character 160 (non-breaking space) becomes the separator so it splits words the
+                ' same way as an ordinary separator.
+                str = Replace(str, Chr(160), StringTable.GetString878())
+
+                ' Each block adds its separator count plus one, so every block, even an empty one,
+                ' adds at least one word.
+                _totalWords += Len(str) - Len(Replace(str, StringTable.GetString878(), StringTable.GetString81())) + 1
+                _charactersNoSpaces += Len(Replace(str, StringTable.GetString878(), StringTable.GetString81()))
+                _charCount2 += Len(str)
+            End While
+
+            UpdateAverages()
+            Me.UpdateTabTotals(StringTable.GetString780())
+
+        Catch ex As Exception
+            Me.SetControlText2(ResultsList, _selectedItem.SubItems(4), ex.Message)
+            _hasError = True
+        End Try
+    End Sub
+#End Region
+
+#Region "Control Setting and Reading"
+    ''' <summary>
+    ''' The selected unit picks the source column: 2, 6, 8, 3 or 5. The price is written to column
+    ''' 7. Unmatched text leaves column 7 unchanged.
+    ''' </summary>
+    Private Sub UpdateRowTotal(lvw As ListViewItem)
+        Dim currentValue As String
+        currentValue = ReadControlText(LanguageBox)
+
+        Try
+            Select Case currentValue
+                Case StringTable.GetString190()
+                    ' Both operands are strings converted at run time. A non-numeric rate or count
+                    ' throws and is shown in the message box.
+                    SetControlText2(lvw.ListView, lvw.SubItems(7), lvw.SubItems(2).Text * GetInputField47.Text)
+                Case StringTable.GetString216()
+                    SetControlText2(lvw.ListView, lvw.SubItems(7), lvw.SubItems(6).Text * GetInputField47.Text)
+                Case StringTable.GetString217()
+                    SetControlText2(lvw.ListView, lvw.SubItems(7), lvw.SubItems(8).Text * GetInputField47.Text)
+                Case StringTable.GetString191()
+                    SetControlText2(lvw.ListView, lvw.SubItems(7), lvw.SubItems(3).Text * GetInputField47.Text)
+                Case StringTable.GetString193()
+                    SetControlText2(lvw.ListView, lvw.SubItems(7), lvw.SubItems(5).Text * GetInputField47.Text)
+            End Select
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Uses the counters held on the form rather than the row's own text. It is only valid right
+    ''' after a count.
+    ''' </summary>
+    Private Sub UpdateTotalsColumn(lvw As ListView, ItemName As String)
+        Dim currentValue As String
+        currentValue = ReadControlText(LanguageBox)
+
+        Try
+            Select Case currentValue
+                Case StringTable.GetString190()
+                    SetItemValue(lvw, ItemName, 7, CDbl(CStr(_totalWords * GetInputField47.Text)))
+                Case StringTable.GetString216()
+                    SetItemValue(lvw, ItemName, 7, CDbl(CStr(_charactersNoSpaces * GetInputField47.Text)))
+                Case StringTable.GetString217()
+                    SetItemValue(lvw, ItemName, 7, CDbl(CStr(_charCount2 * GetInputField47.Text)))
+                Case StringTable.GetString191()
+                    SetItemValue(lvw, ItemName, 7, CDbl(CStr(_averageWordsPerPage * GetInputField47.Text)))
+                Case StringTable.GetString193()
+                    SetItemValue(lvw, ItemName, 7, CDbl(CStr(_averageCharsPerPage * GetInputField47.Text)))
+            End Select
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' When called off the interface thread, this re-runs itself there. The value comes back
+    ''' through _lastMessage because the Invoke result is ignored.
+    ''' </summary>
+    Private Function ReadControlText(ctrl As Object) As String
+        If CallByName(ctrl, StringTable.GetString781(), CallType.Get) Then
+            Dim myDelegate As New ReadTextContol(AddressOf ReadControlText)
+            Me.Invoke(myDelegate, ctrl)
+        Else
+            _lastMessage = CallByName(ctrl, StringTable.GetString877(), CallType.Get)
+        End If
+        Return _lastMessage
+    End Function
+
+    Private Sub SetControlText2(ctrl As Object, ctrlControl As Object, text As String)
+        If CallByName(ctrl, StringTable.GetString781(), CallType.Get) Then
+            Dim myDelegate As New SetControlText(AddressOf SetControlText2)
+            Me.Invoke(myDelegate, ctrl, ctrlControl, text)
+        Else
+            CallByName(ctrlControl, StringTable.GetString928(), CallType.Let, text)
+        End If
+    End Sub
+
+    Private Sub SetItemValue(lvw As ListView, ItemName As String, Index As Integer, ItemText As Double)
+        If lvw.InvokeRequired Then
+            Dim myDelegate As New GetControlObj(AddressOf SetItemValue)
+            Me.Invoke(myDelegate, lvw, ItemName, Index, ItemText)
+        Else
+            ' The Double is converted to text on assignment. An unknown ItemName gives a Nothing
+            ' item and throws.
+            lvw.Items(ItemName).SubItems(Index).Text = ItemText
+        End If
+    End Sub
+
+    Private Sub SetItemText(lvw As ListView, ItemName As String, Index As Integer, ItemText As String)
+        If lvw.InvokeRequired Then
+            Dim myDelegate As New GetStatusControlObj(AddressOf SetItemText)
+            Me.Invoke(myDelegate, lvw, ItemName, Index, ItemText)
+        Else
+            lvw.Items(ItemName).SubItems(Index).Text = ItemText
+        End If
+    End Sub
+
+#End Region
+
+End Class
+End Namespace

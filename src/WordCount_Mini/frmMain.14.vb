@@ -1,0 +1,737 @@
+Imports System.ComponentModel
+Imports App.Licensing
+Imports Localization
+
+Namespace WordCount_Mini
+Partial Public Class frmMain
+    Inherits Form
+
+    Private _comWorksheet As Object
+
+    Delegate Sub GetStatusControlObj(iControl As ListView, lstKeys As String, subIndex As Integer, textStr As String)
+    Delegate Sub GetControlObj(iControl As ListView, lstKeys As String, subIndex As Integer, textStr As Double)
+    Delegate Function ReadTextContol(iControl As Object) As String
+    Delegate Sub AddSubItemsTo(des_ctrl As Object, i As Integer, text As String)
+    Delegate Sub AddItemsTo(des_ctrl As Object, i As Integer, Filename As String, Filepath As String)
+    Delegate Sub SetControlText(iControl As Object, temp As Object, text As String)
+
+    Private Sub ExportStatsClick(sender As Object, e As EventArgs)
+        exportStats()
+    End Sub
+
+    ''' <summary>
+    ''' No Case Else, so a tab whose text matches no string shows no panel. The GetString501 tab has
+    ''' no count label.
+    ''' </summary>
+    Private Sub ShowTabStatsPanel()
+
+        Dim selectedTab As String
+
+        selectedTab = Me.GetTabControl2.SelectedTab.Text
+
+        Select Case selectedTab
+
+            Case Is = StringTable.GetString521
+                GetStatLabel10.Text = GetListView1.Items.Count
+                GetResultsGroup.BringToFront()
+                GetResultsGroup.Visible = True
+
+            Case Is = StringTable.GetString524
+                GetStatLabel24.Text = GetListView2.Items.Count
+                GetOptionsGroup.BringToFront()
+                GetOptionsGroup.Visible = True
+
+            Case Is = StringTable.GetString527
+                GetStatLabel38.Text = GetListView3.Items.Count
+                GetHistoryGroup.BringToFront()
+                GetHistoryGroup.Visible = True
+
+            Case Is = StringTable.GetString530
+                GetLabel27.Text = GetListView35.Items.Count
+                GetGroupBox14.BringToFront()
+                GetGroupBox14.Visible = True
+
+            Case Is = StringTable.GetString533
+                GetResultLabel11.Text = GetListView4.Items.Count
+                GetResultGroup1.BringToFront()
+                GetResultGroup1.Visible = True
+
+            Case Is = StringTable.GetString536
+                GetResultLabel25.Text = GetListView5.Items.Count
+                GetResultGroup2.BringToFront()
+                GetResultGroup2.Visible = True
+
+            Case Is = StringTable.GetString501
+                GetGroupBox5.BringToFront()
+                GetGroupBox5.Visible = True
+
+
+        End Select
+
+    End Sub
+
+
+    ''' <summary>
+    ''' Tab text must match the string table. Any tab but GetString501 checks 92 and 22, whose
+    ''' partners 10 and 1 are kept opposite by the Sync handlers. GetString501 checks 1 and 10
+    ''' instead.
+    ''' </summary>
+    Private Sub SelectedTabChanged(sender As Object, e As EventArgs)
+        'view actives
+        GetCheckBox92.Text = Me.GetTabControl2.SelectedTab.Text & StringTable.GetString990
+
+        GetCheckBox22.Text = Me.GetTabControl2.SelectedTab.Text & StringTable.GetString990
+
+        If Not Me.GetTabControl2.SelectedTab.Text = StringTable.GetString501 Then
+            GetCheckBox92.Checked = True
+            GetCheckBox22.Checked = True
+        Else
+            GetCheckBox1.Checked = True
+            GetCheckBox10.Checked = True
+        End If
+
+        ShowTabStatsPanel()
+    End Sub
+
+
+    Private Sub SyncSecondCheckBox(sender As Object, e As EventArgs)
+        If GetCheckBox92.Checked Then
+            GetCheckBox10.Checked = False
+        Else
+            GetCheckBox10.Checked = True
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Checking 10 clears 92 and jumps to the first tab. Setting Checked to its current value
+    ''' raises no CheckedChanged, so the two handlers settle after one round.
+    ''' </summary>
+    Private Sub SyncFirstCheckBox(sender As Object, e As EventArgs)
+        If GetCheckBox10.Checked Then
+            GetCheckBox92.Checked = False
+            GetTabControl2.SelectedIndex = 0
+        Else
+            GetCheckBox92.Checked = True
+        End If
+
+
+    End Sub
+
+    Private Sub SyncFourthCheckBox(sender As Object, e As EventArgs)
+        If GetCheckBox22.Checked Then
+            GetCheckBox1.Checked = False
+        Else
+            GetCheckBox1.Checked = True
+        End If
+    End Sub
+
+    Private Sub SyncThirdCheckBox(sender As Object, e As EventArgs)
+        If GetCheckBox1.Checked Then
+            GetCheckBox22.Checked = False
+            GetTabControl2.SelectedIndex = 0
+        Else
+            GetCheckBox22.Checked = True
+        End If
+
+
+    End Sub
+
+    ''' <summary>
+    ''' Recomputes column 3 (Active) and column 5 (Skip) for each row, then sums them into the two
+    ''' labels. For example, with FilterBox on GetString216, column 6 = 1100 and GetInputField48 =
+    ''' 55, column 3 becomes 20.00 and 20 is added to Label5.
+    ''' </summary>
+    Private Overloads Sub UpdateTotals(ByVal lst As ListView, ByVal Label5 As Label, ByVal Label6 As Label)
+        'return the total sum and averages from the listview/counts
+        Label5.Text = 0
+        Label6.Text = 0
+
+        ' A failed conversion skips only that statement, so a row with non-numeric text keeps its
+        ' old value and the loop goes on. A zero divisor raises no error in Double division and
+        ' gives an infinite result.
+        On Error Resume Next
+        Dim lstitem As ListViewItem
+
+        For Each lstitem In lst.Items
+            '/* Active List
+            If Not lstitem.SubItems.Item(3).Text = StringTable.GetString81 Then
+                If FilterBox.Text = StringTable.GetString216 Then
+                    lstitem.SubItems.Item(3).Text = FormatNumber(lstitem.SubItems.Item(6).Text / CType(CType(GetInputField48, TextBox).Text, Double), 2, , , TriState.False)
+                ElseIf FilterBox.Text = StringTable.GetString196 Then
+                    lstitem.SubItems.Item(3).Text = FormatNumber(lstitem.SubItems.Item(8).Text / CType(CType(GetInputField48, TextBox).Text, Double), 2, , , TriState.False)
+                ElseIf FilterBox.Text = StringTable.GetString190 Then
+                    lstitem.SubItems.Item(3).Text = FormatNumber(lstitem.SubItems.Item(2).Text / CType(CType(GetInputField48, TextBox).Text, Double), 2, , , TriState.False)
+                End If
+
+                Label5.Text = CType(Label5.Text, Double) + CType(lstitem.SubItems.Item(3).Text, Double)
+            End If
+
+            '/* Skip List
+            If Not lstitem.SubItems.Item(5).Text = StringTable.GetString81 Then
+                If SortBox.Text = StringTable.GetString216 Then
+                    lstitem.SubItems.Item(5).Text = FormatNumber(lstitem.SubItems.Item(6).Text / CType(CType(GetInputField49, TextBox).Text, Double), 2, , , TriState.False)
+                ElseIf SortBox.Text = StringTable.GetString196 Then
+                    lstitem.SubItems.Item(5).Text = FormatNumber(lstitem.SubItems.Item(8).Text / CType(CType(GetInputField49, TextBox).Text, Double), 2, , , TriState.False)
+                ElseIf SortBox.Text = StringTable.GetString190 Then
+                    lstitem.SubItems.Item(5).Text = FormatNumber(lstitem.SubItems.Item(2).Text / CType(CType(GetInputField49, TextBox).Text, Double), 2, , , TriState.False)
+                ElseIf SortBox.Text = StringTable.GetString220 Then
+                    lstitem.SubItems.Item(5).Text = FormatNumber(lstitem.SubItems.Item(3).Text / CType(CType(GetInputField49, TextBox).Text, Double), 2, , , TriState.False)
+                End If
+                Label6.Text = CType(Label6.Text, Double) + CType(lstitem.SubItems.Item(5).Text, Double)
+            End If
+
+
+        Next
+
+    End Sub
+
+    ''' <summary>
+    ''' Sums column 7 of every row except those equal to GetString81. The single-item overload runs
+    ''' first, so any value it writes to column 7 is the one that gets summed.
+    ''' </summary>
+    Private Overloads Sub UpdateRowTotal(ByVal lst As ListView, ByVal Label5 As Label)
+        'return the total sum from the listview/counts
+        On Error Resume Next
+        Label5.Text = 0
+
+        Dim Temp As ListViewItem
+        For Each Temp In lst.Items
+            If Not Temp.SubItems.Item(7).Text = StringTable.GetString81 Then
+
+                UpdateRowTotal(Temp)
+
+                Label5.Text = CType(Label5.Text, Double) + CType(Temp.SubItems.Item(7).Text, Double)
+            End If
+        Next
+
+    End Sub
+
+    Private Sub RefreshAllTotals(ByVal sender As Object, ByVal e As System.EventArgs)
+        UpdateRowTotal(ResultsList, ProgressLabel)
+        UpdateRowTotal(GetListView1, GetStatLabel09)
+        UpdateRowTotal(GetListView2, GetStatLabel23)
+        UpdateRowTotal(GetListView3, GetStatLabel37)
+        UpdateRowTotal(GetListView4, GetResultLabel10)
+        UpdateRowTotal(GetListView5, GetResultLabel24)
+        UpdateRowTotal(GetListView35, GetLabel25)
+    End Sub
+
+    Private Sub RefreshAllStats(ByVal sender As Object, ByVal e As System.EventArgs)
+        UpdateTotals(ResultsList, EncodingLabel, SizeLabel)
+        UpdateTotals(GetListView1, GetStatLabel02, GetStatLabel05)
+        UpdateTotals(GetListView2, GetStatLabel16, GetStatLabel19)
+        UpdateTotals(GetListView3, GetStatLabel30, GetStatLabel33)
+        UpdateTotals(GetListView4, GetResultLabel3, GetResultLabel6)
+        UpdateTotals(GetListView5, GetResultLabel17, GetResultLabel20)
+        UpdateTotals(GetListView35, GetLabel18, GetLabel21)
+
+    End Sub
+
+    Private Sub SortListOnColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs)
+        SortListByColumn(e, GetListView1)
+    End Sub
+
+    Private Sub CloseFormClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Me.Close()
+    End Sub
+
+    Private Sub OnFirstActionClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        LicenseManager.OpenHomePage()
+    End Sub
+
+    Private Sub OnSecondActionClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        LicenseManager.OpenHomePage()
+    End Sub
+
+    Private Sub OnThirdActionClick(sender As System.Object, e As System.EventArgs)
+        LicenseManager.OpenSupportPage()
+    End Sub
+
+    Private Sub CloseAppClick(sender As System.Object, e As System.EventArgs)
+        Close()
+    End Sub
+
+
+
+    Public Sub showExit()
+        On Error Resume Next
+        If Panel8.Visible Then
+            Panel8.Visible = False
+        End If
+        ' The main layout stays disabled until HideExitPanel re-enables it.
+        GetTableLayoutPanel52.Enabled = False
+
+        ' Centres the panel on the form, e.g. form width 800 and panel width 300 give Left = 250.
+        GetResultPanel14.Left = CType(((MyBase.Width / 2) - (GetResultPanel14.Width / 2)), Integer)
+        GetResultPanel14.Top = CType(((MyBase.Height / 2) - (GetResultPanel14.Height / 2)), Integer)
+        GetResultPanel14.BringToFront()
+        GetResultPanel14.Visible = True
+        releaseObjects()
+    End Sub
+
+    Private Sub OpenSelectedLink(sender As Object, e As MouseEventArgs)
+        ' With nothing selected, SelectedIndices.Item(0) throws and the error is ignored, so
+        ' nothing starts.
+        On Error Resume Next
+        ' Column 1 text is passed to the shell, which opens it with its associated program.
+        Process.Start(ResultsList.Items.Item(ResultsList.SelectedIndices.Item(0)).SubItems.Item(1).Text)
+    End Sub
+
+    Private Sub GoToTabTwo(sender As System.Object, e As System.EventArgs)
+        GetTabControl1.SelectedIndex = 1
+    End Sub
+
+    Private Sub ReloadData(sender As System.Object, e As System.EventArgs)
+        StartProcessing()
+    End Sub
+
+    Private Sub GoToTabTwoOnClick(sender As System.Object, e As System.EventArgs)
+        GetTabControl1.SelectedIndex = 1
+    End Sub
+
+    Private Sub GoToTabOne(sender As System.Object, e As System.EventArgs)
+        GetTabControl1.SelectedIndex = 0
+    End Sub
+
+    Private Sub HideFirstPanel(sender As Object, e As EventArgs)
+        GetPanel1.Visible = False
+        GetTableLayoutPanel52.Enabled = True
+    End Sub
+
+    Private Sub HideSecondPanel(sender As Object, e As EventArgs)
+        GetPanel172.Visible = False
+        GetTableLayoutPanel52.Enabled = True
+    End Sub
+
+    Private Sub HideExitPanel(ByVal sender As Object, e As EventArgs)
+        GetResultPanel14.Visible = False
+        GetTableLayoutPanel52.Enabled = True
+    End Sub
+
+    ''' <summary>
+    ''' Only OK lets the form close. The flag is set first, and any error while releasing COM
+    ''' objects is swallowed so it cannot block the close.
+    ''' </summary>
+    Private Sub ConfirmClose(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+
+        If MessageBox.Show(StringTable.GetString991, StringTable.GetString992, MessageBoxButtons.OKCancel, MessageBoxIcon.Question) = Windows.Forms.DialogResult.OK Then
+            _cancelRequested = True
+            Try
+                releaseObjects()
+            Catch ex As Exception
+
+            End Try
+            e.Cancel = False
+        Else
+            ' Cancel or dismissing the dialog keeps the form open and leaves the COM objects
+            ' alive.
+            e.Cancel = True
+        End If
+
+    End Sub
+
+    Private Sub ForceQuitApp(sender As Object, e As EventArgs)
+        Try
+            GetTableLayoutPanel52.Enabled = True
+            ' Kill ends the process at once without raising FormClosing, so the confirmation and
+            ' releaseObjects are both skipped.
+            Process.GetCurrentProcess.Kill()
+
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    Private Sub ResetFirstBoxIfEmpty(sender As Object, e As EventArgs)
+        ' Empty numeric fields become "0" so that later Double conversions do not fail.
+        If GetInputField46.TextLength = 0 Then
+            GetInputField46.Text = CType(0, String)
+        End If
+
+    End Sub
+
+    Private Sub ResetSecondBoxIfEmpty(ByVal sender As Object, ByVal e As System.EventArgs)
+        If GetInputField45.TextLength = 0 Then
+            GetInputField45.Text = CType(0, String)
+        End If
+
+    End Sub
+
+    Private Sub OnGiveFeedback(sender As Object, e As GiveFeedbackEventArgs) Handles Me.GiveFeedback
+
+    End Sub
+
+    ''' <summary>
+    ''' SelectedIndex = 0 throws if a combo box has no items, so each box must be filled before
+    ''' Load. FilterBox and SortBox pick the column UpdateTotals divides.
+    ''' </summary>
+    Private Sub ResetComboBoxes(sender As Object, e As EventArgs) Handles MyBase.Load
+
+        GetComboBox1.SelectedIndex = 0
+        LanguageBox.SelectedIndex = 0
+        SortBox.SelectedIndex = 0
+        FilterBox.SelectedIndex = 0
+        ApplyLicenseVisibility()
+
+
+    End Sub
+
+    ''' <summary>
+    ''' Only hides items while offline and never shows them again. OnConfirmResetClick restores them
+    ''' after activation.
+    ''' </summary>
+    Private Sub ApplyLicenseVisibility()
+        If AppState.IsOffline Then
+            MenuItem3.Visible = False
+            MenuItem6.Visible = True
+
+            MenuItem4.Visible = False
+            OpenToolButton.Visible = False
+        End If
+    End Sub
+
+    Private Sub ShowHelpWindow(ByVal sender As Object, e As EventArgs)
+        WindowFactory.GetHelpForm().Show()
+    End Sub
+
+    Private Sub SetDefaultTextOne(sender As Object, e As EventArgs)
+        If GetInputField47.TextLength = 0 Then
+            GetInputField47.Text = StringTable.GetString293
+        End If
+
+    End Sub
+
+    Private Sub SetDefaultTextFiftyFive(sender As Object, e As EventArgs)
+        ' An empty divisor field is reset to 55, so UpdateTotals still has a number to divide by.
+        If GetInputField48.TextLength = 0 Then
+            GetInputField48.Text = CType(55, String)
+        End If
+
+    End Sub
+
+    Private Sub SetDefaultTextKilobyte(sender As Object, e As EventArgs)
+        If GetInputField49.TextLength = 0 Then
+            ' Same for the Skip divisor, which is reset to 1024 when empty.
+            GetInputField49.Text = CType(1024, String)
+        End If
+
+
+    End Sub
+
+    Private Sub ReloadDataOnLoad(sender As Object, e As EventArgs)
+        StartProcessing()
+    End Sub
+
+    'releases objects upon closing
+    Public Sub releaseObjects()
+        Try
+
+            If Not _comWorkbook Is Nothing Then
+                CallByName(_comWorkbook, StringTable.GetString821, CallType.Method, False)
+                System.Runtime.InteropServices.Marshal.ReleaseComObject(_comWorkbook)
+                _comWorkbook = Nothing
+                GC.Collect()
+                GC.WaitForPendingFinalizers()
+            End If
+
+            If Not _comWorksheet Is Nothing Then
+                CallByName(_comWorksheet, StringTable.GetString821, CallType.Method)
+                System.Runtime.InteropServices.Marshal.ReleaseComObject(_comWorksheet)
+                _comWorksheet = Nothing
+                GC.Collect()
+                GC.WaitForPendingFinalizers()
+            End If
+
+            If Not _comRange Is Nothing Then
+                CallByName(_comRange, StringTable.GetString821, CallType.Method)
+                System.Runtime.InteropServices.Marshal.ReleaseComObject(_comRange)
+                _comRange = Nothing
+                GC.Collect()
+                GC.WaitForPendingFinalizers()
+            End If
+
+            If Not _comApplication Is Nothing Then
+                ' The application object gets a property set to False before its method call; only
+                ' this object receives that extra step.
+                CallByName(_comApplication, StringTable.GetString888, CallType.Let, False)
+                CallByName(_comApplication, StringTable.GetString821, CallType.Method)
+                System.Runtime.InteropServices.Marshal.ReleaseComObject(_comApplication)
+                _comApplication = Nothing
+                GC.Collect()
+                GC.WaitForPendingFinalizers()
+            End If
+
+            If Not _comHelper Is Nothing Then
+                ' _comHelper is only dropped, never passed to ReleaseComObject.
+                _comHelper = Nothing
+            End If
+
+            If Not _comApplication2 Is Nothing Then
+                CallByName(_comApplication2, StringTable.GetString821, CallType.Method)
+                System.Runtime.InteropServices.Marshal.ReleaseComObject(_comApplication2)
+                _comApplication2 = Nothing
+                GC.Collect()
+                GC.WaitForPendingFinalizers()
+            End If
+
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    Private Sub ShowSaveConfirmation(ByVal sender As Object, ByVal e As System.EventArgs)
+
+        GetLabel2.Text = StringTable.GetString993
+
+        ' Yes sets the cancel flag and No clears it, so each answer overwrites any earlier
+        ' request.
+        Dim result As MsgBoxResult = MsgBox(StringTable.GetString994, MsgBoxStyle.YesNo, StringTable.GetString995)
+
+        If result = MsgBoxResult.Yes Then
+            _cancelRequested = True
+
+        Else
+            _cancelRequested = False
+        End If
+
+    End Sub
+
+    Private Sub HideAndAllowClose(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        GetPanel8.Visible = False
+        SetButtonsEnabled(True)
+    End Sub
+
+    Private Sub UncheckAllFromAllBox(sender As Object, e As EventArgs)
+        allFileOff(GetCheckBox23)
+    End Sub
+
+    ''' <summary>
+    ''' A checked per-type box clears both 32 and 62. Unchecking it changes nothing.
+    ''' </summary>
+    Public Sub allFileOff(chkAll As CheckBox)
+        'Called when All file check box is checked
+        If chkAll.Checked Then
+            GetCheckBox32.Checked = False
+            GetCheckBox62.Checked = False
+        End If
+
+    End Sub
+
+    Private Sub ClearFilesFromSecondBox(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        allFileOff(GetCheckBox12)
+    End Sub
+
+    Private Sub ClearFilesFromThirdBox(sender As Object, e As EventArgs)
+        allFileOff(GetCheckBox42)
+    End Sub
+
+    Private Sub ClearFilesFromFourthBox(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        allFileOff(GetCheckBox52)
+    End Sub
+
+    Private Sub ClearFilesFromSixthBox(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        allFileOff(GetCheckBox82)
+    End Sub
+
+
+    Private Sub ClearFilesFromFifthBox(sender As Object, e As EventArgs)
+        allFileOff(GetCheckBox72)
+    End Sub
+
+    ''' <summary>
+    ''' 62 is exclusive with every per-type box, and GetComboBox1 is enabled only while 62 is
+    ''' checked.
+    ''' </summary>
+    Private Sub SyncAllFilesCheckBox(ByVal sender As Object, ByVal e As EventArgs)
+        If GetCheckBox62.Checked Then
+            GetCheckBox32.Checked = False
+            GetCheckBox23.Checked = False
+            GetCheckBox12.Checked = False
+            GetCheckBox42.Checked = False
+            GetCheckBox82.Checked = False
+            GetCheckBox72.Checked = False
+            GetCheckBox52.Checked = False
+            GetComboBox1.Enabled = True
+        Else
+            GetComboBox1.Enabled = False
+        End If
+
+    End Sub
+
+    ''' <summary>
+    ''' 32 is exclusive with every other file-type box.
+    ''' </summary>
+    Private Sub ClearAllFilesWhenChecked(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If GetCheckBox32.Checked Then
+            GetCheckBox62.Checked = False
+            GetCheckBox23.Checked = False
+            GetCheckBox12.Checked = False
+            GetCheckBox42.Checked = False
+            GetCheckBox82.Checked = False
+            GetCheckBox72.Checked = False
+            GetCheckBox52.Checked = False
+        End If
+    End Sub
+
+    Private Sub HideAndRecount(ByVal sender As System.Object, ByVal e As EventArgs)
+        GetPanel8.Visible = False
+        SelectFolder()
+    End Sub
+
+    Private Sub ResetFieldZero(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If SecondInput.TextLength = 0 Then
+            SecondInput.Text = CType(0, String)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' This and CopyBackFirst mirror the two fields in both directions; CopySecondField and
+    ''' CopyBackSecond do the same for the other pair.
+    ''' </summary>
+    Private Sub CopyFirstField(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        GetInputField46.Text = SecondInput.Text
+    End Sub
+
+    Private Sub ResetSecondField(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If FirstInput.TextLength = 0 Then
+            FirstInput.Text = CType(0, String)
+        End If
+    End Sub
+
+    Private Sub CopySecondField(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        GetInputField45.Text = FirstInput.Text
+    End Sub
+
+    Private Sub CopyBackFirst(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        SecondInput.Text = GetInputField46.Text
+    End Sub
+
+    Private Sub CopyBackSecond(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        FirstInput.Text = GetInputField45.Text
+    End Sub
+
+    Public Sub lstViewResize()
+        On Error Resume Next
+        ' Columns 0 and 4 take 32% and 8% of form width, e.g. 1000 gives 320 and 80. Errors from a
+        ' missing column are ignored.
+        ResultsList.Columns(0).Width = CInt(Me.Width * 32 / 100)
+        ResultsList.Columns(4).Width = CInt(Me.Width * 8 / 100)
+    End Sub
+
+    Private Sub OnResizeForm(sender As Object, e As EventArgs) Handles Me.Resize
+        lstViewResize()
+    End Sub
+
+    ''' <summary>
+    ''' With a DoWork signature this runs on a thread-pool thread, so ExportSelected must not touch
+    ''' controls directly.
+    ''' </summary>
+    Private Sub RunBackgroundWork(sender As Object, e As DoWorkEventArgs)
+        ExportSelected()
+    End Sub
+
+    Private Sub OnRefreshClick(sender As Object, e As EventArgs)
+        LicenseManager.ShowBuyDialog(WindowFactory.GetBuyForm())
+        ApplyLicenseVisibility()
+    End Sub
+
+    Private Sub OnRefreshAltClick(sender As Object, e As EventArgs)
+        LicenseManager.ShowBuyDialog(WindowFactory.GetBuyForm())
+        ApplyLicenseVisibility()
+    End Sub
+
+    Private Sub OnCleanListClick(sender As Object, e As EventArgs)
+        On Error Resume Next
+        GetLabel2.Text = StringTable.GetString996
+        GetPanel58.Visible = True
+        ' Lets the progress panel paint before the long clean runs on the UI thread.
+        Application.DoEvents()
+        WordsPanel.Visible = False
+        cleanList(ResultsList, WordsRadio.Checked)
+        GetLabel2.Text = StringTable.GetString81
+        GetPanel58.Visible = False
+        GetTableLayoutPanel52.Enabled = True
+    End Sub
+
+    ''' <summary>
+    ''' With remUnCounted set, rows whose column 4 is not GetString829 are removed. Otherwise rows
+    ''' whose column 7 equals GetString186 are removed. RemoveItemFromTabList always runs before the
+    ''' row leaves ResultsList.
+    ''' </summary>
+    Public Sub cleanList(lstAList As ListView, remUnCounted As Boolean)
+        On Error Resume Next
+        Dim lstitem As ListViewItem
+        For Each lstitem In lstAList.Items
+            If remUnCounted Then
+                If Not lstitem.SubItems.Item(4).Text = StringTable.GetString829 Then
+                    RemoveItemFromTabList(lstitem.SubItems.Item(1).Text, lstitem.Name)
+                    ResultsList.Items.Remove(lstitem)
+                End If
+            Else
+                If lstitem.SubItems.Item(7).Text = StringTable.GetString186 Then
+                    RemoveItemFromTabList(lstitem.SubItems.Item(1).Text, lstitem.Name)
+                    ResultsList.Items.Remove(lstitem)
+                End If
+            End If
+        Next
+        ' Shows the number of rows left after cleaning.
+        HintLabel.Text = ResultsList.Items.Count
+    End Sub
+
+    Private Sub OnShowExportClick(sender As Object, e As EventArgs)
+        ' With an empty list only a message is shown, and the main layout stays enabled.
+        If ResultsList.Items.Count = 0 Then
+            MsgBox(StringTable.GetString997)
+        Else
+            ' Disabled while the export panel is open; HideExportPanel re-enables it.
+            GetTableLayoutPanel52.Enabled = False
+            WordsPanel.BringToFront()
+            WordsPanel.Visible = True
+        End If
+    End Sub
+
+    Private Sub HideExportPanel(sender As Object, e As EventArgs)
+        WordsPanel.Visible = False
+        GetTableLayoutPanel52.Enabled = True
+    End Sub
+
+    Private Sub ExportAndHide(sender As Object, e As EventArgs)
+        Panel8.Visible = False
+        exportStats()
+    End Sub
+
+    Private Sub HideStatsPopup(sender As Object, e As EventArgs)
+        Panel8.Visible = False
+        GetTableLayoutPanel52.Enabled = True
+    End Sub
+
+    Private Sub ShowStatsPopupClick(sender As Object, e As EventArgs)
+        showStatsPopup()
+    End Sub
+
+    Private Sub OnConfirmResetClick(sender As Object, e As EventArgs)
+        If MessageBox.Show(StringTable.GetString998, StringTable.GetString999, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
+            ' Only a return value of 1 counts as activated. Any other value leaves the menus as
+            ' they are.
+            If LicenseManager.SaveActivation() = 1 Then
+                MenuItem6.Visible = False
+                AppState.IsOffline = False
+                MenuItem3.Visible = True
+                OpenToolButton.Visible = True
+            End If
+        End If
+    End Sub
+
+    Private Sub OnKeyDownHandler(sender As Object, e As KeyEventArgs)
+        ' Compares the key's enum name to the string table text.
+        Dim keyName As String = e.KeyCode.ToString()
+        If keyName = StringTable.GetString1000 Then
+            GetToolStripButton3.PerformClick()
+        End If
+        ' The hint count is refreshed on every key, not only the matched one.
+        HintLabel.Text = StringTable.GetString970 & ResultsList.Items.Count
+    End Sub
+
+
+End Class
+End Namespace

@@ -1,0 +1,416 @@
+Imports System.IO
+Imports Microsoft.VisualBasic.CompilerServices
+Imports Localization
+
+Namespace WordCount_Mini
+Partial Public Class frmMain
+    Inherits Form
+
+    Dim _convertedCount As Long
+    Dim _endTicks As Long
+    Dim _comWorkbook As Object
+    Dim _fileExtension As String
+    Dim _comHelper As Object
+    Dim _totalWords As Double
+    Dim _averageWordsPerPage As Double
+    Dim _averageCharsPerPage As Double
+    Dim _charCount2 As Double
+    Dim _charactersNoSpaces As Double
+
+    Private Sub StartProcessing()
+        GetLabel2.Text = StringTable.GetString813()
+
+        If ResultsList.Items.Count = 0 Then
+            MsgBox(StringTable.GetString814(), MsgBoxStyle.OkOnly, Nothing)
+        Else
+
+            clearStatusColumn()
+            ' Offsetting 125 from the form's centre on both axes places the busy panel's top-left
+            ' corner there. For example, a width of 800 gives a left of 275.
+            GetPanel58.Left = (Me.Width / 2) - 125
+            GetPanel58.Top = (Me.Height / 2) - 125
+            GetPanel58.Visible = True
+            ' This lets the busy panel paint before the blocking file loop starts.
+            Application.DoEvents()
+            ResetCounters()
+
+            ' The loop below pumps messages with DoEvents, so these controls stay disabled to stop
+            ' a second run from starting while one is active.
+            SetButtonsEnabled(False)
+            ProcessFiles()
+            GetPanel58.Visible = False
+
+        End If
+
+        GetLabel2.Text = StringTable.GetString81()
+
+    End Sub
+    Private Sub ResetCounters()
+        ErrorLabel.Text = 0
+        SizeLabel.Text = 0
+        EncodingLabel.Text = 0
+        LineCountLabel.Text = 0
+        ResultLabel.Text = 0
+        ProgressLabel.Text = 0
+        GetLabel23.Text = 0
+        GetLabel21.Text = 0
+        GetLabel18.Text = 0
+        GetLabel20.Text = 0
+        GetLabel19.Text = 0
+        GetLabel25.Text = 0
+        GetStatLabel07.Text = 0
+        GetStatLabel05.Text = 0
+        GetStatLabel02.Text = 0
+        GetStatLabel04.Text = 0
+        GetStatLabel03.Text = 0
+        GetStatLabel09.Text = 0
+        GetStatLabel21.Text = 0
+        GetStatLabel19.Text = 0
+        GetStatLabel16.Text = 0
+        GetStatLabel18.Text = 0
+        GetStatLabel17.Text = 0
+        GetStatLabel23.Text = 0
+        GetStatLabel35.Text = 0
+        GetStatLabel33.Text = 0
+        GetStatLabel30.Text = 0
+        GetStatLabel32.Text = 0
+        GetStatLabel31.Text = 0
+        GetStatLabel37.Text = 0
+        GetResultLabel8.Text = 0
+        GetResultLabel6.Text = 0
+        GetResultLabel3.Text = 0
+        GetResultLabel5.Text = 0
+        GetResultLabel4.Text = 0
+        GetResultLabel10.Text = 0
+        GetResultLabel22.Text = 0
+        GetResultLabel20.Text = 0
+        GetResultLabel17.Text = 0
+        GetResultLabel19.Text = 0
+        GetResultLabel18.Text = 0
+        GetResultLabel24.Text = 0
+
+        GetLabel2.Text = StringTable.GetString81()
+        _fileCount = 0
+        _charTally = 0
+        _charTotal = 0
+        _charCount = 0
+        _pageCount = 0
+        _sentenceTally = 0
+        _cancelRequested = False
+        _hasError = False
+
+    End Sub
+    Private Sub SetButtonsEnabled(ByVal bln As Boolean)
+        GetTabControl1.Enabled = bln
+        MainMenu.Enabled = bln
+        GetToolStrip1.Enabled = bln
+        GetPanel56.Enabled = bln
+    End Sub
+    Public Function chkOfficeComp2007() As Boolean
+        Dim TWord, appWrd
+        Dim strFindResults As Object
+
+        TWord = StringTable.GetString815()
+        appWrd = CreateObject(TWord, StringTable.GetString81())
+        Dim strFileTypeWord As String = StringTable.GetString816()
+
+        Dim strWord
+        strWord = strFileTypeWord
+        ' Errors from here on are ignored, so a failed lookup returns False. A failure in
+        ' CreateObject above still throws out of the function.
+        On Error Resume Next
+        strFindResults = CallByName(appWrd, StringTable.GetString817(), CallType.Get, strWord & StringTable.GetString818())
+
+        If strFindResults = StringTable.GetString819() Then
+            Return True
+        Else
+            Return False
+        End If
+
+    End Function
+    Private Sub ProcessFiles()
+        Dim boolEmuCheck As Boolean 'Hold return value from chkOfficeComp2007
+
+        ' This check runs once per batch, and its result is reused for every file.
+        boolEmuCheck = chkOfficeComp2007()
+        _filePath = StringTable.GetString81()
+        _outputFormat = StringTable.GetString81()
+        _convertedCount = 0
+        _endTicks = 0
+        Dim iCounter As Integer
+        Dim objitem As ListViewItem
+        Dim i As Integer = 0
+
+        Button3.Enabled = False
+        GetTabControl2.Enabled = False
+        Try
+            ' If this instance cannot be created, iCounter stays 0, which still satisfies the
+            ' iCounter <= 11 test further down.
+            Dim objWord = CreateObject(StringTable.GetString820(), StringTable.GetString81())
+            iCounter = CallByName(objWord, StringTable.GetString65(), CallType.Get)
+            CallByName(objWord, StringTable.GetString821(), CallType.Method, False)
+            objWord = Nothing
+            ' The stripper is only created up front when there are PDF entries. ExportSelected
+            ' creates it on demand otherwise.
+            If GetListView4.Items.Count <> 0 Then
+                _comHelper = New org.pdfbox.util.PDFTextStripper()
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.OkOnly, Nothing)
+        End Try
+
+        GetProgressBar1.Value = 0
+        GetProgressBar1.Visible = True
+        ' The bar is advanced before each file is processed, so it reaches Maximum when the last
+        ' file starts, not when it ends.
+        GetProgressBar1.Maximum = ResultsList.Items.Count
+        For Each objitem In ResultsList.Items
+            objitem.UseItemStyleForSubItems = True
+
+            objitem.EnsureVisible()
+            objitem.BackColor = Color.Lavender
+            objitem.SubItems(4).Text = StringTable.GetString822()
+            GetToolStripStatusLabel1.Text = (objitem.Index + 1) & StringTable.GetString823() & ResultsList.Items.Count & StringTable.GetString824() & objitem.SubItems(0).Text
+            GetLabel2.Text = StringTable.GetString825() & (objitem.Index + 1) & StringTable.GetString826() & ResultsList.Items.Count
+            GetProgressBar1.Increment(1)
+
+            Application.DoEvents()
+            _filePath = objitem.SubItems(1).Text
+            ' This keeps only the dot and the first two letters, lowercased. For example,
+            ' "Report.HTML" gives ".ht". ExportSelected compares this three-character prefix to
+            ' choose a handler.
+            _outputFormat = Mid(Path.GetExtension(_filePath), 1, 3).ToLower
+            _selectedItem = objitem
+
+            _fileExtension = Path.GetExtension(_filePath)
+            ' A length of 5 is the dot plus four letters. Files skipped here get a status text but
+            ' count as neither converted nor failed.
+            If boolEmuCheck = False And iCounter <= 11 Then
+                If _fileExtension.Length = 5 And _fileExtension <> StringTable.GetString827() Then
+                    objitem.SubItems(4).Text = StringTable.GetString828()
+                    Continue For
+                End If
+            End If
+
+            ' The worker reads _filePath, _outputFormat and _selectedItem, so these must be set
+            ' before it starts. RunWorkerAsync throws if the worker is still busy, which is why
+            ' the wait loop follows.
+            GetBackgroundWorker51.RunWorkerAsync()
+
+            ' Waiting here runs one file at a time while keeping the form responsive.
+            While GetBackgroundWorker51.IsBusy
+                Application.DoEvents()
+            End While
+
+            If _hasError = False Then
+                objitem.SubItems(4).Text = StringTable.GetString829()
+                _convertedCount = _convertedCount + 1
+            Else
+                _endTicks = _endTicks + 1
+                ' The flag is cleared after each failure so the next file starts with no error
+                ' recorded.
+                _hasError = False
+            End If
+            objitem.BackColor = Color.Transparent
+            ' A cancel request is only honoured after the current file has finished.
+            If _cancelRequested = True Then
+                Exit For
+            End If
+
+            Application.DoEvents()
+        Next
+
+        ' release objects from memory
+        releaseObjects()
+        GetCheckBox7.Enabled = True
+        SetButtonsEnabled(True)
+        GetActionButton3.Enabled = True
+        GetActionButton4.Enabled = True
+
+        GetProgressBar1.Visible = False
+        GetToolStripStatusLabel1.Text = StringTable.GetString830()
+
+        ' Launch stats popup
+        showStatsPopup()
+
+        GetTabControl2.Enabled = True
+        Button3.Enabled = True
+    End Sub
+    Public Sub showStatsPopup()
+        GetTableLayoutPanel52.Enabled = False
+        Panel8.BringToFront()
+        Label10.Text = _convertedCount
+
+        Label7.Text = ErrorLabel.Text
+        Label4.Text = LineCountLabel.Text
+        Label3.Text = ResultLabel.Text
+        Label2.Text = EncodingLabel.Text
+        Label5.Text = SizeLabel.Text
+        Label12.Text = StringTable.GetString831() & ModeBox.Text & StringTable.GetString832()
+        Label9.Text = ProgressLabel.Text
+        TextBox1.Text = StringTable.GetString833() & Me.ResultsList.Items.Count
+        TextBox9.Text = StringTable.GetString834() & _convertedCount
+        TextBox8.Text = StringTable.GetString835() & _endTicks
+        TextBox7.Text = StringTable.GetString836() & GetListView1.Items.Count
+        TextBox6.Text = StringTable.GetString837() & GetListView2.Items.Count
+        TextBox5.Text = StringTable.GetString838() & GetListView3.Items.Count
+        TextBox4.Text = StringTable.GetString839() & GetListView4.Items.Count
+        TextBox3.Text = StringTable.GetString840() & GetListView35.Items.Count
+        TextBox2.Text = StringTable.GetString841() & GetListView5.Items.Count
+
+        Panel8.Visible = True
+    End Sub
+
+    ''' <summary>
+    ''' Any prefix outside the four listed formats goes through the COM automation path in
+    ''' ConvertDocuments.
+    ''' </summary>
+    Private Sub ExportSelected()
+        If _outputFormat <> StringTable.GetString777() And _
+            _outputFormat <> StringTable.GetString778() And _
+                _outputFormat <> StringTable.GetString780() And _
+                  _outputFormat <> StringTable.GetString779() Then
+            ConvertDocuments()
+        Else
+            If _outputFormat = StringTable.GetString777() Then
+                ProcessFile()
+            ElseIf _outputFormat = StringTable.GetString780() Then
+                ' The stripper is created once and then reused for every later PDF in the batch.
+                If _comHelper Is Nothing Then
+                    _comHelper = New org.pdfbox.util.PDFTextStripper()
+                End If
+                CountWordsInPdf(_comHelper)
+            ElseIf _outputFormat = StringTable.GetString778() Then
+                RunWordCount()
+            ElseIf _outputFormat = StringTable.GetString779() Then
+                CountWordsInDocument()
+            End If
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' CDbl throws on empty or non-numeric divisor fields. With TriState.False, FormatNumber adds
+    ''' no digit grouping, so CDbl can read the rounded text back. For example, 12345.678 becomes
+    ''' "12345.68" rather than "12,345.68".
+    ''' </summary>
+    Private Sub UpdateAverages()
+        Dim strFirstSelection As String = ReadControlText(FilterBox)
+        If strFirstSelection = StringTable.GetString216() Then
+            _averageWordsPerPage = CDbl(FormatNumber(_charactersNoSpaces / CDbl(GetInputField48.Text), 2, TriState.UseDefault, TriState.UseDefault, TriState.False))
+        ElseIf strFirstSelection = StringTable.GetString196() Then
+            _averageWordsPerPage = CDbl(FormatNumber(_charCount2 / CDbl(GetInputField48.Text), 2, TriState.UseDefault, TriState.UseDefault, TriState.False))
+        ElseIf strFirstSelection = StringTable.GetString190() Then
+            ' For example, 1234 words divided by 250 gives 4.936, which is stored as 4.94.
+            _averageWordsPerPage = CDbl(FormatNumber(_totalWords / CDbl(GetInputField48.Text), 2, TriState.UseDefault, TriState.UseDefault, TriState.False))
+        End If
+
+        Dim strSecondSelection As String = ReadControlText(SortBox)
+        If strSecondSelection = StringTable.GetString216() Then
+            _averageCharsPerPage = CDbl(FormatNumber(_charactersNoSpaces / CDbl(GetInputField49.Text), 2, TriState.UseDefault, TriState.UseDefault, TriState.False))
+        ElseIf strSecondSelection = StringTable.GetString196() Then
+            _averageCharsPerPage = CDbl(FormatNumber(_charCount2 / CDbl(GetInputField49.Text), 2, TriState.UseDefault, TriState.UseDefault, TriState.False))
+        ElseIf strSecondSelection = StringTable.GetString190() Then
+            _averageCharsPerPage = CDbl(FormatNumber(_totalWords / CDbl(GetInputField49.Text), 2, TriState.UseDefault, TriState.UseDefault, TriState.False))
+        ElseIf strSecondSelection = StringTable.GetString220() Then
+            ' This branch divides the first average by the second field, so the first block must
+            ' run before this one.
+            _averageCharsPerPage = CDbl(FormatNumber(_averageWordsPerPage / CDbl(GetInputField49.Text), 2, TriState.UseDefault, TriState.UseDefault, TriState.False))
+        End If
+    End Sub
+
+    Private Sub ConvertDocuments()
+        ResetTotals()
+        Try
+            Dim objDoc As Object = Nothing
+            Dim intCount As Integer
+            Try
+                ' Reading through the existing instance fails when _comWorkbook is Nothing or no
+                ' longer usable. The Catch then creates a new instance.
+                intCount = CInt(CallByName(CallByName(_comWorkbook, StringTable.GetString842(), CallType.Get), StringTable.GetString843(), CallType.Get))
+            Catch ex As Exception
+                _comWorkbook = CreateObject(StringTable.GetString820(), StringTable.GetString81())
+                CallByName(_comWorkbook, StringTable.GetString844(), CallType.Let, False)
+            End Try
+            ' This is set again so that a reused instance gets the same value as a freshly created
+            ' one.
+            CallByName(_comWorkbook, StringTable.GetString844(), CallType.Let, False)
+
+            Dim objDocuments As Object
+            Dim objArgs As Object()
+            Dim blnCopyBack As Boolean()
+            Try
+                ' The version decides which method name opens the file. Both branches pass the
+                ' same twelve named arguments.
+                If CallByName(_comWorkbook, StringTable.GetString65(), CallType.Get) <= 11 Then
+                    objDocuments = CallByName(_comWorkbook, StringTable.GetString845(), CallType.Get)
+                    ' Argument 0 is passed by reference, and copying it back may update _filePath.
+                    ' 65001 is the UTF-8 code page.
+                    objArgs = New Object() {_filePath, False, False, False, StringTable.GetString81(), StringTable.GetString81(), False, StringTable.GetString81(), StringTable.GetString81(), 0, 65001, False}
+                    blnCopyBack = New Boolean(11) {}
+                    blnCopyBack(0) = True
+                    objDoc = NewLateBinding.LateGet(objDocuments, Nothing, StringTable.GetString846(), objArgs, New String() {StringTable.GetString847(), StringTable.GetString848(), StringTable.GetString849(), StringTable.GetString850(), StringTable.GetString851(), StringTable.GetString852(), StringTable.GetString853(), StringTable.GetString854(), StringTable.GetString855(), StringTable.GetString856(), StringTable.GetString857(), StringTable.GetString858()}, Nothing, blnCopyBack)
+                    If blnCopyBack(0) Then
+                        _filePath = CStr(objArgs(0))
+                    End If
+                Else
+                    objDocuments = CallByName(_comWorkbook, StringTable.GetString845(), CallType.Get)
+                    objArgs = New Object() {_filePath, False, False, False, StringTable.GetString81(), StringTable.GetString81(), False, StringTable.GetString81(), StringTable.GetString81(), 0, 65001, False}
+                    blnCopyBack = New Boolean(11) {}
+                    blnCopyBack(0) = True
+                    objDoc = NewLateBinding.LateGet(objDocuments, Nothing, StringTable.GetString859(), objArgs, New String() {StringTable.GetString847(), StringTable.GetString848(), StringTable.GetString849(), StringTable.GetString850(), StringTable.GetString851(), StringTable.GetString852(), StringTable.GetString853(), StringTable.GetString854(), StringTable.GetString855(), StringTable.GetString856(), StringTable.GetString857(), StringTable.GetString858()}, Nothing, blnCopyBack)
+                    If blnCopyBack(0) Then
+                        _filePath = CStr(objArgs(0))
+                    End If
+                End If
+            Catch ex As Exception
+                ' If the version-based open throws, the open is retried once with the first method
+                ' name.
+                objDocuments = CallByName(_comWorkbook, StringTable.GetString845(), CallType.Get)
+                objArgs = New Object() {_filePath, False, False, False, StringTable.GetString81(), StringTable.GetString81(), False, StringTable.GetString81(), StringTable.GetString81(), 0, 65001, False}
+                blnCopyBack = New Boolean(11) {}
+                blnCopyBack(0) = True
+                objDoc = NewLateBinding.LateGet(objDocuments, Nothing, StringTable.GetString846(), objArgs, New String() {StringTable.GetString847(), StringTable.GetString848(), StringTable.GetString849(), StringTable.GetString850(), StringTable.GetString851(), StringTable.GetString852(), StringTable.GetString853(), StringTable.GetString854(), StringTable.GetString855(), StringTable.GetString856(), StringTable.GetString857(), StringTable.GetString858()}, Nothing, blnCopyBack)
+                If blnCopyBack(0) Then
+                    _filePath = CStr(objArgs(0))
+                End If
+            End Try
+
+            ' These two properties are set back to True only after counting succeeds. If counting
+            ' throws, the restore lines are skipped and the Catch records the error.
+            CallByName(objDoc, StringTable.GetString860(), CallType.Let, False)
+            CallByName(objDoc, StringTable.GetString861(), CallType.Let, False)
+            CountDocumentStatistics()
+            UpdateTabTotals(_outputFormat)
+            CallByName(objDoc, StringTable.GetString860(), CallType.Let, True)
+            CallByName(objDoc, StringTable.GetString861(), CallType.Let, True)
+            releaseObjects()
+            objDoc = Nothing
+        Catch ex As Exception
+            ' A failure is shown in the item's status column and logged in the per-format error
+            ' list. _hasError makes ProcessFiles count the file as failed.
+            SetControlText2(ResultsList, _selectedItem.SubItems(4), ex.Message)
+            LogError(_outputFormat, ex.Message)
+            _hasError = True
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Any format not matched below is logged in GetListView5.
+    ''' </summary>
+    Private Sub LogError(ByVal strFormat As String, ByVal strMessage As String)
+        If strFormat = StringTable.GetString776() Then
+            SetControlText2(GetListView1, _selectedItem.Name, strMessage)
+        ElseIf strFormat = StringTable.GetString777() Then
+            SetItemText(GetListView2, _selectedItem.Name, 4, strMessage)
+        ElseIf strFormat = StringTable.GetString778() Then
+            SetItemText(GetListView3, _selectedItem.Name, 4, strMessage)
+        ElseIf strFormat = StringTable.GetString779() Then
+            SetItemText(GetListView35, _selectedItem.Name, 4, strMessage)
+        ElseIf strFormat = StringTable.GetString780() Then
+            SetItemText(GetListView4, _selectedItem.Name, 4, strMessage)
+        Else
+            SetItemText(GetListView5, _selectedItem.Name, 4, strMessage)
+        End If
+    End Sub
+End Class
+End Namespace
