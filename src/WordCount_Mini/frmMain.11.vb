@@ -38,7 +38,7 @@ Namespace WordCount_Mini
                 Next
 
                 '-> Optional parts
-                If GetCheckBox57().Checked Then
+                If chkOtherSlides.Checked Then
                     ' The optional parts are counted only when this box is checked; each one is
                     ' guarded on its own for the same reason as above.
                     Try

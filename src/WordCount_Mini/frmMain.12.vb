@@ -107,7 +107,7 @@ Partial Public Class frmMain
     ''' The selected unit picks the source column: 2, 6, 8, 3 or 5. The price is written to column
     ''' 7. Unmatched text leaves column 7 unchanged.
     ''' </summary>
-    Private Sub UpdateRowTotal(lvw As ListViewItem)
+    Private Overloads Sub UpdateRowTotal(lvw As ListViewItem)
         Dim currentValue As String
         currentValue = ReadControlText(LanguageBox)
 
@@ -116,15 +116,15 @@ Partial Public Class frmMain
                 Case StringTable.GetString190()
                     ' Both operands are strings converted at run time. A non-numeric rate or count
                     ' throws and is shown in the message box.
-                    SetControlText2(lvw.ListView, lvw.SubItems(7), lvw.SubItems(2).Text * GetInputField47.Text)
+                    SetControlText2(lvw.ListView, lvw.SubItems(7), lvw.SubItems(2).Text * txtRate.Text)
                 Case StringTable.GetString216()
-                    SetControlText2(lvw.ListView, lvw.SubItems(7), lvw.SubItems(6).Text * GetInputField47.Text)
+                    SetControlText2(lvw.ListView, lvw.SubItems(7), lvw.SubItems(6).Text * txtRate.Text)
                 Case StringTable.GetString217()
-                    SetControlText2(lvw.ListView, lvw.SubItems(7), lvw.SubItems(8).Text * GetInputField47.Text)
+                    SetControlText2(lvw.ListView, lvw.SubItems(7), lvw.SubItems(8).Text * txtRate.Text)
                 Case StringTable.GetString191()
-                    SetControlText2(lvw.ListView, lvw.SubItems(7), lvw.SubItems(3).Text * GetInputField47.Text)
+                    SetControlText2(lvw.ListView, lvw.SubItems(7), lvw.SubItems(3).Text * txtRate.Text)
                 Case StringTable.GetString193()
-                    SetControlText2(lvw.ListView, lvw.SubItems(7), lvw.SubItems(5).Text * GetInputField47.Text)
+                    SetControlText2(lvw.ListView, lvw.SubItems(7), lvw.SubItems(5).Text * txtRate.Text)
             End Select
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -143,15 +143,15 @@ Partial Public Class frmMain
         Try
             Select Case currentValue
                 Case StringTable.GetString190()
-                    SetItemValue(lvw, ItemName, 7, CDbl(CStr(_totalWords * GetInputField47.Text)))
+                    SetItemValue(lvw, ItemName, 7, CDbl(CStr(_totalWords * txtRate.Text)))
                 Case StringTable.GetString216()
-                    SetItemValue(lvw, ItemName, 7, CDbl(CStr(_charactersNoSpaces * GetInputField47.Text)))
+                    SetItemValue(lvw, ItemName, 7, CDbl(CStr(_charactersNoSpaces * txtRate.Text)))
                 Case StringTable.GetString217()
-                    SetItemValue(lvw, ItemName, 7, CDbl(CStr(_charCount2 * GetInputField47.Text)))
+                    SetItemValue(lvw, ItemName, 7, CDbl(CStr(_charCount2 * txtRate.Text)))
                 Case StringTable.GetString191()
-                    SetItemValue(lvw, ItemName, 7, CDbl(CStr(_averageWordsPerPage * GetInputField47.Text)))
+                    SetItemValue(lvw, ItemName, 7, CDbl(CStr(_averageWordsPerPage * txtRate.Text)))
                 Case StringTable.GetString193()
-                    SetItemValue(lvw, ItemName, 7, CDbl(CStr(_averageCharsPerPage * GetInputField47.Text)))
+                    SetItemValue(lvw, ItemName, 7, CDbl(CStr(_averageCharsPerPage * txtRate.Text)))
             End Select
         Catch ex As Exception
             MsgBox(ex.Message)

@@ -12,7 +12,7 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub UpdateTabTotals(ByVal statsgroup As String)
         ' Stays True only when no category string matched; the fallback block at the end then uses
-        ' GetListView5 and its labels.
+        ' lstOtherFiles and its labels.
         Dim tb As Boolean = True
         Dim CurrWC As Double = 0
         Try
@@ -38,125 +38,125 @@ Partial Public Class frmMain
             CurrWC = CDbl(_selectedItem.SubItems(7).Text)
             Dim nm As String = _selectedItem.Name
             If statsgroup = StringTable.GetString776() Then
-                SetItemValue(GetListView1, nm, 2, _totalWords)
-                SetItemValue(GetListView1, nm, 3, _averageWordsPerPage)
-                SetItemValue(GetListView1, nm, 5, _averageCharsPerPage)
-                SetItemValue(GetListView1, nm, 6, _charactersNoSpaces)
-                SetItemValue(GetListView1, nm, 8, _charCount2)
-                UpdateTotalsColumn(GetListView1, nm)
+                SetItemValue(lstWordFiles, nm, 2, _totalWords)
+                SetItemValue(lstWordFiles, nm, 3, _averageWordsPerPage)
+                SetItemValue(lstWordFiles, nm, 5, _averageCharsPerPage)
+                SetItemValue(lstWordFiles, nm, 6, _charactersNoSpaces)
+                SetItemValue(lstWordFiles, nm, 8, _charCount2)
+                UpdateTotalsColumn(lstWordFiles, nm)
                 ' A failure writing column 4 is swallowed so the label totals below are still
                 ' accumulated for this category.
                 Try
-                    SetItemText(GetListView1, nm, 4, StringTable.GetString929())
+                    SetItemText(lstWordFiles, nm, 4, StringTable.GetString929())
                 Catch ex As Exception
 
                 End Try
-                SetControlText2(GetStatLabel07, GetStatLabel07, CStr(_totalWords + CDbl(GetStatLabel07.Text)))
-                SetControlText2(GetStatLabel02, GetStatLabel02, CStr(_averageWordsPerPage + CDbl(GetStatLabel02.Text)))
-                SetControlText2(GetStatLabel05, GetStatLabel05, CStr(_averageCharsPerPage + CDbl(GetStatLabel05.Text)))
-                SetControlText2(GetStatLabel04, GetStatLabel04, CStr(_charactersNoSpaces + CDbl(GetStatLabel04.Text)))
-                SetControlText2(GetStatLabel03, GetStatLabel03, CStr(_charCount2 + CDbl(GetStatLabel03.Text)))
-                SetControlText2(GetStatLabel09, GetStatLabel09, CStr(CurrWC + CDbl(GetStatLabel09.Text)))
+                SetControlText2(lblWordsDoc, lblWordsDoc, CStr(_totalWords + CDbl(lblWordsDoc.Text)))
+                SetControlText2(lblLinesDoc, lblLinesDoc, CStr(_averageWordsPerPage + CDbl(lblLinesDoc.Text)))
+                SetControlText2(lblPagesDoc, lblPagesDoc, CStr(_averageCharsPerPage + CDbl(lblPagesDoc.Text)))
+                SetControlText2(lblCharactersDoc, lblCharactersDoc, CStr(_charactersNoSpaces + CDbl(lblCharactersDoc.Text)))
+                SetControlText2(lblCharsSpDoc, lblCharsSpDoc, CStr(_charCount2 + CDbl(lblCharsSpDoc.Text)))
+                SetControlText2(lblAmountDoc, lblAmountDoc, CStr(CurrWC + CDbl(lblAmountDoc.Text)))
                 tb = False
             End If
             If statsgroup = StringTable.GetString777() Then
-                SetItemValue(GetListView2, nm, 2, _totalWords)
-                SetItemValue(GetListView2, nm, 3, _averageWordsPerPage)
-                SetItemValue(GetListView2, nm, 5, _averageCharsPerPage)
-                SetItemValue(GetListView2, nm, 6, _charactersNoSpaces)
-                SetItemValue(GetListView2, nm, 8, _charCount2)
-                UpdateTotalsColumn(GetListView2, nm)
+                SetItemValue(lstExcelFiles, nm, 2, _totalWords)
+                SetItemValue(lstExcelFiles, nm, 3, _averageWordsPerPage)
+                SetItemValue(lstExcelFiles, nm, 5, _averageCharsPerPage)
+                SetItemValue(lstExcelFiles, nm, 6, _charactersNoSpaces)
+                SetItemValue(lstExcelFiles, nm, 8, _charCount2)
+                UpdateTotalsColumn(lstExcelFiles, nm)
                 Try
-                    SetItemText(GetListView2, nm, 4, StringTable.GetString929())
+                    SetItemText(lstExcelFiles, nm, 4, StringTable.GetString929())
                 Catch ex As Exception
 
                 End Try
-                SetControlText2(GetStatLabel21, GetStatLabel21, CStr(_totalWords + CDbl(GetStatLabel21.Text)))
-                SetControlText2(GetStatLabel16, GetStatLabel16, CStr(_averageWordsPerPage + CDbl(GetStatLabel16.Text)))
-                SetControlText2(GetStatLabel19, GetStatLabel19, CStr(_averageCharsPerPage + CDbl(GetStatLabel19.Text)))
-                SetControlText2(GetStatLabel18, GetStatLabel18, CStr(_charactersNoSpaces + CDbl(GetStatLabel18.Text)))
-                SetControlText2(GetStatLabel17, GetStatLabel17, CStr(_charCount2 + CDbl(GetStatLabel17.Text)))
-                SetControlText2(GetStatLabel23, GetStatLabel23, CStr(CurrWC + CDbl(GetStatLabel23.Text)))
+                SetControlText2(lblWordsXls, lblWordsXls, CStr(_totalWords + CDbl(lblWordsXls.Text)))
+                SetControlText2(lblLinesXls, lblLinesXls, CStr(_averageWordsPerPage + CDbl(lblLinesXls.Text)))
+                SetControlText2(lblPagesXls, lblPagesXls, CStr(_averageCharsPerPage + CDbl(lblPagesXls.Text)))
+                SetControlText2(lblCharsXls, lblCharsXls, CStr(_charactersNoSpaces + CDbl(lblCharsXls.Text)))
+                SetControlText2(lblCharsSpXls, lblCharsSpXls, CStr(_charCount2 + CDbl(lblCharsSpXls.Text)))
+                SetControlText2(lblAmountXls, lblAmountXls, CStr(CurrWC + CDbl(lblAmountXls.Text)))
                 tb = False
             End If
             If statsgroup = StringTable.GetString778() Then
-                SetItemValue(GetListView3, nm, 2, _totalWords)
-                SetItemValue(GetListView3, nm, 3, _averageWordsPerPage)
-                SetItemValue(GetListView3, nm, 5, _averageCharsPerPage)
-                SetItemValue(GetListView3, nm, 6, _charactersNoSpaces)
-                SetItemValue(GetListView3, nm, 8, _charCount2)
-                UpdateTotalsColumn(GetListView3, nm)
+                SetItemValue(lstPowerPointFiles, nm, 2, _totalWords)
+                SetItemValue(lstPowerPointFiles, nm, 3, _averageWordsPerPage)
+                SetItemValue(lstPowerPointFiles, nm, 5, _averageCharsPerPage)
+                SetItemValue(lstPowerPointFiles, nm, 6, _charactersNoSpaces)
+                SetItemValue(lstPowerPointFiles, nm, 8, _charCount2)
+                UpdateTotalsColumn(lstPowerPointFiles, nm)
                 Try
-                    SetItemText(GetListView3, nm, 4, StringTable.GetString929())
+                    SetItemText(lstPowerPointFiles, nm, 4, StringTable.GetString929())
                 Catch ex As Exception
 
                 End Try
-                SetControlText2(GetStatLabel35, GetStatLabel35, CStr(_totalWords + CDbl(GetStatLabel35.Text)))
-                SetControlText2(GetStatLabel35, GetStatLabel30, CStr(_averageWordsPerPage + CDbl(GetStatLabel30.Text)))
-                SetControlText2(GetStatLabel35, GetStatLabel33, CStr(_averageCharsPerPage + CDbl(GetStatLabel33.Text)))
-                SetControlText2(GetStatLabel35, GetStatLabel32, CStr(_charactersNoSpaces + CDbl(GetStatLabel32.Text)))
-                SetControlText2(GetStatLabel35, GetStatLabel31, CStr(_charCount2 + CDbl(GetStatLabel31.Text)))
-                SetControlText2(GetStatLabel35, GetStatLabel37, CStr(CurrWC + CDbl(GetStatLabel37.Text)))
+                SetControlText2(lblWordsPpt, lblWordsPpt, CStr(_totalWords + CDbl(lblWordsPpt.Text)))
+                SetControlText2(lblWordsPpt, lblLinesPpt, CStr(_averageWordsPerPage + CDbl(lblLinesPpt.Text)))
+                SetControlText2(lblWordsPpt, lblPagesPpt, CStr(_averageCharsPerPage + CDbl(lblPagesPpt.Text)))
+                SetControlText2(lblWordsPpt, lblCharsPpt, CStr(_charactersNoSpaces + CDbl(lblCharsPpt.Text)))
+                SetControlText2(lblWordsPpt, lblCharsSpPpt, CStr(_charCount2 + CDbl(lblCharsSpPpt.Text)))
+                SetControlText2(lblWordsPpt, lblAmountPpt, CStr(CurrWC + CDbl(lblAmountPpt.Text)))
                 tb = False
             End If
             If statsgroup = StringTable.GetString779() Then
-                SetItemValue(GetListView35, nm, 2, _totalWords)
-                SetItemValue(GetListView35, nm, 3, _averageWordsPerPage)
-                SetItemValue(GetListView35, nm, 5, _averageCharsPerPage)
-                SetItemValue(GetListView35, nm, 6, _charactersNoSpaces)
-                SetItemValue(GetListView35, nm, 8, _charCount2)
-                UpdateTotalsColumn(GetListView35, nm)
+                SetItemValue(lstPublisherFiles, nm, 2, _totalWords)
+                SetItemValue(lstPublisherFiles, nm, 3, _averageWordsPerPage)
+                SetItemValue(lstPublisherFiles, nm, 5, _averageCharsPerPage)
+                SetItemValue(lstPublisherFiles, nm, 6, _charactersNoSpaces)
+                SetItemValue(lstPublisherFiles, nm, 8, _charCount2)
+                UpdateTotalsColumn(lstPublisherFiles, nm)
                 Try
-                    SetItemText(GetListView35, nm, 4, StringTable.GetString929())
+                    SetItemText(lstPublisherFiles, nm, 4, StringTable.GetString929())
                 Catch ex As Exception
 
                 End Try
-                SetControlText2(GetLabel23, GetLabel23, CStr(_totalWords + CDbl(GetLabel23.Text)))
-                SetControlText2(GetLabel23, GetLabel18, CStr(_averageWordsPerPage + CDbl(GetLabel18.Text)))
-                SetControlText2(GetLabel23, GetLabel21, CStr(_averageCharsPerPage + CDbl(GetLabel21.Text)))
-                SetControlText2(GetLabel23, GetLabel20, CStr(_charactersNoSpaces + CDbl(GetLabel20.Text)))
-                SetControlText2(GetLabel23, GetLabel19, CStr(_charCount2 + CDbl(GetLabel19.Text)))
-                SetControlText2(GetLabel23, GetLabel25, CStr(CurrWC + CDbl(GetLabel25.Text)))
+                SetControlText2(lblWordsPub, lblWordsPub, CStr(_totalWords + CDbl(lblWordsPub.Text)))
+                SetControlText2(lblWordsPub, lblLinesPub, CStr(_averageWordsPerPage + CDbl(lblLinesPub.Text)))
+                SetControlText2(lblWordsPub, lblPagesPub, CStr(_averageCharsPerPage + CDbl(lblPagesPub.Text)))
+                SetControlText2(lblWordsPub, lblCharsPub, CStr(_charactersNoSpaces + CDbl(lblCharsPub.Text)))
+                SetControlText2(lblWordsPub, lblCharsSpPub, CStr(_charCount2 + CDbl(lblCharsSpPub.Text)))
+                SetControlText2(lblWordsPub, lblAmountPub, CStr(CurrWC + CDbl(lblAmountPub.Text)))
                 tb = False
             End If
             If statsgroup = StringTable.GetString780() Then
-                SetItemValue(GetListView4, nm, 2, _totalWords)
-                SetItemValue(GetListView4, nm, 3, _averageWordsPerPage)
-                SetItemValue(GetListView4, nm, 5, _averageCharsPerPage)
-                SetItemValue(GetListView4, nm, 6, _charactersNoSpaces)
-                SetItemValue(GetListView4, nm, 8, _charCount2)
-                UpdateTotalsColumn(GetListView4, nm)
+                SetItemValue(lstPDFFiles, nm, 2, _totalWords)
+                SetItemValue(lstPDFFiles, nm, 3, _averageWordsPerPage)
+                SetItemValue(lstPDFFiles, nm, 5, _averageCharsPerPage)
+                SetItemValue(lstPDFFiles, nm, 6, _charactersNoSpaces)
+                SetItemValue(lstPDFFiles, nm, 8, _charCount2)
+                UpdateTotalsColumn(lstPDFFiles, nm)
                 Try
-                    SetItemText(GetListView4, nm, 4, StringTable.GetString929())
+                    SetItemText(lstPDFFiles, nm, 4, StringTable.GetString929())
                 Catch ex As Exception
 
                 End Try
-                SetControlText2(GetResultLabel8, GetResultLabel8, CStr(_totalWords + CDbl(GetResultLabel8.Text)))
-                SetControlText2(GetResultLabel3, GetResultLabel3, CStr(_averageWordsPerPage + CDbl(GetResultLabel3.Text)))
-                SetControlText2(GetResultLabel6, GetResultLabel6, CStr(_averageCharsPerPage + CDbl(GetResultLabel6.Text)))
-                SetControlText2(GetResultLabel5, GetResultLabel5, CStr(_charactersNoSpaces + CDbl(GetResultLabel5.Text)))
-                SetControlText2(GetResultLabel4, GetResultLabel4, CStr(_charCount2 + CDbl(GetResultLabel4.Text)))
-                SetControlText2(GetResultLabel10, GetResultLabel10, CStr(CurrWC + CDbl(GetResultLabel10.Text)))
+                SetControlText2(lblWordsPdf, lblWordsPdf, CStr(_totalWords + CDbl(lblWordsPdf.Text)))
+                SetControlText2(lblLinesPdf, lblLinesPdf, CStr(_averageWordsPerPage + CDbl(lblLinesPdf.Text)))
+                SetControlText2(lblPagesPdf, lblPagesPdf, CStr(_averageCharsPerPage + CDbl(lblPagesPdf.Text)))
+                SetControlText2(lblCharsPdf, lblCharsPdf, CStr(_charactersNoSpaces + CDbl(lblCharsPdf.Text)))
+                SetControlText2(lblCharsSpPdf, lblCharsSpPdf, CStr(_charCount2 + CDbl(lblCharsSpPdf.Text)))
+                SetControlText2(lblAmountPdf, lblAmountPdf, CStr(CurrWC + CDbl(lblAmountPdf.Text)))
                 tb = False
             End If
             If tb = True Then
-                SetItemValue(GetListView5, nm, 2, _totalWords)
-                SetItemValue(GetListView5, nm, 3, _averageWordsPerPage)
-                SetItemValue(GetListView5, nm, 5, _averageCharsPerPage)
-                SetItemValue(GetListView5, nm, 6, _charactersNoSpaces)
-                SetItemValue(GetListView5, nm, 8, _charCount2)
-                UpdateTotalsColumn(GetListView5, nm)
+                SetItemValue(lstOtherFiles, nm, 2, _totalWords)
+                SetItemValue(lstOtherFiles, nm, 3, _averageWordsPerPage)
+                SetItemValue(lstOtherFiles, nm, 5, _averageCharsPerPage)
+                SetItemValue(lstOtherFiles, nm, 6, _charactersNoSpaces)
+                SetItemValue(lstOtherFiles, nm, 8, _charCount2)
+                UpdateTotalsColumn(lstOtherFiles, nm)
                 Try
-                    SetItemText(GetListView5, nm, 4, StringTable.GetString929())
+                    SetItemText(lstOtherFiles, nm, 4, StringTable.GetString929())
                 Catch ex As Exception
 
                 End Try
-                SetControlText2(GetResultLabel22, GetResultLabel22, CStr(_totalWords + CDbl(GetResultLabel22.Text)))
-                SetControlText2(GetResultLabel17, GetResultLabel17, CStr(_averageWordsPerPage + CDbl(GetResultLabel17.Text)))
-                SetControlText2(GetResultLabel20, GetResultLabel20, CStr(_averageCharsPerPage + CDbl(GetResultLabel20.Text)))
-                SetControlText2(GetResultLabel19, GetResultLabel19, CStr(_charactersNoSpaces + CDbl(GetResultLabel19.Text)))
-                SetControlText2(GetResultLabel18, GetResultLabel18, CStr(_charCount2 + CDbl(GetResultLabel18.Text)))
-                SetControlText2(GetResultLabel24, GetResultLabel24, CStr(CurrWC + CDbl(GetResultLabel24.Text)))
+                SetControlText2(lblWordsOther, lblWordsOther, CStr(_totalWords + CDbl(lblWordsOther.Text)))
+                SetControlText2(lblLinesOther, lblLinesOther, CStr(_averageWordsPerPage + CDbl(lblLinesOther.Text)))
+                SetControlText2(lblPagesOther, lblPagesOther, CStr(_averageCharsPerPage + CDbl(lblPagesOther.Text)))
+                SetControlText2(lblCharsOther, lblCharsOther, CStr(_charactersNoSpaces + CDbl(lblCharsOther.Text)))
+                SetControlText2(lblCharsSpOther, lblCharsSpOther, CStr(_charCount2 + CDbl(lblCharsSpOther.Text)))
+                SetControlText2(lblAmountOther, lblAmountOther, CStr(CurrWC + CDbl(lblAmountOther.Text)))
             End If
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -184,15 +184,15 @@ Partial Public Class frmMain
         If ResultsList.Items.Count = 0 Then
             MsgBox(StringTable.GetString930(), vbInformation + vbOKOnly, StringTable.GetString931())
         Else
-            GetTableLayoutPanel52.Enabled = False
-            GetProgressBar1.Value = 0
-            GetProgressBar1.Visible = True
+            tblMain.Enabled = False
+            pb1.Value = 0
+            pb1.Visible = True
             ' Width / 2 is a Double that is rounded into the Integer Left, e.g. width 800 gives
             ' Left 250.
-            GetPanel1.Left = (Me.Width / 2) - 150
-            GetPanel1.Top = (Me.Height / 2) - 150
-            GetPanel1.BringToFront()
-            GetPanel1.Visible = True
+            panelReport.Left = (Me.Width / 2) - 150
+            panelReport.Top = (Me.Height / 2) - 150
+            panelReport.BringToFront()
+            panelReport.Visible = True
         End If
     End Sub
 
@@ -208,11 +208,11 @@ Partial Public Class frmMain
         Try
             ' Both fields are percentages of words, e.g. words 2000 with field 46 = 15 gives 300
             ' per hour, and field 45 = 10 gives 200 per day.
-            Dim TotalWordsPerHr As Double = CDbl(words) * (CDbl(GetInputField46.Text) / 100)
-            Dim TotalWordsPerDay As Double = CDbl(words) * (CDbl(GetInputField45.Text) / 100)
+            Dim TotalWordsPerHr As Double = CDbl(words) * (CDbl(txtTax.Text) / 100)
+            Dim TotalWordsPerDay As Double = CDbl(words) * (CDbl(txtDiscount.Text) / 100)
             ' The last figure is words + per-hour - per-day; with the numbers above that is 2000 +
             ' 300 - 200 = 2100.
-            GetRichTextBox1.Text = StringTable.GetString932() + title + StringTable.GetString933() + stat1 + StringTable.GetString934() + stat2 + StringTable.GetString935() + stat3 + StringTable.GetString936() + stat4 + StringTable.GetString937() + stat5 + StringTable.GetString938() + words + StringTable.GetString939() + GetInputField46.Text + StringTable.GetString940() + CStr(TotalWordsPerHr) + StringTable.GetString941() + CStr(CDbl(words) + TotalWordsPerHr) + StringTable.GetString942() + GetInputField45.Text + StringTable.GetString940() + CStr(TotalWordsPerDay) + StringTable.GetString943() + CStr(CDbl(words) + TotalWordsPerHr - TotalWordsPerDay)
+            txtTemp.Text = StringTable.GetString932() + title + StringTable.GetString933() + stat1 + StringTable.GetString934() + stat2 + StringTable.GetString935() + stat3 + StringTable.GetString936() + stat4 + StringTable.GetString937() + stat5 + StringTable.GetString938() + words + StringTable.GetString939() + txtTax.Text + StringTable.GetString940() + CStr(TotalWordsPerHr) + StringTable.GetString941() + CStr(CDbl(words) + TotalWordsPerHr) + StringTable.GetString942() + txtDiscount.Text + StringTable.GetString940() + CStr(TotalWordsPerDay) + StringTable.GetString943() + CStr(CDbl(words) + TotalWordsPerHr - TotalWordsPerDay)
         Catch ex As Exception
             MsgBox(StringTable.GetString944())
         End Try
@@ -224,15 +224,15 @@ Partial Public Class frmMain
     ''' local application data folder and is then opened with its associated program.
     ''' </summary>
     Private Sub OnSaveReportClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        GetPanel172.Visible = False
-        GetTableLayoutPanel52.Enabled = True
+        panelStats.Visible = False
+        tblMain.Enabled = True
         Dim Pt As String = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData)
-        If GetRadioButton5.Checked Then
+        If optNotepadStats.Checked Then
             If Exists(Pt + StringTable.GetString945()) Then Delete(Pt + StringTable.GetString945())
-            GetRichTextBox1.SaveFile(Pt + StringTable.GetString945(), RichTextBoxStreamType.UnicodePlainText)
+            txtTemp.SaveFile(Pt + StringTable.GetString945(), RichTextBoxStreamType.UnicodePlainText)
             Process.Start(Pt + StringTable.GetString945())
         Else
-            If GetRadioButton3.Checked Then
+            If optWordStats.Checked Then
                 Try
                     If Exists(Pt + StringTable.GetString946()) Then Delete(Pt + StringTable.GetString947())
                 Catch
@@ -245,7 +245,7 @@ Partial Public Class frmMain
                 End Try
                 Try
                     ' SaveFile without a stream type writes rich text format.
-                    GetRichTextBox1.SaveFile(Pt + StringTable.GetString946())
+                    txtTemp.SaveFile(Pt + StringTable.GetString946())
                     Process.Start(Pt + StringTable.GetString946())
                 Catch
                     MsgBox(StringTable.GetString951(), vbCritical)
@@ -256,13 +256,13 @@ Partial Public Class frmMain
                 If Exists(Pt + StringTable.GetString952()) Then Delete(Pt + StringTable.GetString952())
                 ' The wrapper is written into the text box itself, so the on-screen report keeps
                 ' it after saving.
-                GetRichTextBox1.Text = StringTable.GetString953() + GetRichTextBox1.Text + StringTable.GetString954()
+                txtTemp.Text = StringTable.GetString953() + txtTemp.Text + StringTable.GetString954()
                 Dim out As IO.FileStream = New System.IO.FileStream(Pt + StringTable.GetString952(), System.IO.FileMode.OpenOrCreate, System.IO.FileAccess.Write)
                 Dim fileOutStream As IO.StreamWriter = New System.IO.StreamWriter(out)
                 ' The replacement runs after wrapping, so it also applies to the added prefix and
                 ' suffix.
-                GetRichTextBox1.Text = GetRichTextBox1.Text.Replace(StringTable.GetString955(), StringTable.GetString956())
-                fileOutStream.Write(GetRichTextBox1.Text)
+                txtTemp.Text = txtTemp.Text.Replace(StringTable.GetString955(), StringTable.GetString956())
+                fileOutStream.Write(txtTemp.Text)
                 fileOutStream.Close()
                 out.Close()
                 Process.Start(Pt + StringTable.GetString952())
@@ -276,42 +276,42 @@ Partial Public Class frmMain
         ' as the report.
         If ResultsList.Items.Count = 0 Then
             MsgBox(StringTable.GetString930(), vbInformation + vbOKOnly, StringTable.GetString957())
-            GetTableLayoutPanel52.Enabled = True
+            tblMain.Enabled = True
         Else
-            GetTableLayoutPanel52.Enabled = False
-            GetRichTextBox1.Text = StringTable.GetString81()
-            Dim tabname As String = GetTabControl2.SelectedTab.Text
+            tblMain.Enabled = False
+            txtTemp.Text = StringTable.GetString81()
+            Dim tabname As String = tabMain.SelectedTab.Text
             Select Case tabname
                 Case StringTable.GetString521()
                     ' Each tab passes its labels in this order: total words, characters without
                     ' spaces, _charCount2, average words per page, average characters per page,
                     ' then the column 7 total as words.
-                    Me.BuildReportText(GetStatLabel10.Text, GetStatLabel07.Text, GetStatLabel04.Text, GetStatLabel03.Text, GetStatLabel02.Text, GetStatLabel05.Text, GetStatLabel09.Text)
+                    Me.BuildReportText(lblFilesDoc.Text, lblWordsDoc.Text, lblCharactersDoc.Text, lblCharsSpDoc.Text, lblLinesDoc.Text, lblPagesDoc.Text, lblAmountDoc.Text)
                 Case StringTable.GetString524()
-                    Me.BuildReportText(GetStatLabel24.Text, GetStatLabel21.Text, GetStatLabel18.Text, GetStatLabel17.Text, GetStatLabel16.Text, GetStatLabel19.Text, GetStatLabel23.Text)
+                    Me.BuildReportText(lblFilesXls.Text, lblWordsXls.Text, lblCharsXls.Text, lblCharsSpXls.Text, lblLinesXls.Text, lblPagesXls.Text, lblAmountXls.Text)
                 Case StringTable.GetString527()
-                    Me.BuildReportText(GetStatLabel38.Text, GetStatLabel35.Text, GetStatLabel32.Text, GetStatLabel31.Text, GetStatLabel30.Text, GetStatLabel33.Text, GetStatLabel37.Text)
+                    Me.BuildReportText(lblFilesPpt.Text, lblWordsPpt.Text, lblCharsPpt.Text, lblCharsSpPpt.Text, lblLinesPpt.Text, lblPagesPpt.Text, lblAmountPpt.Text)
                 Case StringTable.GetString530()
-                    Me.BuildReportText(GetLabel27.Text, GetLabel23.Text, GetLabel20.Text, GetLabel19.Text, GetLabel18.Text, GetLabel21.Text, GetLabel25.Text)
+                    Me.BuildReportText(lblFilesPub.Text, lblWordsPub.Text, lblCharsPub.Text, lblCharsSpPub.Text, lblLinesPub.Text, lblPagesPub.Text, lblAmountPub.Text)
                 Case StringTable.GetString533()
-                    Me.BuildReportText(GetResultLabel11.Text, GetResultLabel8.Text, GetResultLabel5.Text, GetResultLabel4.Text, GetResultLabel3.Text, GetResultLabel6.Text, GetResultLabel10.Text)
+                    Me.BuildReportText(lblFilesPdf.Text, lblWordsPdf.Text, lblCharsPdf.Text, lblCharsSpPdf.Text, lblLinesPdf.Text, lblPagesPdf.Text, lblAmountPdf.Text)
                 Case StringTable.GetString536()
-                    Me.BuildReportText(GetResultLabel25.Text, GetResultLabel22.Text, GetResultLabel19.Text, GetResultLabel18.Text, GetResultLabel17.Text, GetResultLabel20.Text, GetResultLabel24.Text)
+                    Me.BuildReportText(lblFilesOther.Text, lblWordsOther.Text, lblCharsOther.Text, lblCharsSpOther.Text, lblLinesOther.Text, lblPagesOther.Text, lblAmountOther.Text)
                 Case StringTable.GetString501()
                     Me.BuildReportText(HintLabel.Text, ErrorLabel.Text, LineCountLabel.Text, ResultLabel.Text, EncodingLabel.Text, SizeLabel.Text, ProgressLabel.Text)
             End Select
             ' Lets pending window messages run so the text box shows the new report before the
             ' panel appears.
             Application.DoEvents()
-            ' GetCheckBox10 is cleared for every tab except the one matching
+            ' chkAllFilesStats is cleared for every tab except the one matching
             ' StringTable.GetString501().
-            If GetTabControl2.SelectedTab.Text <> StringTable.GetString501() Then
-                GetCheckBox10.Checked = False
+            If tabMain.SelectedTab.Text <> StringTable.GetString501() Then
+                chkAllFilesStats.Checked = False
             End If
-            GetPanel172.Left = (Me.Width / 2) - 150
-            GetPanel172.Top = (Me.Height / 2) - 150
-            GetPanel172.BringToFront()
-            GetPanel172.Visible = True
+            panelStats.Left = (Me.Width / 2) - 150
+            panelStats.Top = (Me.Height / 2) - 150
+            panelStats.BringToFront()
+            panelStats.Visible = True
         End If
     End Sub
     Private Sub OnExportStatsClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -339,17 +339,17 @@ Partial Public Class frmMain
         Select Case lstname
             Case StringTable.GetString521()
                 ' CDbl throws on non-numeric label text, and nothing in this method catches it.
-                Me.exportProjectStats(isDupe, GetListView1, CDbl(GetStatLabel09.Text), GetStatLabel07.Text, GetStatLabel02.Text, GetStatLabel05.Text, GetStatLabel04.Text, GetStatLabel03.Text)
+                Me.exportProjectStats(isDupe, lstWordFiles, CDbl(lblAmountDoc.Text), lblWordsDoc.Text, lblLinesDoc.Text, lblPagesDoc.Text, lblCharactersDoc.Text, lblCharsSpDoc.Text)
             Case StringTable.GetString524()
-                Me.exportProjectStats(isDupe, GetListView2, CDbl(GetStatLabel23.Text), GetStatLabel21.Text, GetStatLabel16.Text, GetStatLabel19.Text, GetStatLabel18.Text, GetStatLabel17.Text)
+                Me.exportProjectStats(isDupe, lstExcelFiles, CDbl(lblAmountXls.Text), lblWordsXls.Text, lblLinesXls.Text, lblPagesXls.Text, lblCharsXls.Text, lblCharsSpXls.Text)
             Case StringTable.GetString527()
-                Me.exportProjectStats(isDupe, GetListView3, CDbl(GetStatLabel37.Text), GetStatLabel35.Text, GetStatLabel30.Text, GetStatLabel33.Text, GetStatLabel32.Text, GetStatLabel31.Text)
+                Me.exportProjectStats(isDupe, lstPowerPointFiles, CDbl(lblAmountPpt.Text), lblWordsPpt.Text, lblLinesPpt.Text, lblPagesPpt.Text, lblCharsPpt.Text, lblCharsSpPpt.Text)
             Case StringTable.GetString530()
-                Me.exportProjectStats(isDupe, GetListView35, CDbl(GetLabel25.Text), GetLabel23.Text, GetLabel18.Text, GetLabel21.Text, GetLabel20.Text, GetLabel19.Text)
+                Me.exportProjectStats(isDupe, lstPublisherFiles, CDbl(lblAmountPub.Text), lblWordsPub.Text, lblLinesPub.Text, lblPagesPub.Text, lblCharsPub.Text, lblCharsSpPub.Text)
             Case StringTable.GetString533()
-                Me.exportProjectStats(isDupe, GetListView4, CDbl(GetResultLabel10.Text), GetResultLabel8.Text, GetResultLabel3.Text, GetResultLabel6.Text, GetResultLabel5.Text, GetResultLabel4.Text)
+                Me.exportProjectStats(isDupe, lstPDFFiles, CDbl(lblAmountPdf.Text), lblWordsPdf.Text, lblLinesPdf.Text, lblPagesPdf.Text, lblCharsPdf.Text, lblCharsSpPdf.Text)
             Case StringTable.GetString536()
-                Me.exportProjectStats(isDupe, GetListView5, CDbl(GetResultLabel24.Text), GetResultLabel22.Text, GetResultLabel17.Text, GetResultLabel20.Text, GetResultLabel19.Text, GetResultLabel18.Text)
+                Me.exportProjectStats(isDupe, lstOtherFiles, CDbl(lblAmountOther.Text), lblWordsOther.Text, lblLinesOther.Text, lblPagesOther.Text, lblCharsOther.Text, lblCharsSpOther.Text)
             Case StringTable.GetString501()
                 Me.exportProjectStats(isDupe, ResultsList, CDbl(ProgressLabel.Text), ErrorLabel.Text, EncodingLabel.Text, SizeLabel.Text, LineCountLabel.Text, ResultLabel.Text)
         End Select
@@ -360,32 +360,35 @@ Partial Public Class frmMain
     ''' Both are cleared at the end.
     ''' </summary>
     Private Sub OnRunExportClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        GetPanel1.Visible = False
-        GetTableLayoutPanel52.Enabled = True
-        GetLabel2.Text = StringTable.GetString958()
-        GetPanel58.Visible = True
+        panelReport.Visible = False
+        tblMain.Enabled = True
+        lblProcessStatus.Text = StringTable.GetString958()
+        panelFileProcessing.Visible = True
         Application.DoEvents()
         ' RadioButton2 exports with isDupe False and RadioButton1 with isDupe True. The two checks
         ' are independent, so each checked button runs its own export.
-        If GetRadioButton2.Checked Then
-            ' With GetCheckBox1 checked, the overall ResultsList totals are exported whatever tab
+        If optDocReport.Checked Then
+            ' With chkAllFilesReport checked, the overall ResultsList totals are exported whatever tab
             ' is selected.
-            If GetCheckBox1.Checked Then
+            If chkAllFilesReport.Checked Then
                 Me.exportProjectStats(False, ResultsList, CDbl(ProgressLabel.Text), ErrorLabel.Text, EncodingLabel.Text, SizeLabel.Text, LineCountLabel.Text, ResultLabel.Text)
             Else
-                Me.WriteTabReport(False, GetTabControl2.SelectedTab.Text)
+                Me.WriteTabReport(False, tabMain.SelectedTab.Text)
             End If
         End If
-        If GetRadioButton1.Checked Then
-            If GetCheckBox1.Checked Then
+        If optXlReport.Checked Then
+            If chkAllFilesReport.Checked Then
                 Me.exportProjectStats(True, ResultsList, CDbl(ProgressLabel.Text), ErrorLabel.Text, EncodingLabel.Text, SizeLabel.Text, LineCountLabel.Text, ResultLabel.Text)
             Else
-                Me.WriteTabReport(True, GetTabControl2.SelectedTab.Text)
+                Me.WriteTabReport(True, tabMain.SelectedTab.Text)
             End If
         End If
-        GetLabel2.Text = StringTable.GetString81()
-        GetPanel58.Visible = False
-        GetProgressBar1.Visible = False
+        lblProcessStatus.Text = StringTable.GetString81()
+        panelFileProcessing.Visible = False
+        pb1.Visible = False
+    End Sub
+
+    Private Sub exportProjectStats(ByVal isDupe As Boolean, ByVal list As ListView, ByVal amount As Double, ByVal words As String, ByVal lines As String, ByVal pages As String, ByVal characters As String, ByVal charactersWithSpaces As String)
     End Sub
 End Class
 End Namespace

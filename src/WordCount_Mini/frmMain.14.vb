@@ -1,5 +1,6 @@
 Imports System.ComponentModel
 Imports App.Licensing
+Imports LicenseManager = App.Licensing.LicenseManager
 Imports Localization
 
 Namespace WordCount_Mini
@@ -27,43 +28,43 @@ Partial Public Class frmMain
 
         Dim selectedTab As String
 
-        selectedTab = Me.GetTabControl2.SelectedTab.Text
+        selectedTab = Me.tabMain.SelectedTab.Text
 
         Select Case selectedTab
 
             Case Is = StringTable.GetString521
-                GetStatLabel10.Text = GetListView1.Items.Count
-                GetResultsGroup.BringToFront()
-                GetResultsGroup.Visible = True
+                lblFilesDoc.Text = lstWordFiles.Items.Count
+                grpStatsDoc.BringToFront()
+                grpStatsDoc.Visible = True
 
             Case Is = StringTable.GetString524
-                GetStatLabel24.Text = GetListView2.Items.Count
-                GetOptionsGroup.BringToFront()
-                GetOptionsGroup.Visible = True
+                lblFilesXls.Text = lstExcelFiles.Items.Count
+                grpStatsXls.BringToFront()
+                grpStatsXls.Visible = True
 
             Case Is = StringTable.GetString527
-                GetStatLabel38.Text = GetListView3.Items.Count
-                GetHistoryGroup.BringToFront()
-                GetHistoryGroup.Visible = True
+                lblFilesPpt.Text = lstPowerPointFiles.Items.Count
+                grpStatsPpt.BringToFront()
+                grpStatsPpt.Visible = True
 
             Case Is = StringTable.GetString530
-                GetLabel27.Text = GetListView35.Items.Count
-                GetGroupBox14.BringToFront()
-                GetGroupBox14.Visible = True
+                lblFilesPub.Text = lstPublisherFiles.Items.Count
+                grpStatsPub.BringToFront()
+                grpStatsPub.Visible = True
 
             Case Is = StringTable.GetString533
-                GetResultLabel11.Text = GetListView4.Items.Count
-                GetResultGroup1.BringToFront()
-                GetResultGroup1.Visible = True
+                lblFilesPdf.Text = lstPDFFiles.Items.Count
+                grpStatsPdf.BringToFront()
+                grpStatsPdf.Visible = True
 
             Case Is = StringTable.GetString536
-                GetResultLabel25.Text = GetListView5.Items.Count
-                GetResultGroup2.BringToFront()
-                GetResultGroup2.Visible = True
+                lblFilesOther.Text = lstOtherFiles.Items.Count
+                grpStatsOther.BringToFront()
+                grpStatsOther.Visible = True
 
             Case Is = StringTable.GetString501
-                GetGroupBox5.BringToFront()
-                GetGroupBox5.Visible = True
+                grpStats.BringToFront()
+                grpStats.Visible = True
 
 
         End Select
@@ -78,16 +79,16 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub SelectedTabChanged(sender As Object, e As EventArgs)
         'view actives
-        GetCheckBox92.Text = Me.GetTabControl2.SelectedTab.Text & StringTable.GetString990
+        chkActiveListStats.Text = Me.tabMain.SelectedTab.Text & StringTable.GetString990
 
-        GetCheckBox22.Text = Me.GetTabControl2.SelectedTab.Text & StringTable.GetString990
+        chkActiveListReport.Text = Me.tabMain.SelectedTab.Text & StringTable.GetString990
 
-        If Not Me.GetTabControl2.SelectedTab.Text = StringTable.GetString501 Then
-            GetCheckBox92.Checked = True
-            GetCheckBox22.Checked = True
+        If Not Me.tabMain.SelectedTab.Text = StringTable.GetString501 Then
+            chkActiveListStats.Checked = True
+            chkActiveListReport.Checked = True
         Else
-            GetCheckBox1.Checked = True
-            GetCheckBox10.Checked = True
+            chkAllFilesReport.Checked = True
+            chkAllFilesStats.Checked = True
         End If
 
         ShowTabStatsPanel()
@@ -95,10 +96,10 @@ Partial Public Class frmMain
 
 
     Private Sub SyncSecondCheckBox(sender As Object, e As EventArgs)
-        If GetCheckBox92.Checked Then
-            GetCheckBox10.Checked = False
+        If chkActiveListStats.Checked Then
+            chkAllFilesStats.Checked = False
         Else
-            GetCheckBox10.Checked = True
+            chkAllFilesStats.Checked = True
         End If
     End Sub
 
@@ -107,30 +108,30 @@ Partial Public Class frmMain
     ''' raises no CheckedChanged, so the two handlers settle after one round.
     ''' </summary>
     Private Sub SyncFirstCheckBox(sender As Object, e As EventArgs)
-        If GetCheckBox10.Checked Then
-            GetCheckBox92.Checked = False
-            GetTabControl2.SelectedIndex = 0
+        If chkAllFilesStats.Checked Then
+            chkActiveListStats.Checked = False
+            tabMain.SelectedIndex = 0
         Else
-            GetCheckBox92.Checked = True
+            chkActiveListStats.Checked = True
         End If
 
 
     End Sub
 
     Private Sub SyncFourthCheckBox(sender As Object, e As EventArgs)
-        If GetCheckBox22.Checked Then
-            GetCheckBox1.Checked = False
+        If chkActiveListReport.Checked Then
+            chkAllFilesReport.Checked = False
         Else
-            GetCheckBox1.Checked = True
+            chkAllFilesReport.Checked = True
         End If
     End Sub
 
     Private Sub SyncThirdCheckBox(sender As Object, e As EventArgs)
-        If GetCheckBox1.Checked Then
-            GetCheckBox22.Checked = False
-            GetTabControl2.SelectedIndex = 0
+        If chkAllFilesReport.Checked Then
+            chkActiveListReport.Checked = False
+            tabMain.SelectedIndex = 0
         Else
-            GetCheckBox22.Checked = True
+            chkActiveListReport.Checked = True
         End If
 
 
@@ -138,7 +139,7 @@ Partial Public Class frmMain
 
     ''' <summary>
     ''' Recomputes column 3 (Active) and column 5 (Skip) for each row, then sums them into the two
-    ''' labels. For example, with FilterBox on GetString216, column 6 = 1100 and GetInputField48 =
+    ''' labels. For example, with FilterBox on GetString216, column 6 = 1100 and txtLine =
     ''' 55, column 3 becomes 20.00 and 20 is added to Label5.
     ''' </summary>
     Private Overloads Sub UpdateTotals(ByVal lst As ListView, ByVal Label5 As Label, ByVal Label6 As Label)
@@ -156,11 +157,11 @@ Partial Public Class frmMain
             '/* Active List
             If Not lstitem.SubItems.Item(3).Text = StringTable.GetString81 Then
                 If FilterBox.Text = StringTable.GetString216 Then
-                    lstitem.SubItems.Item(3).Text = FormatNumber(lstitem.SubItems.Item(6).Text / CType(CType(GetInputField48, TextBox).Text, Double), 2, , , TriState.False)
+                    lstitem.SubItems.Item(3).Text = FormatNumber(lstitem.SubItems.Item(6).Text / CType(CType(txtLine, TextBox).Text, Double), 2, , , TriState.False)
                 ElseIf FilterBox.Text = StringTable.GetString196 Then
-                    lstitem.SubItems.Item(3).Text = FormatNumber(lstitem.SubItems.Item(8).Text / CType(CType(GetInputField48, TextBox).Text, Double), 2, , , TriState.False)
+                    lstitem.SubItems.Item(3).Text = FormatNumber(lstitem.SubItems.Item(8).Text / CType(CType(txtLine, TextBox).Text, Double), 2, , , TriState.False)
                 ElseIf FilterBox.Text = StringTable.GetString190 Then
-                    lstitem.SubItems.Item(3).Text = FormatNumber(lstitem.SubItems.Item(2).Text / CType(CType(GetInputField48, TextBox).Text, Double), 2, , , TriState.False)
+                    lstitem.SubItems.Item(3).Text = FormatNumber(lstitem.SubItems.Item(2).Text / CType(CType(txtLine, TextBox).Text, Double), 2, , , TriState.False)
                 End If
 
                 Label5.Text = CType(Label5.Text, Double) + CType(lstitem.SubItems.Item(3).Text, Double)
@@ -169,13 +170,13 @@ Partial Public Class frmMain
             '/* Skip List
             If Not lstitem.SubItems.Item(5).Text = StringTable.GetString81 Then
                 If SortBox.Text = StringTable.GetString216 Then
-                    lstitem.SubItems.Item(5).Text = FormatNumber(lstitem.SubItems.Item(6).Text / CType(CType(GetInputField49, TextBox).Text, Double), 2, , , TriState.False)
+                    lstitem.SubItems.Item(5).Text = FormatNumber(lstitem.SubItems.Item(6).Text / CType(CType(txtPage, TextBox).Text, Double), 2, , , TriState.False)
                 ElseIf SortBox.Text = StringTable.GetString196 Then
-                    lstitem.SubItems.Item(5).Text = FormatNumber(lstitem.SubItems.Item(8).Text / CType(CType(GetInputField49, TextBox).Text, Double), 2, , , TriState.False)
+                    lstitem.SubItems.Item(5).Text = FormatNumber(lstitem.SubItems.Item(8).Text / CType(CType(txtPage, TextBox).Text, Double), 2, , , TriState.False)
                 ElseIf SortBox.Text = StringTable.GetString190 Then
-                    lstitem.SubItems.Item(5).Text = FormatNumber(lstitem.SubItems.Item(2).Text / CType(CType(GetInputField49, TextBox).Text, Double), 2, , , TriState.False)
+                    lstitem.SubItems.Item(5).Text = FormatNumber(lstitem.SubItems.Item(2).Text / CType(CType(txtPage, TextBox).Text, Double), 2, , , TriState.False)
                 ElseIf SortBox.Text = StringTable.GetString220 Then
-                    lstitem.SubItems.Item(5).Text = FormatNumber(lstitem.SubItems.Item(3).Text / CType(CType(GetInputField49, TextBox).Text, Double), 2, , , TriState.False)
+                    lstitem.SubItems.Item(5).Text = FormatNumber(lstitem.SubItems.Item(3).Text / CType(CType(txtPage, TextBox).Text, Double), 2, , , TriState.False)
                 End If
                 Label6.Text = CType(Label6.Text, Double) + CType(lstitem.SubItems.Item(5).Text, Double)
             End If
@@ -208,27 +209,27 @@ Partial Public Class frmMain
 
     Private Sub RefreshAllTotals(ByVal sender As Object, ByVal e As System.EventArgs)
         UpdateRowTotal(ResultsList, ProgressLabel)
-        UpdateRowTotal(GetListView1, GetStatLabel09)
-        UpdateRowTotal(GetListView2, GetStatLabel23)
-        UpdateRowTotal(GetListView3, GetStatLabel37)
-        UpdateRowTotal(GetListView4, GetResultLabel10)
-        UpdateRowTotal(GetListView5, GetResultLabel24)
-        UpdateRowTotal(GetListView35, GetLabel25)
+        UpdateRowTotal(lstWordFiles, lblAmountDoc)
+        UpdateRowTotal(lstExcelFiles, lblAmountXls)
+        UpdateRowTotal(lstPowerPointFiles, lblAmountPpt)
+        UpdateRowTotal(lstPDFFiles, lblAmountPdf)
+        UpdateRowTotal(lstOtherFiles, lblAmountOther)
+        UpdateRowTotal(lstPublisherFiles, lblAmountPub)
     End Sub
 
     Private Sub RefreshAllStats(ByVal sender As Object, ByVal e As System.EventArgs)
         UpdateTotals(ResultsList, EncodingLabel, SizeLabel)
-        UpdateTotals(GetListView1, GetStatLabel02, GetStatLabel05)
-        UpdateTotals(GetListView2, GetStatLabel16, GetStatLabel19)
-        UpdateTotals(GetListView3, GetStatLabel30, GetStatLabel33)
-        UpdateTotals(GetListView4, GetResultLabel3, GetResultLabel6)
-        UpdateTotals(GetListView5, GetResultLabel17, GetResultLabel20)
-        UpdateTotals(GetListView35, GetLabel18, GetLabel21)
+        UpdateTotals(lstWordFiles, lblLinesDoc, lblPagesDoc)
+        UpdateTotals(lstExcelFiles, lblLinesXls, lblPagesXls)
+        UpdateTotals(lstPowerPointFiles, lblLinesPpt, lblPagesPpt)
+        UpdateTotals(lstPDFFiles, lblLinesPdf, lblPagesPdf)
+        UpdateTotals(lstOtherFiles, lblLinesOther, lblPagesOther)
+        UpdateTotals(lstPublisherFiles, lblLinesPub, lblPagesPub)
 
     End Sub
 
     Private Sub SortListOnColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs)
-        SortListByColumn(e, GetListView1)
+        SortListByColumn(e, lstWordFiles)
     End Sub
 
     Private Sub CloseFormClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -259,13 +260,13 @@ Partial Public Class frmMain
             Panel8.Visible = False
         End If
         ' The main layout stays disabled until HideExitPanel re-enables it.
-        GetTableLayoutPanel52.Enabled = False
+        tblMain.Enabled = False
 
         ' Centres the panel on the form, e.g. form width 800 and panel width 300 give Left = 250.
-        GetResultPanel14.Left = CType(((MyBase.Width / 2) - (GetResultPanel14.Width / 2)), Integer)
-        GetResultPanel14.Top = CType(((MyBase.Height / 2) - (GetResultPanel14.Height / 2)), Integer)
-        GetResultPanel14.BringToFront()
-        GetResultPanel14.Visible = True
+        panelExit.Left = CType(((MyBase.Width / 2) - (panelExit.Width / 2)), Integer)
+        panelExit.Top = CType(((MyBase.Height / 2) - (panelExit.Height / 2)), Integer)
+        panelExit.BringToFront()
+        panelExit.Visible = True
         releaseObjects()
     End Sub
 
@@ -278,7 +279,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub GoToTabTwo(sender As System.Object, e As System.EventArgs)
-        GetTabControl1.SelectedIndex = 1
+        tabControl1.SelectedIndex = 1
     End Sub
 
     Private Sub ReloadData(sender As System.Object, e As System.EventArgs)
@@ -286,26 +287,26 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub GoToTabTwoOnClick(sender As System.Object, e As System.EventArgs)
-        GetTabControl1.SelectedIndex = 1
+        tabControl1.SelectedIndex = 1
     End Sub
 
     Private Sub GoToTabOne(sender As System.Object, e As System.EventArgs)
-        GetTabControl1.SelectedIndex = 0
+        tabControl1.SelectedIndex = 0
     End Sub
 
     Private Sub HideFirstPanel(sender As Object, e As EventArgs)
-        GetPanel1.Visible = False
-        GetTableLayoutPanel52.Enabled = True
+        panelReport.Visible = False
+        tblMain.Enabled = True
     End Sub
 
     Private Sub HideSecondPanel(sender As Object, e As EventArgs)
-        GetPanel172.Visible = False
-        GetTableLayoutPanel52.Enabled = True
+        panelStats.Visible = False
+        tblMain.Enabled = True
     End Sub
 
     Private Sub HideExitPanel(ByVal sender As Object, e As EventArgs)
-        GetResultPanel14.Visible = False
-        GetTableLayoutPanel52.Enabled = True
+        panelExit.Visible = False
+        tblMain.Enabled = True
     End Sub
 
     ''' <summary>
@@ -332,7 +333,7 @@ Partial Public Class frmMain
 
     Private Sub ForceQuitApp(sender As Object, e As EventArgs)
         Try
-            GetTableLayoutPanel52.Enabled = True
+            tblMain.Enabled = True
             ' Kill ends the process at once without raising FormClosing, so the confirmation and
             ' releaseObjects are both skipped.
             Process.GetCurrentProcess.Kill()
@@ -344,15 +345,15 @@ Partial Public Class frmMain
 
     Private Sub ResetFirstBoxIfEmpty(sender As Object, e As EventArgs)
         ' Empty numeric fields become "0" so that later Double conversions do not fail.
-        If GetInputField46.TextLength = 0 Then
-            GetInputField46.Text = CType(0, String)
+        If txtTax.TextLength = 0 Then
+            txtTax.Text = CType(0, String)
         End If
 
     End Sub
 
     Private Sub ResetSecondBoxIfEmpty(ByVal sender As Object, ByVal e As System.EventArgs)
-        If GetInputField45.TextLength = 0 Then
-            GetInputField45.Text = CType(0, String)
+        If txtDiscount.TextLength = 0 Then
+            txtDiscount.Text = CType(0, String)
         End If
 
     End Sub
@@ -367,7 +368,7 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub ResetComboBoxes(sender As Object, e As EventArgs) Handles MyBase.Load
 
-        GetComboBox1.SelectedIndex = 0
+        cmbLoadOnly.SelectedIndex = 0
         LanguageBox.SelectedIndex = 0
         SortBox.SelectedIndex = 0
         FilterBox.SelectedIndex = 0
@@ -395,24 +396,24 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub SetDefaultTextOne(sender As Object, e As EventArgs)
-        If GetInputField47.TextLength = 0 Then
-            GetInputField47.Text = StringTable.GetString293
+        If txtRate.TextLength = 0 Then
+            txtRate.Text = StringTable.GetString293
         End If
 
     End Sub
 
     Private Sub SetDefaultTextFiftyFive(sender As Object, e As EventArgs)
         ' An empty divisor field is reset to 55, so UpdateTotals still has a number to divide by.
-        If GetInputField48.TextLength = 0 Then
-            GetInputField48.Text = CType(55, String)
+        If txtLine.TextLength = 0 Then
+            txtLine.Text = CType(55, String)
         End If
 
     End Sub
 
     Private Sub SetDefaultTextKilobyte(sender As Object, e As EventArgs)
-        If GetInputField49.TextLength = 0 Then
+        If txtPage.TextLength = 0 Then
             ' Same for the Skip divisor, which is reset to 1024 when empty.
-            GetInputField49.Text = CType(1024, String)
+            txtPage.Text = CType(1024, String)
         End If
 
 
@@ -481,7 +482,7 @@ Partial Public Class frmMain
 
     Private Sub ShowSaveConfirmation(ByVal sender As Object, ByVal e As System.EventArgs)
 
-        GetLabel2.Text = StringTable.GetString993
+        lblProcessStatus.Text = StringTable.GetString993
 
         ' Yes sets the cancel flag and No clears it, so each answer overwrites any earlier
         ' request.
@@ -497,12 +498,12 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub HideAndAllowClose(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        GetPanel8.Visible = False
+        panelSearchDir.Visible = False
         SetButtonsEnabled(True)
     End Sub
 
     Private Sub UncheckAllFromAllBox(sender As Object, e As EventArgs)
-        allFileOff(GetCheckBox23)
+        allFileOff(chkWordFiles)
     End Sub
 
     ''' <summary>
@@ -511,49 +512,49 @@ Partial Public Class frmMain
     Public Sub allFileOff(chkAll As CheckBox)
         'Called when All file check box is checked
         If chkAll.Checked Then
-            GetCheckBox32.Checked = False
-            GetCheckBox62.Checked = False
+            chkAllFilesSerOn.Checked = False
+            chkLoadOnly.Checked = False
         End If
 
     End Sub
 
     Private Sub ClearFilesFromSecondBox(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        allFileOff(GetCheckBox12)
+        allFileOff(chkExcelFiles)
     End Sub
 
     Private Sub ClearFilesFromThirdBox(sender As Object, e As EventArgs)
-        allFileOff(GetCheckBox42)
+        allFileOff(chkPowerpointFiles)
     End Sub
 
     Private Sub ClearFilesFromFourthBox(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        allFileOff(GetCheckBox52)
+        allFileOff(chkPDFFiles)
     End Sub
 
     Private Sub ClearFilesFromSixthBox(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        allFileOff(GetCheckBox82)
+        allFileOff(chkPublisherFiles)
     End Sub
 
 
     Private Sub ClearFilesFromFifthBox(sender As Object, e As EventArgs)
-        allFileOff(GetCheckBox72)
+        allFileOff(chkTextFiles)
     End Sub
 
     ''' <summary>
-    ''' 62 is exclusive with every per-type box, and GetComboBox1 is enabled only while 62 is
+    ''' 62 is exclusive with every per-type box, and cmbLoadOnly is enabled only while 62 is
     ''' checked.
     ''' </summary>
     Private Sub SyncAllFilesCheckBox(ByVal sender As Object, ByVal e As EventArgs)
-        If GetCheckBox62.Checked Then
-            GetCheckBox32.Checked = False
-            GetCheckBox23.Checked = False
-            GetCheckBox12.Checked = False
-            GetCheckBox42.Checked = False
-            GetCheckBox82.Checked = False
-            GetCheckBox72.Checked = False
-            GetCheckBox52.Checked = False
-            GetComboBox1.Enabled = True
+        If chkLoadOnly.Checked Then
+            chkAllFilesSerOn.Checked = False
+            chkWordFiles.Checked = False
+            chkExcelFiles.Checked = False
+            chkPowerpointFiles.Checked = False
+            chkPublisherFiles.Checked = False
+            chkTextFiles.Checked = False
+            chkPDFFiles.Checked = False
+            cmbLoadOnly.Enabled = True
         Else
-            GetComboBox1.Enabled = False
+            cmbLoadOnly.Enabled = False
         End If
 
     End Sub
@@ -562,19 +563,19 @@ Partial Public Class frmMain
     ''' 32 is exclusive with every other file-type box.
     ''' </summary>
     Private Sub ClearAllFilesWhenChecked(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If GetCheckBox32.Checked Then
-            GetCheckBox62.Checked = False
-            GetCheckBox23.Checked = False
-            GetCheckBox12.Checked = False
-            GetCheckBox42.Checked = False
-            GetCheckBox82.Checked = False
-            GetCheckBox72.Checked = False
-            GetCheckBox52.Checked = False
+        If chkAllFilesSerOn.Checked Then
+            chkLoadOnly.Checked = False
+            chkWordFiles.Checked = False
+            chkExcelFiles.Checked = False
+            chkPowerpointFiles.Checked = False
+            chkPublisherFiles.Checked = False
+            chkTextFiles.Checked = False
+            chkPDFFiles.Checked = False
         End If
     End Sub
 
     Private Sub HideAndRecount(ByVal sender As System.Object, ByVal e As EventArgs)
-        GetPanel8.Visible = False
+        panelSearchDir.Visible = False
         SelectFolder()
     End Sub
 
@@ -589,7 +590,7 @@ Partial Public Class frmMain
     ''' CopyBackSecond do the same for the other pair.
     ''' </summary>
     Private Sub CopyFirstField(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        GetInputField46.Text = SecondInput.Text
+        txtTax.Text = SecondInput.Text
     End Sub
 
     Private Sub ResetSecondField(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -599,15 +600,15 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub CopySecondField(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        GetInputField45.Text = FirstInput.Text
+        txtDiscount.Text = FirstInput.Text
     End Sub
 
     Private Sub CopyBackFirst(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        SecondInput.Text = GetInputField46.Text
+        SecondInput.Text = txtTax.Text
     End Sub
 
     Private Sub CopyBackSecond(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        FirstInput.Text = GetInputField45.Text
+        FirstInput.Text = txtDiscount.Text
     End Sub
 
     Public Sub lstViewResize()
@@ -642,15 +643,15 @@ Partial Public Class frmMain
 
     Private Sub OnCleanListClick(sender As Object, e As EventArgs)
         On Error Resume Next
-        GetLabel2.Text = StringTable.GetString996
-        GetPanel58.Visible = True
+        lblProcessStatus.Text = StringTable.GetString996
+        panelFileProcessing.Visible = True
         ' Lets the progress panel paint before the long clean runs on the UI thread.
         Application.DoEvents()
         WordsPanel.Visible = False
         cleanList(ResultsList, WordsRadio.Checked)
-        GetLabel2.Text = StringTable.GetString81
-        GetPanel58.Visible = False
-        GetTableLayoutPanel52.Enabled = True
+        lblProcessStatus.Text = StringTable.GetString81
+        panelFileProcessing.Visible = False
+        tblMain.Enabled = True
     End Sub
 
     ''' <summary>
@@ -684,7 +685,7 @@ Partial Public Class frmMain
             MsgBox(StringTable.GetString997)
         Else
             ' Disabled while the export panel is open; HideExportPanel re-enables it.
-            GetTableLayoutPanel52.Enabled = False
+            tblMain.Enabled = False
             WordsPanel.BringToFront()
             WordsPanel.Visible = True
         End If
@@ -692,7 +693,7 @@ Partial Public Class frmMain
 
     Private Sub HideExportPanel(sender As Object, e As EventArgs)
         WordsPanel.Visible = False
-        GetTableLayoutPanel52.Enabled = True
+        tblMain.Enabled = True
     End Sub
 
     Private Sub ExportAndHide(sender As Object, e As EventArgs)
@@ -702,7 +703,7 @@ Partial Public Class frmMain
 
     Private Sub HideStatsPopup(sender As Object, e As EventArgs)
         Panel8.Visible = False
-        GetTableLayoutPanel52.Enabled = True
+        tblMain.Enabled = True
     End Sub
 
     Private Sub ShowStatsPopupClick(sender As Object, e As EventArgs)
@@ -726,7 +727,7 @@ Partial Public Class frmMain
         ' Compares the key's enum name to the string table text.
         Dim keyName As String = e.KeyCode.ToString()
         If keyName = StringTable.GetString1000 Then
-            GetToolStripButton3.PerformClick()
+            cmdRemoveSelected.PerformClick()
         End If
         ' The hint count is refreshed on every key, not only the matched one.
         HintLabel.Text = StringTable.GetString970 & ResultsList.Items.Count

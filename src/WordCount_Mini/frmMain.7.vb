@@ -33,22 +33,22 @@ Partial Public Class frmMain
 
     Private Sub ResetResults(ByVal sender As Object, ByVal e As EventArgs)
         Call OpenFilesAndLoad()
-        GetLabel2.Text = Localization.StringTable.GetString81()
+        lblProcessStatus.Text = Localization.StringTable.GetString81()
     End Sub
 
     Private Sub ResetFilteredResults(ByVal sender As Object, ByVal e As EventArgs)
         Call SelectFolder()
-        GetLabel2.Text = Localization.StringTable.GetString81()
+        lblProcessStatus.Text = Localization.StringTable.GetString81()
     End Sub
 
     Private Sub RefreshResults(ByVal sender As Object, ByVal e As EventArgs)
         Call OpenFilesAndLoad()
-        GetLabel2.Text = Localization.StringTable.GetString81()
+        lblProcessStatus.Text = Localization.StringTable.GetString81()
     End Sub
 
     Private Sub RefreshFilteredResults(ByVal sender As Object, ByVal e As EventArgs)
         Call SelectFolder()
-        GetLabel2.Text = Localization.StringTable.GetString81()
+        lblProcessStatus.Text = Localization.StringTable.GetString81()
     End Sub
 
     ''' <summary>
@@ -113,7 +113,7 @@ Partial Public Class frmMain
                 End If
             End If
 
-            Call SetControlText2(GetLabel2, GetLabel2, Localization.StringTable.GetString773() & fileIndex & Localization.StringTable.GetString774())
+            Call SetControlText2(lblProcessStatus, lblProcessStatus, Localization.StringTable.GetString773() & fileIndex & Localization.StringTable.GetString774())
             Call SetControlText2(HintLabel, HintLabel, CStr(fileIndex))
             ' The labels are updated first, so the last progress text stays visible after a
             ' cancel.
@@ -136,24 +136,24 @@ Partial Public Class frmMain
                     Select Case ext
                         Case Localization.StringTable.GetString776()
                             _handledByType = True
-                            Call AddListViewItem(GetListView1, fileName, filePath, 0)
+                            Call AddListViewItem(lstWordFiles, fileName, filePath, 0)
                         Case Localization.StringTable.GetString777()
                             _handledByType = True
-                            Call AddListViewItem(GetListView2, fileName, filePath, 1)
+                            Call AddListViewItem(lstExcelFiles, fileName, filePath, 1)
                         Case Localization.StringTable.GetString778()
                             _handledByType = True
-                            Call AddListViewItem(GetListView3, fileName, filePath, 2)
+                            Call AddListViewItem(lstPowerPointFiles, fileName, filePath, 2)
                         Case Localization.StringTable.GetString779()
                             _handledByType = True
-                            Call AddListViewItem(GetListView35, fileName, filePath, 6)
+                            Call AddListViewItem(lstPublisherFiles, fileName, filePath, 6)
                         Case Localization.StringTable.GetString780()
                             _handledByType = True
-                            Call AddListViewItem(GetListView4, fileName, filePath, 4)
+                            Call AddListViewItem(lstPDFFiles, fileName, filePath, 4)
                     End Select
-                    ' Unmatched extensions go to GetListView5. The flag is a field, so it is
+                    ' Unmatched extensions go to lstOtherFiles. The flag is a field, so it is
                     ' cleared here for the next file.
                     If Not (_handledByType) Then
-                        Call AddListViewItem(GetListView5, fileName, filePath, 3)
+                        Call AddListViewItem(lstOtherFiles, fileName, filePath, 3)
                     Else
                         _handledByType = False
                     End If

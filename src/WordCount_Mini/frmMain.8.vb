@@ -44,13 +44,13 @@ Partial Public Class frmMain
 
         Else
 
-            GetToolStripStatusLabel1.Text = StringTable.GetString786()
-            GetLabel2.Text = StringTable.GetString787()
-            GetProgressBar1.Visible = False
-            GetPanel58.Left = (Me.Width / 2) - 125
-            GetPanel58.Top = (Me.Height / 2) - 125
-            GetPanel58.BringToFront()
-            GetPanel58.Visible = True
+            lblStatus.Text = StringTable.GetString786()
+            lblProcessStatus.Text = StringTable.GetString787()
+            pb1.Visible = False
+            panelFileProcessing.Left = (Me.Width / 2) - 125
+            panelFileProcessing.Top = (Me.Height / 2) - 125
+            panelFileProcessing.BringToFront()
+            panelFileProcessing.Visible = True
 
             ' Lets the busy panel paint before LoadSelectedFiles runs on the UI thread and blocks
             ' it.
@@ -62,14 +62,14 @@ Partial Public Class frmMain
             End If
 
             HintLabel.Text = ResultsList.Items.Count()
-            GetPanel58.Visible = False
-            GetToolStripStatusLabel1.Text = StringTable.GetString788()
+            panelFileProcessing.Visible = False
+            lblStatus.Text = StringTable.GetString788()
             ' Must pair with BeginUpdate on every exit path, or the list stops redrawing.
             ResultsList.EndUpdate()
             SetButtonsEnabled(True)
 
             ' Processing starts on its own only after loading, and only when this option is on.
-            If GetCheckBox8.Checked = True Then
+            If chkAuto.Checked = True Then
                 StartProcessing()
             End If
         End If
@@ -84,9 +84,9 @@ Partial Public Class frmMain
         FolderDialog.SelectedPath = StringTable.GetString81()
 
         FolderDialog.ShowDialog()
-        GetLabel6.Text = FolderDialog.SelectedPath
+        lblSelectedDir.Text = FolderDialog.SelectedPath
 
-        If GetLabel6.Text = StringTable.GetString81() Then
+        If lblSelectedDir.Text = StringTable.GetString81() Then
             MsgBox(StringTable.GetString790(), MsgBoxStyle.OkOnly)
             SetButtonsEnabled(True)
 
@@ -98,11 +98,11 @@ Partial Public Class frmMain
         If CaseSensitiveBox.Checked = True Then
             'sub directories
 
-            GetPanel8.Top = (Me.Height / 2) - 210
-            GetPanel8.Left = Me.Width / 2 - 200
+            panelSearchDir.Top = (Me.Height / 2) - 210
+            panelSearchDir.Left = Me.Width / 2 - 200
 
-            GetPanel8.BringToFront()
-            GetPanel8.Visible = True
+            panelSearchDir.BringToFront()
+            panelSearchDir.Visible = True
 
         Else
 
@@ -120,15 +120,15 @@ Partial Public Class frmMain
         Dim DirectoryOption As Integer
 
         Dim Searchdot As String
-        GetPanel8.Visible = False
+        panelSearchDir.Visible = False
 
-        GetToolStripStatusLabel1.Text = StringTable.GetString786()
-        GetLabel2.Text = StringTable.GetString787()
-        GetProgressBar1.Visible = False
-        GetPanel58.Left = (Me.Width / 2) - 125
-        GetPanel58.Top = (Me.Height / 2) - 125
-        GetPanel58.BringToFront()
-        GetPanel58.Visible = True
+        lblStatus.Text = StringTable.GetString786()
+        lblProcessStatus.Text = StringTable.GetString787()
+        pb1.Visible = False
+        panelFileProcessing.Left = (Me.Width / 2) - 125
+        panelFileProcessing.Top = (Me.Height / 2) - 125
+        panelFileProcessing.BringToFront()
+        panelFileProcessing.Visible = True
 
         Application.DoEvents()
         ' Cleared before the loop, because DoEvents below lets a cancel request set it during the
@@ -136,58 +136,58 @@ Partial Public Class frmMain
         _cancelRequested = False
         ResultsList.BeginUpdate()
 
-        If Directory.Exists(GetLabel6.Text) Then
+        If Directory.Exists(lblSelectedDir.Text) Then
 
             Searchdot = StringTable.GetString791()
 
-            ' With GetCheckBox32 unchecked, the pattern is built from the type options instead of
+            ' With chkAllFilesSerOn unchecked, the pattern is built from the type options instead of
             ' the all-files pattern.
-            If GetCheckBox32.Checked = False Then
+            If chkAllFilesSerOn.Checked = False Then
                 Searchdot = StringTable.GetString81()
 
-                If GetCheckBox23.Checked = True Then
+                If chkWordFiles.Checked = True Then
                     ' Assigns rather than appends, so this option resets the pattern built so far.
                     Searchdot = StringTable.GetString792()
                 End If
-                If GetCheckBox12.Checked = True Then
+                If chkExcelFiles.Checked = True Then
                     Searchdot = Searchdot & StringTable.GetString793()
                 End If
-                If GetCheckBox42.Checked = True Then
+                If chkPowerpointFiles.Checked = True Then
                     Searchdot = Searchdot & StringTable.GetString794()
                 End If
-                If GetCheckBox52.Checked = True Then
+                If chkPDFFiles.Checked = True Then
                     Searchdot = Searchdot & StringTable.GetString795()
                 End If
-                If GetCheckBox82.Checked = True Then
+                If chkPublisherFiles.Checked = True Then
                     Searchdot = Searchdot & StringTable.GetString796()
                 End If
-                If GetCheckBox72.Checked = True Then
+                If chkTextFiles.Checked = True Then
                     Searchdot = Searchdot & StringTable.GetString797()
                 End If
-                If GetCheckBox62.Checked = True Then
+                If chkLoadOnly.Checked = True Then
                     ' Replaces the whole pattern with the combo box text, overriding every type
                     ' option above.
-                    Searchdot = StringTable.GetString798() & GetComboBox1.Text
+                    Searchdot = StringTable.GetString798() & cmbLoadOnly.Text
                 End If
-                ' If no type option added anything, fall back to all files and tick GetCheckBox32
+                ' If no type option added anything, fall back to all files and tick chkAllFilesSerOn
                 ' to match.
                 If Searchdot = StringTable.GetString81() Then
-                    GetCheckBox32.Checked = True
+                    chkAllFilesSerOn.Checked = True
                     Searchdot = StringTable.GetString791()
                 End If
             End If
             DirectoryOption = 0
-            If GetRadioButton22.Checked = False Then
+            If optAllDirectories.Checked = False Then
                 ' The marker from GetString798 is swapped for GetString799 before the pattern
                 ' reaches GetFiles.
-                _foundFiles = GetAllFiles.CustomDirectory.GetFiles(GetLabel6.Text, Searchdot.Replace(StringTable.GetString798(), StringTable.GetString799()), DirectoryOption)
+                _foundFiles = GetAllFiles.CustomDirectory.GetFiles(lblSelectedDir.Text, Searchdot.Replace(StringTable.GetString798(), StringTable.GetString799()), DirectoryOption)
                 If _foundFiles.Length > 0 Then
                     ' The worker's DoWork reads _foundFiles, so the field must not change until
                     ' the worker finishes.
-                    GetBackgroundWorker50.RunWorkerAsync()
+                    backgroundWorker1.RunWorkerAsync()
                     ' Waiting here keeps the UI responsive and makes sure the worker is idle
                     ' before the next RunWorkerAsync, which throws if it is still busy.
-                    Do While GetBackgroundWorker50.IsBusy = True
+                    Do While backgroundWorker1.IsBusy = True
                         Application.DoEvents()
                     Loop
                     _foundFiles = Nothing
@@ -200,7 +200,7 @@ Partial Public Class frmMain
                 Dim irMainArray As List(Of String) = New List(Of String)
                 Dim index As Integer = 0
                 Dim initialListLength As Integer = 0
-                irMainArray.Add(GetLabel6.Text)
+                irMainArray.Add(lblSelectedDir.Text)
                 initialListLength = 1
                 index = 0
                 Do
@@ -214,8 +214,8 @@ Partial Public Class frmMain
                         _foundFiles = GetAllFiles.CustomDirectory.GetFiles(folderPath, Searchdot.Replace(StringTable.GetString798(), StringTable.GetString799()), DirectoryOption)
                         If _foundFiles.Length > 0 Then
 
-                            GetBackgroundWorker50.RunWorkerAsync()
-                            Do While GetBackgroundWorker50.IsBusy = True
+                            backgroundWorker1.RunWorkerAsync()
+                            Do While backgroundWorker1.IsBusy = True
                                 Application.DoEvents()
                             Loop
                             _foundFiles = Nothing
@@ -263,15 +263,15 @@ Partial Public Class frmMain
 
             SetButtonsEnabled(True)
 
-            GetPanel58.Visible = False
-            GetToolStripStatusLabel1.Text = StringTable.GetString488()
+            panelFileProcessing.Visible = False
+            lblStatus.Text = StringTable.GetString488()
 
             Exit Sub
         End If
 
         HintLabel.Text = ResultsList.Items.Count()
-        GetPanel58.Visible = False
-        GetToolStripStatusLabel1.Text = StringTable.GetString488()
+        panelFileProcessing.Visible = False
+        lblStatus.Text = StringTable.GetString488()
         ResultsList.EndUpdate()
         SetButtonsEnabled(True)
         ' The empty-result message appears only after the UI is restored, and auto-processing is
@@ -281,7 +281,7 @@ Partial Public Class frmMain
             Exit Sub
         End If
 
-        If GetCheckBox8.Checked = True Then
+        If chkAuto.Checked = True Then
             StartProcessing()
         End If
     End Sub
@@ -331,63 +331,63 @@ Partial Public Class frmMain
 
                 Case StringTable.GetString776()
 
-                    GetStatLabel07.Text = GetStatLabel07.Text - Alstview.SubItems(2).Text
-                    GetStatLabel02.Text = GetStatLabel02.Text - Alstview.SubItems(3).Text
-                    GetStatLabel05.Text = GetStatLabel05.Text - Alstview.SubItems(5).Text
-                    GetStatLabel04.Text = GetStatLabel04.Text - Alstview.SubItems(6).Text
-                    GetStatLabel03.Text = GetStatLabel03.Text - Alstview.SubItems(8).Text
-                    GetStatLabel09.Text = GetStatLabel09.Text - Alstview.SubItems(7).Text
+                    lblWordsDoc.Text = lblWordsDoc.Text - Alstview.SubItems(2).Text
+                    lblLinesDoc.Text = lblLinesDoc.Text - Alstview.SubItems(3).Text
+                    lblPagesDoc.Text = lblPagesDoc.Text - Alstview.SubItems(5).Text
+                    lblCharactersDoc.Text = lblCharactersDoc.Text - Alstview.SubItems(6).Text
+                    lblCharsSpDoc.Text = lblCharsSpDoc.Text - Alstview.SubItems(8).Text
+                    lblAmountDoc.Text = lblAmountDoc.Text - Alstview.SubItems(7).Text
 
                     _handledByType = True
                 Case StringTable.GetString777()
 
-                    GetStatLabel21.Text = GetStatLabel21.Text - Alstview.SubItems(2).Text
-                    GetStatLabel16.Text = GetStatLabel16.Text - Alstview.SubItems(3).Text
-                    GetStatLabel19.Text = GetStatLabel19.Text - Alstview.SubItems(5).Text
-                    GetStatLabel18.Text = GetStatLabel18.Text - Alstview.SubItems(6).Text
-                    GetStatLabel17.Text = GetStatLabel17.Text - Alstview.SubItems(8).Text
-                    GetStatLabel23.Text = GetStatLabel23.Text - Alstview.SubItems(7).Text
+                    lblWordsXls.Text = lblWordsXls.Text - Alstview.SubItems(2).Text
+                    lblLinesXls.Text = lblLinesXls.Text - Alstview.SubItems(3).Text
+                    lblPagesXls.Text = lblPagesXls.Text - Alstview.SubItems(5).Text
+                    lblCharsXls.Text = lblCharsXls.Text - Alstview.SubItems(6).Text
+                    lblCharsSpXls.Text = lblCharsSpXls.Text - Alstview.SubItems(8).Text
+                    lblAmountXls.Text = lblAmountXls.Text - Alstview.SubItems(7).Text
 
                     _handledByType = True
                 Case StringTable.GetString778()
 
-                    GetStatLabel35.Text = GetStatLabel35.Text - Alstview.SubItems(2).Text
-                    GetStatLabel30.Text = GetStatLabel30.Text - Alstview.SubItems(3).Text
-                    GetStatLabel33.Text = GetStatLabel33.Text - Alstview.SubItems(5).Text
-                    GetStatLabel32.Text = GetStatLabel32.Text - Alstview.SubItems(6).Text
-                    GetStatLabel31.Text = GetStatLabel31.Text - Alstview.SubItems(8).Text
-                    GetStatLabel37.Text = GetStatLabel37.Text - Alstview.SubItems(7).Text
+                    lblWordsPpt.Text = lblWordsPpt.Text - Alstview.SubItems(2).Text
+                    lblLinesPpt.Text = lblLinesPpt.Text - Alstview.SubItems(3).Text
+                    lblPagesPpt.Text = lblPagesPpt.Text - Alstview.SubItems(5).Text
+                    lblCharsPpt.Text = lblCharsPpt.Text - Alstview.SubItems(6).Text
+                    lblCharsSpPpt.Text = lblCharsSpPpt.Text - Alstview.SubItems(8).Text
+                    lblAmountPpt.Text = lblAmountPpt.Text - Alstview.SubItems(7).Text
                     _handledByType = True
 
                 Case StringTable.GetString779()
 
-                    GetLabel23.Text = GetLabel23.Text - Alstview.SubItems(2).Text
-                    GetLabel18.Text = GetLabel18.Text - Alstview.SubItems(3).Text
-                    GetLabel21.Text = GetLabel21.Text - Alstview.SubItems(5).Text
-                    GetLabel20.Text = GetLabel20.Text - Alstview.SubItems(6).Text
-                    GetLabel19.Text = GetLabel19.Text - Alstview.SubItems(8).Text
-                    GetLabel25.Text = GetLabel25.Text - Alstview.SubItems(7).Text
+                    lblWordsPub.Text = lblWordsPub.Text - Alstview.SubItems(2).Text
+                    lblLinesPub.Text = lblLinesPub.Text - Alstview.SubItems(3).Text
+                    lblPagesPub.Text = lblPagesPub.Text - Alstview.SubItems(5).Text
+                    lblCharsPub.Text = lblCharsPub.Text - Alstview.SubItems(6).Text
+                    lblCharsSpPub.Text = lblCharsSpPub.Text - Alstview.SubItems(8).Text
+                    lblAmountPub.Text = lblAmountPub.Text - Alstview.SubItems(7).Text
                     _handledByType = True
                 Case StringTable.GetString780()
 
-                    GetResultLabel8.Text = GetResultLabel8.Text - Alstview.SubItems(2).Text
-                    GetResultLabel3.Text = GetResultLabel3.Text - Alstview.SubItems(3).Text
-                    GetResultLabel6.Text = GetResultLabel6.Text - Alstview.SubItems(5).Text
-                    GetResultLabel5.Text = GetResultLabel5.Text - Alstview.SubItems(6).Text
-                    GetResultLabel4.Text = GetResultLabel4.Text - Alstview.SubItems(8).Text
-                    GetResultLabel10.Text = GetResultLabel10.Text - Alstview.SubItems(7).Text
+                    lblWordsPdf.Text = lblWordsPdf.Text - Alstview.SubItems(2).Text
+                    lblLinesPdf.Text = lblLinesPdf.Text - Alstview.SubItems(3).Text
+                    lblPagesPdf.Text = lblPagesPdf.Text - Alstview.SubItems(5).Text
+                    lblCharsPdf.Text = lblCharsPdf.Text - Alstview.SubItems(6).Text
+                    lblCharsSpPdf.Text = lblCharsSpPdf.Text - Alstview.SubItems(8).Text
+                    lblAmountPdf.Text = lblAmountPdf.Text - Alstview.SubItems(7).Text
                     _handledByType = True
 
             End Select
 
             ' Rows whose extension matches no group are counted in the "other" totals.
             If _handledByType = False Then
-                GetResultLabel22.Text = GetResultLabel22.Text - Alstview.SubItems(2).Text
-                GetResultLabel17.Text = GetResultLabel17.Text - Alstview.SubItems(3).Text
-                GetResultLabel20.Text = GetResultLabel20.Text - Alstview.SubItems(5).Text
-                GetResultLabel19.Text = GetResultLabel19.Text - Alstview.SubItems(6).Text
-                GetResultLabel18.Text = GetResultLabel18.Text - Alstview.SubItems(8).Text
-                GetResultLabel24.Text = GetResultLabel24.Text - Alstview.SubItems(7).Text
+                lblWordsOther.Text = lblWordsOther.Text - Alstview.SubItems(2).Text
+                lblLinesOther.Text = lblLinesOther.Text - Alstview.SubItems(3).Text
+                lblPagesOther.Text = lblPagesOther.Text - Alstview.SubItems(5).Text
+                lblCharsOther.Text = lblCharsOther.Text - Alstview.SubItems(6).Text
+                lblCharsSpOther.Text = lblCharsSpOther.Text - Alstview.SubItems(8).Text
+                lblAmountOther.Text = lblAmountOther.Text - Alstview.SubItems(7).Text
             Else
                 _handledByType = False
             End If
@@ -397,22 +397,22 @@ Partial Public Class frmMain
     End Sub
     Private Sub DeleteFromCurrentTab()
         ' Tabs are told apart by name; a tab not listed here deletes nothing.
-        Select Case GetTabControl2.SelectedTab.Name
+        Select Case tabMain.SelectedTab.Name
 
             Case StringTable.GetString519()
                 deleteSelList(ResultsList)
             Case StringTable.GetString520()
-                deleteSelList(GetListView1)
+                deleteSelList(lstWordFiles)
             Case StringTable.GetString523()
-                deleteSelList(GetListView2)
+                deleteSelList(lstExcelFiles)
             Case StringTable.GetString526()
-                deleteSelList(GetListView3)
+                deleteSelList(lstPowerPointFiles)
             Case StringTable.GetString532()
-                deleteSelList(GetListView4)
+                deleteSelList(lstPDFFiles)
             Case StringTable.GetString529()
-                deleteSelList(GetListView35)
+                deleteSelList(lstPublisherFiles)
             Case StringTable.GetString535()
-                deleteSelList(GetListView5)
+                deleteSelList(lstOtherFiles)
 
         End Select
 
@@ -430,8 +430,8 @@ Partial Public Class frmMain
             Else
                 needtodel = MsgBox(StringTable.GetString805(), MsgBoxStyle.YesNo, StringTable.GetString806())
                 If needtodel = MsgBoxResult.Yes Then
-                    GetLabel2.Text = StringTable.GetString807()
-                    GetPanel58.Visible = True
+                    lblProcessStatus.Text = StringTable.GetString807()
+                    panelFileProcessing.Visible = True
                     Application.DoEvents()
 
                     ' Each row is found by its Name key in the type list and in ResultsList, so a
@@ -451,8 +451,8 @@ Partial Public Class frmMain
                     HintLabel.Text = ResultsList.Items.Count()
                 End If
 
-                GetLabel2.Text = StringTable.GetString81()
-                GetPanel58.Visible = False
+                lblProcessStatus.Text = StringTable.GetString81()
+                panelFileProcessing.Visible = False
             End If
         End If
     End Sub
@@ -469,28 +469,28 @@ Partial Public Class frmMain
                 Case StringTable.GetString776()
                     ' A missing key gives Nothing and throws; the catch below reports it in a
                     ' message box.
-                    GetListView1.Items(ls12).Remove()
+                    lstWordFiles.Items(ls12).Remove()
                     _handledByType = True
 
                 Case StringTable.GetString777()
-                    GetListView2.Items(ls12).Remove()
+                    lstExcelFiles.Items(ls12).Remove()
                     ' The 1 converts to True.
                     _handledByType = 1
                 Case StringTable.GetString778()
-                    GetListView3.Items(ls12).Remove()
+                    lstPowerPointFiles.Items(ls12).Remove()
                     _handledByType = True
                 Case StringTable.GetString779()
-                    GetListView35.Items(ls12).Remove()
+                    lstPublisherFiles.Items(ls12).Remove()
                     _handledByType = True
                 Case StringTable.GetString780()
-                    GetListView4.Items(ls12).Remove()
+                    lstPDFFiles.Items(ls12).Remove()
                     _handledByType = True
             End Select
 
             If _handledByType = False Then
 
-                ' Rows that match no group live in GetListView5.
-                GetListView5.Items(ls12).Remove()
+                ' Rows that match no group live in lstOtherFiles.
+                lstOtherFiles.Items(ls12).Remove()
             Else
                 _handledByType = False
             End If
@@ -506,12 +506,12 @@ Partial Public Class frmMain
             answer = MsgBox(StringTable.GetString808(), MsgBoxStyle.YesNo, StringTable.GetString809())
             If answer = vbYes Then
                 ResultsList.Items.Clear()
-                GetListView1.Items.Clear()
-                GetListView2.Items.Clear()
-                GetListView3.Items.Clear()
-                GetListView35.Items.Clear()
-                GetListView4.Items.Clear()
-                GetListView5.Items.Clear()
+                lstWordFiles.Items.Clear()
+                lstExcelFiles.Items.Clear()
+                lstPowerPointFiles.Items.Clear()
+                lstPublisherFiles.Items.Clear()
+                lstPDFFiles.Items.Clear()
+                lstOtherFiles.Items.Clear()
                 ' Totals are reset only when the lists are cleared, so labels and lists stay in
                 ' step; the count label is refreshed either way.
                 ResetCounters()
@@ -526,24 +526,24 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub OnSecondListColumnClick(sender As Object, e As ColumnClickEventArgs)
-        SortListByColumn(e, GetListView2)
+        SortListByColumn(e, lstExcelFiles)
     End Sub
 
     Private Sub OnThirdListColumnClick(sender As Object, e As ColumnClickEventArgs)
-        SortListByColumn(e, GetListView4)
+        SortListByColumn(e, lstPDFFiles)
     End Sub
 
     Private Sub OnFourthListColumnClick(sender As Object, e As ColumnClickEventArgs)
-        SortListByColumn(e, GetListView3)
+        SortListByColumn(e, lstPowerPointFiles)
     End Sub
 
     Private Sub OnFifthListColumnClick(sender As Object, e As ColumnClickEventArgs)
-        SortListByColumn(e, GetListView5)
+        SortListByColumn(e, lstOtherFiles)
     End Sub
 
     Private Sub SortListByColumn(ByVal e As System.Windows.Forms.ColumnClickEventArgs, ByVal lv As System.Windows.Forms.ListView)
-        ' Sorting on a header click only happens when GetCheckBox7 is checked.
-        If GetCheckBox7.Checked = True Then
+        ' Sorting on a header click only happens when chkAllSorting is checked.
+        If chkAllSorting.Checked = True Then
 
             ' Determine what the last column was and if
             ' the order should be reversed.
@@ -601,9 +601,9 @@ Partial Public Class frmMain
 
     Private Sub EnforceColumnWidths(sender As Object, e As ColumnWidthChangingEventArgs)
         On Error Resume Next
-        ' Unless GetCheckBox6 is checked, the user cannot resize columns: column 0 is held at 226
+        ' Unless chkAllowResizing is checked, the user cannot resize columns: column 0 is held at 226
         ' and every other column at 0.
-        If GetCheckBox6.Checked = False Then
+        If chkAllowResizing.Checked = False Then
 
             If e.ColumnIndex = 0 Then
                 e.NewWidth = 226

@@ -18,7 +18,7 @@ Partial Public Class frmMain
     Dim _charactersNoSpaces As Double
 
     Private Sub StartProcessing()
-        GetLabel2.Text = StringTable.GetString813()
+        lblProcessStatus.Text = StringTable.GetString813()
 
         If ResultsList.Items.Count = 0 Then
             MsgBox(StringTable.GetString814(), MsgBoxStyle.OkOnly, Nothing)
@@ -27,9 +27,9 @@ Partial Public Class frmMain
             clearStatusColumn()
             ' Offsetting 125 from the form's centre on both axes places the busy panel's top-left
             ' corner there. For example, a width of 800 gives a left of 275.
-            GetPanel58.Left = (Me.Width / 2) - 125
-            GetPanel58.Top = (Me.Height / 2) - 125
-            GetPanel58.Visible = True
+            panelFileProcessing.Left = (Me.Width / 2) - 125
+            panelFileProcessing.Top = (Me.Height / 2) - 125
+            panelFileProcessing.Visible = True
             ' This lets the busy panel paint before the blocking file loop starts.
             Application.DoEvents()
             ResetCounters()
@@ -38,11 +38,11 @@ Partial Public Class frmMain
             ' a second run from starting while one is active.
             SetButtonsEnabled(False)
             ProcessFiles()
-            GetPanel58.Visible = False
+            panelFileProcessing.Visible = False
 
         End If
 
-        GetLabel2.Text = StringTable.GetString81()
+        lblProcessStatus.Text = StringTable.GetString81()
 
     End Sub
     Private Sub ResetCounters()
@@ -52,44 +52,44 @@ Partial Public Class frmMain
         LineCountLabel.Text = 0
         ResultLabel.Text = 0
         ProgressLabel.Text = 0
-        GetLabel23.Text = 0
-        GetLabel21.Text = 0
-        GetLabel18.Text = 0
-        GetLabel20.Text = 0
-        GetLabel19.Text = 0
-        GetLabel25.Text = 0
-        GetStatLabel07.Text = 0
-        GetStatLabel05.Text = 0
-        GetStatLabel02.Text = 0
-        GetStatLabel04.Text = 0
-        GetStatLabel03.Text = 0
-        GetStatLabel09.Text = 0
-        GetStatLabel21.Text = 0
-        GetStatLabel19.Text = 0
-        GetStatLabel16.Text = 0
-        GetStatLabel18.Text = 0
-        GetStatLabel17.Text = 0
-        GetStatLabel23.Text = 0
-        GetStatLabel35.Text = 0
-        GetStatLabel33.Text = 0
-        GetStatLabel30.Text = 0
-        GetStatLabel32.Text = 0
-        GetStatLabel31.Text = 0
-        GetStatLabel37.Text = 0
-        GetResultLabel8.Text = 0
-        GetResultLabel6.Text = 0
-        GetResultLabel3.Text = 0
-        GetResultLabel5.Text = 0
-        GetResultLabel4.Text = 0
-        GetResultLabel10.Text = 0
-        GetResultLabel22.Text = 0
-        GetResultLabel20.Text = 0
-        GetResultLabel17.Text = 0
-        GetResultLabel19.Text = 0
-        GetResultLabel18.Text = 0
-        GetResultLabel24.Text = 0
+        lblWordsPub.Text = 0
+        lblPagesPub.Text = 0
+        lblLinesPub.Text = 0
+        lblCharsPub.Text = 0
+        lblCharsSpPub.Text = 0
+        lblAmountPub.Text = 0
+        lblWordsDoc.Text = 0
+        lblPagesDoc.Text = 0
+        lblLinesDoc.Text = 0
+        lblCharactersDoc.Text = 0
+        lblCharsSpDoc.Text = 0
+        lblAmountDoc.Text = 0
+        lblWordsXls.Text = 0
+        lblPagesXls.Text = 0
+        lblLinesXls.Text = 0
+        lblCharsXls.Text = 0
+        lblCharsSpXls.Text = 0
+        lblAmountXls.Text = 0
+        lblWordsPpt.Text = 0
+        lblPagesPpt.Text = 0
+        lblLinesPpt.Text = 0
+        lblCharsPpt.Text = 0
+        lblCharsSpPpt.Text = 0
+        lblAmountPpt.Text = 0
+        lblWordsPdf.Text = 0
+        lblPagesPdf.Text = 0
+        lblLinesPdf.Text = 0
+        lblCharsPdf.Text = 0
+        lblCharsSpPdf.Text = 0
+        lblAmountPdf.Text = 0
+        lblWordsOther.Text = 0
+        lblPagesOther.Text = 0
+        lblLinesOther.Text = 0
+        lblCharsOther.Text = 0
+        lblCharsSpOther.Text = 0
+        lblAmountOther.Text = 0
 
-        GetLabel2.Text = StringTable.GetString81()
+        lblProcessStatus.Text = StringTable.GetString81()
         _fileCount = 0
         _charTally = 0
         _charTotal = 0
@@ -101,10 +101,10 @@ Partial Public Class frmMain
 
     End Sub
     Private Sub SetButtonsEnabled(ByVal bln As Boolean)
-        GetTabControl1.Enabled = bln
+        tabControl1.Enabled = bln
         MainMenu.Enabled = bln
-        GetToolStrip1.Enabled = bln
-        GetPanel56.Enabled = bln
+        tlsMain.Enabled = bln
+        grpButtons.Enabled = bln
     End Sub
     Public Function chkOfficeComp2007() As Boolean
         Dim TWord, appWrd
@@ -142,7 +142,7 @@ Partial Public Class frmMain
         Dim i As Integer = 0
 
         Button3.Enabled = False
-        GetTabControl2.Enabled = False
+        tabMain.Enabled = False
         Try
             ' If this instance cannot be created, iCounter stays 0, which still satisfies the
             ' iCounter <= 11 test further down.
@@ -152,27 +152,27 @@ Partial Public Class frmMain
             objWord = Nothing
             ' The stripper is only created up front when there are PDF entries. ExportSelected
             ' creates it on demand otherwise.
-            If GetListView4.Items.Count <> 0 Then
+            If lstPDFFiles.Items.Count <> 0 Then
                 _comHelper = New org.pdfbox.util.PDFTextStripper()
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.OkOnly, Nothing)
         End Try
 
-        GetProgressBar1.Value = 0
-        GetProgressBar1.Visible = True
+        pb1.Value = 0
+        pb1.Visible = True
         ' The bar is advanced before each file is processed, so it reaches Maximum when the last
         ' file starts, not when it ends.
-        GetProgressBar1.Maximum = ResultsList.Items.Count
+        pb1.Maximum = ResultsList.Items.Count
         For Each objitem In ResultsList.Items
             objitem.UseItemStyleForSubItems = True
 
             objitem.EnsureVisible()
             objitem.BackColor = Color.Lavender
             objitem.SubItems(4).Text = StringTable.GetString822()
-            GetToolStripStatusLabel1.Text = (objitem.Index + 1) & StringTable.GetString823() & ResultsList.Items.Count & StringTable.GetString824() & objitem.SubItems(0).Text
-            GetLabel2.Text = StringTable.GetString825() & (objitem.Index + 1) & StringTable.GetString826() & ResultsList.Items.Count
-            GetProgressBar1.Increment(1)
+            lblStatus.Text = (objitem.Index + 1) & StringTable.GetString823() & ResultsList.Items.Count & StringTable.GetString824() & objitem.SubItems(0).Text
+            lblProcessStatus.Text = StringTable.GetString825() & (objitem.Index + 1) & StringTable.GetString826() & ResultsList.Items.Count
+            pb1.Increment(1)
 
             Application.DoEvents()
             _filePath = objitem.SubItems(1).Text
@@ -195,10 +195,10 @@ Partial Public Class frmMain
             ' The worker reads _filePath, _outputFormat and _selectedItem, so these must be set
             ' before it starts. RunWorkerAsync throws if the worker is still busy, which is why
             ' the wait loop follows.
-            GetBackgroundWorker51.RunWorkerAsync()
+            myBgWorker.RunWorkerAsync()
 
             ' Waiting here runs one file at a time while keeping the form responsive.
-            While GetBackgroundWorker51.IsBusy
+            While myBgWorker.IsBusy
                 Application.DoEvents()
             End While
 
@@ -222,22 +222,22 @@ Partial Public Class frmMain
 
         ' release objects from memory
         releaseObjects()
-        GetCheckBox7.Enabled = True
+        chkAllSorting.Enabled = True
         SetButtonsEnabled(True)
-        GetActionButton3.Enabled = True
-        GetActionButton4.Enabled = True
+        btnExportStats.Enabled = True
+        cmdSaveReport.Enabled = True
 
-        GetProgressBar1.Visible = False
-        GetToolStripStatusLabel1.Text = StringTable.GetString830()
+        pb1.Visible = False
+        lblStatus.Text = StringTable.GetString830()
 
         ' Launch stats popup
         showStatsPopup()
 
-        GetTabControl2.Enabled = True
+        tabMain.Enabled = True
         Button3.Enabled = True
     End Sub
     Public Sub showStatsPopup()
-        GetTableLayoutPanel52.Enabled = False
+        tblMain.Enabled = False
         Panel8.BringToFront()
         Label10.Text = _convertedCount
 
@@ -251,12 +251,12 @@ Partial Public Class frmMain
         TextBox1.Text = StringTable.GetString833() & Me.ResultsList.Items.Count
         TextBox9.Text = StringTable.GetString834() & _convertedCount
         TextBox8.Text = StringTable.GetString835() & _endTicks
-        TextBox7.Text = StringTable.GetString836() & GetListView1.Items.Count
-        TextBox6.Text = StringTable.GetString837() & GetListView2.Items.Count
-        TextBox5.Text = StringTable.GetString838() & GetListView3.Items.Count
-        TextBox4.Text = StringTable.GetString839() & GetListView4.Items.Count
-        TextBox3.Text = StringTable.GetString840() & GetListView35.Items.Count
-        TextBox2.Text = StringTable.GetString841() & GetListView5.Items.Count
+        TextBox7.Text = StringTable.GetString836() & lstWordFiles.Items.Count
+        TextBox6.Text = StringTable.GetString837() & lstExcelFiles.Items.Count
+        TextBox5.Text = StringTable.GetString838() & lstPowerPointFiles.Items.Count
+        TextBox4.Text = StringTable.GetString839() & lstPDFFiles.Items.Count
+        TextBox3.Text = StringTable.GetString840() & lstPublisherFiles.Items.Count
+        TextBox2.Text = StringTable.GetString841() & lstOtherFiles.Items.Count
 
         Panel8.Visible = True
     End Sub
@@ -296,25 +296,25 @@ Partial Public Class frmMain
     Private Sub UpdateAverages()
         Dim strFirstSelection As String = ReadControlText(FilterBox)
         If strFirstSelection = StringTable.GetString216() Then
-            _averageWordsPerPage = CDbl(FormatNumber(_charactersNoSpaces / CDbl(GetInputField48.Text), 2, TriState.UseDefault, TriState.UseDefault, TriState.False))
+            _averageWordsPerPage = CDbl(FormatNumber(_charactersNoSpaces / CDbl(txtLine.Text), 2, TriState.UseDefault, TriState.UseDefault, TriState.False))
         ElseIf strFirstSelection = StringTable.GetString196() Then
-            _averageWordsPerPage = CDbl(FormatNumber(_charCount2 / CDbl(GetInputField48.Text), 2, TriState.UseDefault, TriState.UseDefault, TriState.False))
+            _averageWordsPerPage = CDbl(FormatNumber(_charCount2 / CDbl(txtLine.Text), 2, TriState.UseDefault, TriState.UseDefault, TriState.False))
         ElseIf strFirstSelection = StringTable.GetString190() Then
             ' For example, 1234 words divided by 250 gives 4.936, which is stored as 4.94.
-            _averageWordsPerPage = CDbl(FormatNumber(_totalWords / CDbl(GetInputField48.Text), 2, TriState.UseDefault, TriState.UseDefault, TriState.False))
+            _averageWordsPerPage = CDbl(FormatNumber(_totalWords / CDbl(txtLine.Text), 2, TriState.UseDefault, TriState.UseDefault, TriState.False))
         End If
 
         Dim strSecondSelection As String = ReadControlText(SortBox)
         If strSecondSelection = StringTable.GetString216() Then
-            _averageCharsPerPage = CDbl(FormatNumber(_charactersNoSpaces / CDbl(GetInputField49.Text), 2, TriState.UseDefault, TriState.UseDefault, TriState.False))
+            _averageCharsPerPage = CDbl(FormatNumber(_charactersNoSpaces / CDbl(txtPage.Text), 2, TriState.UseDefault, TriState.UseDefault, TriState.False))
         ElseIf strSecondSelection = StringTable.GetString196() Then
-            _averageCharsPerPage = CDbl(FormatNumber(_charCount2 / CDbl(GetInputField49.Text), 2, TriState.UseDefault, TriState.UseDefault, TriState.False))
+            _averageCharsPerPage = CDbl(FormatNumber(_charCount2 / CDbl(txtPage.Text), 2, TriState.UseDefault, TriState.UseDefault, TriState.False))
         ElseIf strSecondSelection = StringTable.GetString190() Then
-            _averageCharsPerPage = CDbl(FormatNumber(_totalWords / CDbl(GetInputField49.Text), 2, TriState.UseDefault, TriState.UseDefault, TriState.False))
+            _averageCharsPerPage = CDbl(FormatNumber(_totalWords / CDbl(txtPage.Text), 2, TriState.UseDefault, TriState.UseDefault, TriState.False))
         ElseIf strSecondSelection = StringTable.GetString220() Then
             ' This branch divides the first average by the second field, so the first block must
             ' run before this one.
-            _averageCharsPerPage = CDbl(FormatNumber(_averageWordsPerPage / CDbl(GetInputField49.Text), 2, TriState.UseDefault, TriState.UseDefault, TriState.False))
+            _averageCharsPerPage = CDbl(FormatNumber(_averageWordsPerPage / CDbl(txtPage.Text), 2, TriState.UseDefault, TriState.UseDefault, TriState.False))
         End If
     End Sub
 
@@ -395,22 +395,25 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Any format not matched below is logged in GetListView5.
+    ''' Any format not matched below is logged in lstOtherFiles.
     ''' </summary>
     Private Sub LogError(ByVal strFormat As String, ByVal strMessage As String)
         If strFormat = StringTable.GetString776() Then
-            SetControlText2(GetListView1, _selectedItem.Name, strMessage)
+            SetControlText2(lstWordFiles, _selectedItem.Name, strMessage)
         ElseIf strFormat = StringTable.GetString777() Then
-            SetItemText(GetListView2, _selectedItem.Name, 4, strMessage)
+            SetItemText(lstExcelFiles, _selectedItem.Name, 4, strMessage)
         ElseIf strFormat = StringTable.GetString778() Then
-            SetItemText(GetListView3, _selectedItem.Name, 4, strMessage)
+            SetItemText(lstPowerPointFiles, _selectedItem.Name, 4, strMessage)
         ElseIf strFormat = StringTable.GetString779() Then
-            SetItemText(GetListView35, _selectedItem.Name, 4, strMessage)
+            SetItemText(lstPublisherFiles, _selectedItem.Name, 4, strMessage)
         ElseIf strFormat = StringTable.GetString780() Then
-            SetItemText(GetListView4, _selectedItem.Name, 4, strMessage)
+            SetItemText(lstPDFFiles, _selectedItem.Name, 4, strMessage)
         Else
-            SetItemText(GetListView5, _selectedItem.Name, 4, strMessage)
+            SetItemText(lstOtherFiles, _selectedItem.Name, 4, strMessage)
         End If
+    End Sub
+
+    Private Sub CountDocumentStatistics()
     End Sub
 End Class
 End Namespace

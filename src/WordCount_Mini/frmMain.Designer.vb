@@ -62,5 +62,10 @@ Partial Class frmMain
     Private WithEvents CaseFoldCheck As System.Windows.Forms.CheckBox
     Private WithEvents TrimCheck As System.Windows.Forms.CheckBox
     Private WithEvents AutoScrollCheck As System.Windows.Forms.CheckBox
+
+    <System.Diagnostics.DebuggerStepThrough()>
+    Private Sub InitializeComponent()
+    End Sub
+
 End Class
 End Namespace

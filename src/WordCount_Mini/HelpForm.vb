@@ -1,0 +1,6 @@
+Namespace WordCount_Mini
+Public Class HelpForm
+    Inherits Form
+
+End Class
+End Namespace
