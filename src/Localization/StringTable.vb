@@ -517,6 +517,10 @@ Public Class StringTable
         Return "Shape"
     End Function
 
+    Public Shared Function GetString863() As String
+        Return "ComputeStatistics"
+    End Function
+
     Public Shared Function GetString869() As String
         Return "ActiveDocument"
     End Function

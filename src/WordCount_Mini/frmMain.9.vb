@@ -413,7 +413,16 @@ Partial Public Class frmMain
         End If
     End Sub
 
+    ''' <summary>
+    ''' Word's statistic numbers pick the figure: 0 words, 3 characters without spaces, 5
+    ''' characters with spaces.
+    ''' </summary>
     Private Sub CountDocumentStatistics()
+        Dim objActive As Object = CallByName(_comWorkbook, StringTable.GetString869(), CallType.Get)
+        _totalWords = CallByName(objActive, StringTable.GetString863(), CallType.Method, 0)
+        _charactersNoSpaces = CallByName(objActive, StringTable.GetString863(), CallType.Method, 3)
+        _charCount2 = CallByName(objActive, StringTable.GetString863(), CallType.Method, 5)
+        UpdateAverages()
     End Sub
 End Class
 End Namespace
