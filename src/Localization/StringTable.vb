@@ -5,24 +5,316 @@ Namespace Localization
 ''' </summary>
 Public Class StringTable
 
+    Public Shared Function GetString1() As String
+        Return "File"
+    End Function
+
+    Public Shared Function GetString2() As String
+        Return "Add files..."
+    End Function
+
+    Public Shared Function GetString3() As String
+        Return "Add folder..."
+    End Function
+
+    Public Shared Function GetString4() As String
+        Return "Export report..."
+    End Function
+
+    Public Shared Function GetString5() As String
+        Return "Export statistics..."
+    End Function
+
+    Public Shared Function GetString6() As String
+        Return "List"
+    End Function
+
+    Public Shared Function GetString7() As String
+        Return "Count"
+    End Function
+
+    Public Shared Function GetString8() As String
+        Return "Remove selected"
+    End Function
+
+    Public Shared Function GetString9() As String
+        Return "Remove all"
+    End Function
+
+    Public Shared Function GetString10() As String
+        Return "Clean list..."
+    End Function
+
+    Public Shared Function GetString11() As String
+        Return "Settings"
+    End Function
+
+    Public Shared Function GetString12() As String
+        Return "Help"
+    End Function
+
+    Public Shared Function GetString13() As String
+        Return "Home page"
+    End Function
+
+    Public Shared Function GetString14() As String
+        Return "Support"
+    End Function
+
     Public Shared Function GetString15() As String
         Return "B"
+    End Function
+
+    Public Shared Function GetString16() As String
+        Return "Buy a licence..."
+    End Function
+
+    Public Shared Function GetString17() As String
+        Return "Enter a licence key..."
+    End Function
+
+    Public Shared Function GetString18() As String
+        Return "Word Count Mini on the web"
+    End Function
+
+    Public Shared Function GetString19() As String
+        Return "Files"
+    End Function
+
+    Public Shared Function GetString20() As String
+        Return "File name"
+    End Function
+
+    Public Shared Function GetString21() As String
+        Return "Path"
+    End Function
+
+    Public Shared Function GetString22() As String
+        Return "Status"
+    End Function
+
+    Public Shared Function GetString23() As String
+        Return "Amount"
+    End Function
+
+    Public Shared Function GetString24() As String
+        Return "Last results"
+    End Function
+
+    Public Shared Function GetString25() As String
+        Return "Lines and pages"
+    End Function
+
+    Public Shared Function GetString26() As String
+        Return "One line is"
+    End Function
+
+    Public Shared Function GetString27() As String
+        Return "55"
+    End Function
+
+    Public Shared Function GetString28() As String
+        Return "One page is"
+    End Function
+
+    Public Shared Function GetString29() As String
+        Return "1024"
+    End Function
+
+    Public Shared Function GetString30() As String
+        Return "Recalculate lines and pages"
+    End Function
+
+    Public Shared Function GetString31() As String
+        Return "Price"
+    End Function
+
+    Public Shared Function GetString32() As String
+        Return "Rate"
+    End Function
+
+    Public Shared Function GetString33() As String
+        Return "per"
+    End Function
+
+    Public Shared Function GetString34() As String
+        Return "Currency"
+    End Function
+
+    Public Shared Function GetString35() As String
+        Return "USD"
+    End Function
+
+    Public Shared Function GetString36() As String
+        Return "EUR"
+    End Function
+
+    Public Shared Function GetString37() As String
+        Return "GBP"
+    End Function
+
+    Public Shared Function GetString38() As String
+        Return "Tax (%)"
+    End Function
+
+    Public Shared Function GetString39() As String
+        Return "Discount (%)"
+    End Function
+
+    Public Shared Function GetString40() As String
+        Return "Recalculate amounts"
+    End Function
+
+    Public Shared Function GetString41() As String
+        Return "Lists"
+    End Function
+
+    Public Shared Function GetString42() As String
+        Return "Count as soon as files are loaded"
+    End Function
+
+    Public Shared Function GetString43() As String
+        Return "Sort a list when its header is clicked"
+    End Function
+
+    Public Shared Function GetString44() As String
+        Return "Let me resize the columns"
     End Function
 
     Public Shared Function GetString45() As String
         Return "Segoe UI"
     End Function
 
+    Public Shared Function GetString46() As String
+        Return "Show the folder options before a scan"
+    End Function
+
+    Public Shared Function GetString47() As String
+        Return "Office files"
+    End Function
+
+    Public Shared Function GetString48() As String
+        Return "Excel: count the text of shapes too"
+    End Function
+
+    Public Shared Function GetString49() As String
+        Return "PowerPoint: count the master slides too"
+    End Function
+
+    Public Shared Function GetString50() As String
+        Return "Back to the files"
+    End Function
+
+    Public Shared Function GetString51() As String
+        Return "Stop"
+    End Function
+
+    Public Shared Function GetString52() As String
+        Return "Folder options"
+    End Function
+
+    Public Shared Function GetString53() As String
+        Return "Folder:"
+    End Function
+
+    Public Shared Function GetString54() As String
+        Return "File types"
+    End Function
+
+    Public Shared Function GetString55() As String
+        Return "Text"
+    End Function
+
+    Public Shared Function GetString56() As String
+        Return "Only files ending in"
+    End Function
+
+    Public Shared Function GetString57() As String
+        Return ".txt"
+    End Function
+
+    Public Shared Function GetString58() As String
+        Return ".rtf"
+    End Function
+
+    Public Shared Function GetString59() As String
+        Return ".csv"
+    End Function
+
+    Public Shared Function GetString60() As String
+        Return "This folder only"
+    End Function
+
+    Public Shared Function GetString61() As String
+        Return "This folder and its sub-folders"
+    End Function
+
     Public Shared Function GetString62() As String
         Return "Close"
+    End Function
+
+    Public Shared Function GetString63() As String
+        Return "Load files"
+    End Function
+
+    Public Shared Function GetString64() As String
+        Return "Change folder..."
     End Function
 
     Public Shared Function GetString65() As String
         Return "Version"
     End Function
 
+    Public Shared Function GetString66() As String
+        Return "Cancel"
+    End Function
+
+    Public Shared Function GetString67() As String
+        Return "Word document"
+    End Function
+
+    Public Shared Function GetString68() As String
+        Return "Excel sheet"
+    End Function
+
+    Public Shared Function GetString69() As String
+        Return "The selected list only"
+    End Function
+
+    Public Shared Function GetString70() As String
+        Return "Export"
+    End Function
+
+    Public Shared Function GetString71() As String
+        Return "Text file"
+    End Function
+
     Public Shared Function GetString72() As String
         Return "Copyright"
+    End Function
+
+    Public Shared Function GetString73() As String
+        Return "Rich text"
+    End Function
+
+    Public Shared Function GetString74() As String
+        Return "Web page"
+    End Function
+
+    Public Shared Function GetString75() As String
+        Return "Save and open"
+    End Function
+
+    Public Shared Function GetString76() As String
+        Return "Remove the files that were not counted"
+    End Function
+
+    Public Shared Function GetString77() As String
+        Return "Remove the files whose amount is 0"
+    End Function
+
+    Public Shared Function GetString78() As String
+        Return "Clean"
     End Function
 
     Public Shared Function GetString81() As String
