@@ -399,7 +399,7 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub LogError(ByVal strFormat As String, ByVal strMessage As String)
         If strFormat = StringTable.GetString776() Then
-            SetControlText2(lstWordFiles, _selectedItem.Name, strMessage)
+            SetItemText(lstWordFiles, _selectedItem.Name, 4, strMessage)
         ElseIf strFormat = StringTable.GetString777() Then
             SetItemText(lstExcelFiles, _selectedItem.Name, 4, strMessage)
         ElseIf strFormat = StringTable.GetString778() Then

@@ -607,6 +607,7 @@ Partial Class frmMain
         'cmdSaveReport
         '
         Me.cmdSaveReport.Text = Localization.StringTable.GetString4()
+        Me.cmdSaveReport.Enabled = False
         '
         'toolStripSeparator4
         '
@@ -1930,6 +1931,7 @@ Partial Class frmMain
         Me.btnExportStats.Location = New System.Drawing.Point(3, 67)
         Me.btnExportStats.Size = New System.Drawing.Size(228, 28)
         Me.btnExportStats.Text = Localization.StringTable.GetString5()
+        Me.btnExportStats.Enabled = False
         '
         'Button3
         '
@@ -2791,7 +2793,6 @@ Partial Class frmMain
         Me.Controls.Add(Me.tlsMain)
         Me.Controls.Add(Me.MainMenu)
         Me.MainMenuStrip = Me.MainMenu
-        Me.MinimumSize = New System.Drawing.Size(800, 600)
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = Localization.StringTable.GetString1006()
         AddHandler Me.cmdAddFiles.Click, AddressOf Me.ResetResults
