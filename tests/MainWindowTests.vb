@@ -75,7 +75,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub AHeaderClickSortsOnlyWhileSortingIsOn()
+    Public Sub AHeaderClickSortsOnlyWhileSortingIsOnAndLaterRowsKeepTheirColumns()
         Using form As frmMain = Window("a.txt", "b.txt", "c.txt")
             Dim all As ListView = List(form, "ResultsList")
             Dim words() As String = {"30", "4", "200"}
@@ -88,6 +88,10 @@ Public Class MainWindowTests
             Box(form, "chkAllSorting").Checked = True
             Run(all, "OnColumnClick", New ColumnClickEventArgs(2))
             Assert.Equal({"b.txt", "a.txt", "c.txt"}, all.Items.Cast(Of ListViewItem).Select(Function(r) r.Text).ToArray())
+            ' Files added after a sort still get their own columns.
+            SetPart(form, "_foundFiles", {FilePath("d.txt")})
+            Run(form, "LoadSelectedFiles")
+            Assert.Equal(FilePath("d.txt"), all.Items(FilePath("d.txt")).SubItems(1).Text)
         End Using
     End Sub
 

@@ -596,6 +596,7 @@ Partial Public Class frmMain
 
             ' Sort.
             lv.Sort()
+            lv.ListViewItemSorter = Nothing
         End If
     End Sub
 
