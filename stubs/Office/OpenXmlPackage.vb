@@ -39,11 +39,11 @@ Friend Class OpenXmlPackage
     Private ReadOnly _parts As New Dictionary(Of String, XDocument)(StringComparer.OrdinalIgnoreCase)
 
     Public Sub New(ByVal path As String)
-        Using zip As New ZipArchive(File.OpenRead(path), ZipArchiveMode.Read)
+        Using stream As Stream = File.OpenRead(path), zip As New ZipArchive(stream, ZipArchiveMode.Read)
             For Each entry As ZipArchiveEntry In zip.Entries
                 If entry.FullName.EndsWith(".xml") OrElse entry.FullName.EndsWith(".rels") Then
-                    Using stream As Stream = entry.Open()
-                        _parts("/" & entry.FullName) = XDocument.Load(stream)
+                    Using part As Stream = entry.Open()
+                        _parts("/" & entry.FullName) = XDocument.Load(part)
                     End Using
                 End If
             Next
