@@ -37,4 +37,36 @@ Public Class LicenceTests
         Assert.False(CBool(AppState.IsExpired))
     End Sub
 
+    <Fact>
+    Public Sub TrialThatStartedTodayIsAccepted()
+        FreshRegistry()
+        Assert.True(LicenseManager.InitializeSettings())
+        Assert.True(LicenseManager.ValidateTrialDate(TrialChecker.ProductId, TrialChecker.ProductKey, TrialChecker.ClientSecret, TrialChecker.ClientVersion))
+        Assert.Equal(Date.Today, AppState.ExpiryDate)
+        Using key As RegistryKey = LicenceKey()
+            Assert.Equal(StringTable.GetString186(), key.GetValue(StringTable.GetString1066()))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ScaleCharactersUndoesMixCharacters()
+        Dim mixer As New TextMixer
+        For Each text As String In {"Initial", " 30 ", "WordCountMini|#ERRM=:#DESC=178BFBFF00A00F11:#NAME=02FC00000001:|WCMINI"}
+            Assert.Equal(text.Trim(), mixer.ScaleCharacters(mixer.MixCharacters(text)))
+        Next
+        Assert.Equal(ChrW(65 * 3) & ChrW(66 * 3), mixer.MixCharacters("AB"))
+    End Sub
+
+    <Fact>
+    Public Sub ScrambleAndToHexStringPadAsTheirCommentsSay()
+        Dim probe As New DriveProbe
+        ' "12" is padded with labels 2 to 7 (C D E F G H); pairs are rewritten, every third kept.
+        Assert.Equal(ChrW(1) & ChrW(0) & "C" & ChrW(1) & ChrW(1) & "F" & ChrW(1) & ChrW(1), probe.Scramble("12"))
+        Assert.Equal(9, probe.Scramble("abcdefghi").Length)
+        ' Two hex digits for each of the first 8 characters, then labels up to 15, uppercased.
+        Assert.Equal("0102EFGHIJ0KLOKMN", probe.ToHexString("12"))
+        Assert.Equal("0102030405060708", probe.ToHexString("123456789"))
+        Assert.Equal(StringTable.GetString81(), probe.ToHexString(StringTable.GetString81()))
+    End Sub
+
 End Class

@@ -1065,6 +1065,62 @@ Public Class StringTable
         Return "MACAddress"
     End Function
 
+    Public Shared Function GetString1042() As String
+        Return "BuyForm"
+    End Function
+
+    Public Shared Function GetString1043() As String
+        Return "Register Word Count Mini"
+    End Function
+
+    Public Shared Function GetString1044() As String
+        Return "Enter the licence key that you received when you bought the program:"
+    End Function
+
+    Public Shared Function GetString1045() As String
+        Return "lblKey"
+    End Function
+
+    Public Shared Function GetString1046() As String
+        Return "txtKey"
+    End Function
+
+    Public Shared Function GetString1047() As String
+        Return "btnRegister"
+    End Function
+
+    Public Shared Function GetString1048() As String
+        Return "Register"
+    End Function
+
+    Public Shared Function GetString1049() As String
+        Return "btnBuy"
+    End Function
+
+    Public Shared Function GetString1050() As String
+        Return "Buy a licence"
+    End Function
+
+    Public Shared Function GetString1051() As String
+        Return "btnClose"
+    End Function
+
+    Public Shared Function GetString1052() As String
+        Return "Close"
+    End Function
+
+    Public Shared Function GetString1053() As String
+        Return "HelpForm"
+    End Function
+
+    Public Shared Function GetString1054() As String
+        Return "Word Count Mini Help"
+    End Function
+
+    Public Shared Function GetString1055() As String
+        Return "txtHelp"
+    End Function
+
     Public Shared Function GetString1064() As String
         Return "The trial information could not be read from the registry."
     End Function
@@ -1227,6 +1283,74 @@ Public Class StringTable
 
     Public Shared Function GetString1104() As String
         Return "Software"
+    End Function
+
+    Public Shared Function GetString1105() As String
+        Return "Word Count Mini counts the words, characters, lines and pages of Word, Excel, PowerPoint, Publisher, PDF and text files, and prices them."
+    End Function
+
+    Public Shared Function GetString1106() As String
+        Return "Add files: choose files and add them to the list."
+    End Function
+
+    Public Shared Function GetString1107() As String
+        Return "Add folder: add the files of a folder (and of its sub-folders, if you wish) of the types you tick."
+    End Function
+
+    Public Shared Function GetString1108() As String
+        Return "Remove selected: take the selected files off the list (also the Delete key)."
+    End Function
+
+    Public Shared Function GetString1109() As String
+        Return "Remove all: empty the list."
+    End Function
+
+    Public Shared Function GetString1110() As String
+        Return "Start counting: count the files in the list. The totals of the selected tab are shown beside it."
+    End Function
+
+    Public Shared Function GetString1111() As String
+        Return "Settings: the units of a line and of a page, what is priced at which rate, tax, discount and the list options."
+    End Function
+
+    Public Shared Function GetString1112() As String
+        Return "Export report: save the list as a Word document or an Excel sheet."
+    End Function
+
+    Public Shared Function GetString1113() As String
+        Return "Export statistics: save the totals as text, rich text or a web page."
+    End Function
+
+    Public Shared Function GetString1114() As String
+        Return "Clean list: remove the files that were not counted, or those whose amount is 0."
+    End Function
+
+    Public Shared Function GetString1115() As String
+        Return "Buy: open the register dialog, where you can buy a licence on the home page."
+    End Function
+
+    Public Shared Function GetString1116() As String
+        Return "Enter key: register the program with the licence key that you bought."
+    End Function
+
+    Public Shared Function GetString1117() As String
+        Return "Reset licence (licensed copy): make this copy a trial version again."
+    End Function
+
+    Public Shared Function GetString1118() As String
+        Return "Home page, Support: open the program's web pages."
+    End Function
+
+    Public Shared Function GetString1119() As String
+        Return "Help: this window."
+    End Function
+
+    Public Shared Function GetString1120() As String
+        Return "Exit: close the program."
+    End Function
+
+    Public Shared Function GetString1121() As String
+        Return "The trial version takes at most five files into the list."
     End Function
 
 End Class

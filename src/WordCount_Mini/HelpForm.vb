@@ -1,6 +1,8 @@
 Namespace WordCount_Mini
+''' <summary>
+''' The program's help: what each command does.
+''' </summary>
 Public Class HelpForm
-    Inherits Form
 
 End Class
 End Namespace
