@@ -12,7 +12,12 @@ Friend Class SettingsReader
     Private revision As String
 
     Friend Sub New(ByVal name As String)
-        probe.ReadDriveInfo(product, revision)
+        Try
+            probe.ReadDriveInfo(product, revision)
+        Catch ex As TypeLoadException
+            ' Off Windows, Kernel32's CloseHandle is missing when ReadDriveInfo closes the drive that
+            ' OpenDrive could not open; both values have stayed empty.
+        End Try
     End Sub
 
     Friend Function ReadStatusMessage() As String
