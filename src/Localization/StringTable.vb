@@ -1570,7 +1570,7 @@ Public Class StringTable
     End Function
 
     Public Shared Function GetString1102() As String
-        Return "SavedLicence"
+        Return "Licence"
     End Function
 
     Public Shared Function GetString1103() As String
