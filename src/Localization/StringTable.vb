@@ -849,12 +849,80 @@ Public Class StringTable
         Return ";"
     End Function
 
+    Public Shared Function GetString960() As String
+        Return "/WordCountReport.rtf"
+    End Function
+
+    Public Shared Function GetString961() As String
+        Return "/WordCountReport.csv"
+    End Function
+
+    Public Shared Function GetString962() As String
+        Return "Word count report"
+    End Function
+
+    Public Shared Function GetString963() As String
+        Return "File"
+    End Function
+
+    Public Shared Function GetString964() As String
+        Return "Path"
+    End Function
+
+    Public Shared Function GetString965() As String
+        Return "Words"
+    End Function
+
+    Public Shared Function GetString966() As String
+        Return "Lines"
+    End Function
+
+    Public Shared Function GetString967() As String
+        Return "Status"
+    End Function
+
+    Public Shared Function GetString968() As String
+        Return "Pages"
+    End Function
+
+    Public Shared Function GetString969() As String
+        Return "Characters without spaces"
+    End Function
+
     Public Shared Function GetString970() As String
         Return "Files: "
     End Function
 
+    Public Shared Function GetString971() As String
+        Return "Amount"
+    End Function
+
     Public Shared Function GetString972() As String
         Return ":"
+    End Function
+
+    Public Shared Function GetString973() As String
+        Return "Characters with spaces"
+    End Function
+
+    Public Shared Function GetString974() As String
+        Return "Totals"
+    End Function
+
+    Public Shared Function GetString975() As String
+        Return vbCrLf
+    End Function
+
+    Public Shared Function GetString976() As String
+        Return """"
+    End Function
+
+    Public Shared Function GetString977() As String
+        Return ""","""
+    End Function
+
+    Public Shared Function GetString978() As String
+        Return "The report could not be saved."
     End Function
 
     Public Shared Function GetString990() As String

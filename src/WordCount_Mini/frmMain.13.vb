@@ -388,7 +388,57 @@ Partial Public Class frmMain
         pb1.Visible = False
     End Sub
 
+    ''' <summary>
+    ''' Writes every row of the list (each column) and the totals passed in to a file under the
+    ''' local application data folder and opens it: rich text for Word (isDupe False), or
+    ''' comma-separated values for Excel (isDupe True).
+    ''' </summary>
     Private Sub exportProjectStats(ByVal isDupe As Boolean, ByVal list As ListView, ByVal amount As Double, ByVal words As String, ByVal lines As String, ByVal pages As String, ByVal characters As String, ByVal charactersWithSpaces As String)
+        Dim Pt As String = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData)
+        ' Both follow the list's columns; the totals have no path and no status.
+        Dim captions As String() = {StringTable.GetString963(), StringTable.GetString964(), StringTable.GetString965(), StringTable.GetString966(), StringTable.GetString967(), StringTable.GetString968(), StringTable.GetString969(), StringTable.GetString971(), StringTable.GetString973()}
+        Dim totals As String() = {StringTable.GetString974(), StringTable.GetString81(), words, lines, StringTable.GetString81(), pages, characters, CStr(amount), charactersWithSpaces}
+        Dim report As String
+        Dim fileName As String
+        If isDupe Then
+            ' One quoted line per row: the captions, each row's nine columns, then the totals.
+            Dim sep As String = StringTable.GetString977()
+            report = StringTable.GetString976() + String.Join(sep, captions) + StringTable.GetString976() + StringTable.GetString975()
+            For Each row As ListViewItem In list.Items
+                report = report + StringTable.GetString976() + String.Join(sep, row.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(cell) cell.Text)) + StringTable.GetString976() + StringTable.GetString975()
+            Next
+            report = report + StringTable.GetString976() + String.Join(sep, totals) + StringTable.GetString976() + StringTable.GetString975()
+            fileName = Pt + StringTable.GetString961()
+        Else
+            ' A title, then a block per row (file name, then a caption and value per column) and a
+            ' block of the totals.
+            report = StringTable.GetString962()
+            For Each row As ListViewItem In list.Items
+                report = report + StringTable.GetString955() + StringTable.GetString955() + row.Text
+                For c As Integer = 1 To 8
+                    report = report + StringTable.GetString955() + captions(c) + StringTable.GetString972() + StringTable.GetString878() + row.SubItems(c).Text
+                Next
+            Next
+            report = report + StringTable.GetString955() + StringTable.GetString955() + totals(0)
+            For c As Integer = 2 To 8
+                If c <> 4 Then report = report + StringTable.GetString955() + captions(c) + StringTable.GetString972() + StringTable.GetString878() + totals(c)
+            Next
+            fileName = Pt + StringTable.GetString960()
+        End If
+        Try
+            If isDupe Then
+                WriteAllText(fileName, report, System.Text.Encoding.UTF8)
+            Else
+                ' SaveFile without a stream type writes rich text format.
+                Using rtf As New RichTextBox
+                    rtf.Text = report
+                    rtf.SaveFile(fileName)
+                End Using
+            End If
+            Process.Start(fileName)
+        Catch
+            MsgBox(StringTable.GetString978(), vbCritical)
+        End Try
     End Sub
 End Class
 End Namespace
