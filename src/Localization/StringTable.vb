@@ -925,6 +925,10 @@ Public Class StringTable
         Return "The report could not be saved."
     End Function
 
+    Public Shared Function GetString979() As String
+        Return "xdg-open"
+    End Function
+
     Public Shared Function GetString990() As String
         Return " only"
     End Function
