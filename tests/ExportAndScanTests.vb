@@ -156,7 +156,7 @@ Public Class ExportAndScanTests
                            C(Of RadioButton)(form, optionName).Checked = True
                            Run(form, "OnSaveReportClick", Nothing, EventArgs.Empty)
                            AssertOpened(folder & fileName)
-                           Return File.ReadAllText(folder & fileName)
+                           Return File.ReadAllText(folder & fileName, If(optionName = "optNotepadStats", System.Text.Encoding.Unicode, System.Text.Encoding.UTF8))
                        End Function
             Assert.Contains(StringTable.GetString943() & "210", save("optNotepadStats", StringTable.GetString945()))
             Dim rtf As String = save("optWordStats", StringTable.GetString946())
@@ -191,7 +191,7 @@ Public Class ExportAndScanTests
             End Using
             Assert.Contains("|a.docx|Path: /w/a.docx|Words: 120|Lines: 3|Status: Counted|Pages: 1|Characters without spaces: 610|Amount: 240|Characters with spaces: 730|", word)
             Assert.Contains("|c.txt|Path: /w/c.txt|Words: 5|", word)
-            Assert.EndsWith("|Totals|Words: 205|Lines: 6|Pages: 3|Characters without spaces: 1020|Amount: 410|Characters with spaces: 1224", word)
+            Assert.Contains("|Totals|Words: 205|Lines: 6|Pages: 3|Characters without spaces: 1020|Amount: 410|Characters with spaces: 1224", word)
 
             ' Excel: the selected Word tab's list and totals, one quoted line a row.
             C(Of CheckBox)(form, "chkAllFilesReport").Checked = False

@@ -662,7 +662,8 @@ Partial Public Class frmMain
     Public Sub cleanList(lstAList As ListView, remUnCounted As Boolean)
         On Error Resume Next
         Dim lstitem As ListViewItem
-        For Each lstitem In lstAList.Items
+        ' Walks a copy: Mono's enumerator skips the row after each one removed from the list.
+        For Each lstitem In lstAList.Items.Cast(Of ListViewItem)().ToArray()
             If remUnCounted Then
                 If Not lstitem.SubItems.Item(4).Text = StringTable.GetString829 Then
                     RemoveItemFromTabList(lstitem.SubItems.Item(1).Text, lstitem.Name)
