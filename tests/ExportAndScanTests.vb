@@ -15,6 +15,7 @@ Public Class ExportAndScanTests
 
     Shared Sub New()
         Directory.CreateDirectory(DataDir)
+        Directory.CreateDirectory(Path.Combine(Root, "bin"))
         Dim opener As String = Path.Combine(Root, "bin", "xdg-open")
         File.WriteAllText(opener, "#!/bin/sh" & vbLf & "echo ""$1"" >> """ & OpenedLog & """" & vbLf)
         Process.Start("chmod", "+x " & opener).WaitForExit()

@@ -401,11 +401,12 @@ Partial Public Class frmMain
         Dim report As String
         Dim fileName As String
         If isDupe Then
-            ' One quoted line per row: the captions, each row's nine columns, then the totals.
+            ' One quoted line per row: the captions, each row's nine columns (a row holds one more,
+            ' empty), then the totals.
             Dim sep As String = StringTable.GetString977()
             report = StringTable.GetString976() + String.Join(sep, captions) + StringTable.GetString976() + StringTable.GetString975()
             For Each row As ListViewItem In list.Items
-                report = report + StringTable.GetString976() + String.Join(sep, row.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(cell) cell.Text)) + StringTable.GetString976() + StringTable.GetString975()
+                report = report + StringTable.GetString976() + String.Join(sep, row.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Take(captions.Length).Select(Function(cell) cell.Text)) + StringTable.GetString976() + StringTable.GetString975()
             Next
             report = report + StringTable.GetString976() + String.Join(sep, totals) + StringTable.GetString976() + StringTable.GetString975()
             fileName = Pt + StringTable.GetString961()
