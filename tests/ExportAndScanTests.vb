@@ -131,11 +131,13 @@ Public Class ExportAndScanTests
     Public Sub CleanListRemovesRowsNotCountedOrRowsOfAmountZero()
         Using form As frmMain = NewForm()
             Dim counted As String = StringTable.GetString829()
-            AddCounted(form, {New Object() {"/w/a.docx", 1, 1, counted, 1, 1, 5, 1}, New Object() {"/w/b.docx", 0, 0, "", 0, 0, 0, 0}, New Object() {"/w/c.txt", 0, 0, counted, 0, 0, 0, 0}})
+            ' Rows to remove stand next to each other, so a walk that skips a row after a removal fails.
+            AddCounted(form, {New Object() {"/w/b.docx", 0, 0, "", 0, 0, 0, 0}, New Object() {"/w/c.txt", 0, 0, "", 0, 0, 0, 0}, New Object() {"/w/a.docx", 1, 1, counted, 1, 1, 5, 1},
+                              New Object() {"/w/d.txt", 0, 0, counted, 0, 0, 0, 0}, New Object() {"/w/e.txt", 0, 0, counted, 0, 0, 0, 0}})
             Dim results As ListView = C(Of ListView)(form, "ResultsList")
             C(Of RadioButton)(form, "WordsRadio").Checked = True
             Run(form, "OnCleanListClick", Nothing, EventArgs.Empty)
-            Assert.Equal({"/w/a.docx", "/w/c.txt"}, Keys(results))
+            Assert.Equal({"/w/a.docx", "/w/d.txt", "/w/e.txt"}, Keys(results))
             Assert.Equal({"/w/a.docx"}, Keys(C(Of ListView)(form, "lstWordFiles")))
             C(Of RadioButton)(form, "LinesRadio").Checked = True
             Run(form, "OnCleanListClick", Nothing, EventArgs.Empty)
