@@ -230,7 +230,7 @@ Partial Public Class frmMain
         If optNotepadStats.Checked Then
             If Exists(Pt + StringTable.GetString945()) Then Delete(Pt + StringTable.GetString945())
             txtTemp.SaveFile(Pt + StringTable.GetString945(), RichTextBoxStreamType.UnicodePlainText)
-            Process.Start(Pt + StringTable.GetString945())
+            OpenWrittenFile(Pt + StringTable.GetString945())
         Else
             If optWordStats.Checked Then
                 Try
@@ -246,7 +246,7 @@ Partial Public Class frmMain
                 Try
                     ' SaveFile without a stream type writes rich text format.
                     txtTemp.SaveFile(Pt + StringTable.GetString946())
-                    Process.Start(Pt + StringTable.GetString946())
+                    OpenWrittenFile(Pt + StringTable.GetString946())
                 Catch
                     MsgBox(StringTable.GetString951(), vbCritical)
                 End Try
@@ -265,7 +265,7 @@ Partial Public Class frmMain
                 fileOutStream.Write(txtTemp.Text)
                 fileOutStream.Close()
                 out.Close()
-                Process.Start(Pt + StringTable.GetString952())
+                OpenWrittenFile(Pt + StringTable.GetString952())
             End If
         End If
     End Sub
@@ -388,7 +388,70 @@ Partial Public Class frmMain
         pb1.Visible = False
     End Sub
 
+    ''' <summary>
+    ''' Writes every row of the list (each column) and the totals passed in to a file under the
+    ''' local application data folder and opens it: rich text for Word (isDupe False), or
+    ''' comma-separated values for Excel (isDupe True).
+    ''' </summary>
     Private Sub exportProjectStats(ByVal isDupe As Boolean, ByVal list As ListView, ByVal amount As Double, ByVal words As String, ByVal lines As String, ByVal pages As String, ByVal characters As String, ByVal charactersWithSpaces As String)
+        Dim Pt As String = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData)
+        ' Both follow the list's columns; the totals have no path and no status.
+        Dim captions As String() = {StringTable.GetString963(), StringTable.GetString964(), StringTable.GetString965(), StringTable.GetString966(), StringTable.GetString967(), StringTable.GetString968(), StringTable.GetString969(), StringTable.GetString971(), StringTable.GetString973()}
+        Dim totals As String() = {StringTable.GetString974(), StringTable.GetString81(), words, lines, StringTable.GetString81(), pages, characters, CStr(amount), charactersWithSpaces}
+        Dim report As String
+        Dim fileName As String
+        If isDupe Then
+            ' One quoted line per row: the captions, each row's nine columns (a row holds one more,
+            ' empty), then the totals.
+            Dim sep As String = StringTable.GetString977()
+            report = StringTable.GetString976() + String.Join(sep, captions) + StringTable.GetString976() + StringTable.GetString975()
+            For Each row As ListViewItem In list.Items
+                report = report + StringTable.GetString976() + String.Join(sep, row.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Take(captions.Length).Select(Function(cell) cell.Text)) + StringTable.GetString976() + StringTable.GetString975()
+            Next
+            report = report + StringTable.GetString976() + String.Join(sep, totals) + StringTable.GetString976() + StringTable.GetString975()
+            fileName = Pt + StringTable.GetString961()
+        Else
+            ' A title, then a block per row (file name, then a caption and value per column) and a
+            ' block of the totals.
+            report = StringTable.GetString962()
+            For Each row As ListViewItem In list.Items
+                report = report + StringTable.GetString955() + StringTable.GetString955() + row.Text
+                For c As Integer = 1 To 8
+                    report = report + StringTable.GetString955() + captions(c) + StringTable.GetString972() + StringTable.GetString878() + row.SubItems(c).Text
+                Next
+            Next
+            report = report + StringTable.GetString955() + StringTable.GetString955() + totals(0)
+            For c As Integer = 2 To 8
+                If c <> 4 Then report = report + StringTable.GetString955() + captions(c) + StringTable.GetString972() + StringTable.GetString878() + totals(c)
+            Next
+            fileName = Pt + StringTable.GetString960()
+        End If
+        Try
+            If isDupe Then
+                WriteAllText(fileName, report, System.Text.Encoding.UTF8)
+            Else
+                ' SaveFile without a stream type writes rich text format.
+                Using rtf As New RichTextBox
+                    rtf.Text = report
+                    rtf.SaveFile(fileName)
+                End Using
+            End If
+            OpenWrittenFile(fileName)
+        Catch
+            MsgBox(StringTable.GetString978(), vbCritical)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Opens a written file with the program the desktop gives its type. Mono cannot hand a document
+    ''' to the desktop itself (it throws), so there the desktop's opener is started with the file.
+    ''' </summary>
+    Private Sub OpenWrittenFile(ByVal fileName As String)
+        Try
+            Process.Start(fileName)
+        Catch ex As System.ComponentModel.Win32Exception
+            Process.Start(StringTable.GetString979(), StringTable.GetString976() + fileName + StringTable.GetString976())
+        End Try
     End Sub
 End Class
 End Namespace
