@@ -2,9 +2,6 @@ Imports System.IO
 Imports Localization
 Imports WordCount_Mini
 
-' Under Mono, forms made on two test threads at once hang the run: test classes go one after another.
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-
 ''' <summary>
 ''' Folder scan, pricing, clean list, statistics and report export, through frmMain's own handlers.
 ''' Written files land under XDG_DATA_HOME (Mono's LocalApplicationData), and a stand-in xdg-open

@@ -1,5 +1,8 @@
 Imports System.Reflection
 
+' Under Mono, forms made on two test threads at once hang the run: test classes go one after another.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Reaches the private members of the program's forms, as their own handlers do. Forms are
 ''' disposed, never closed: closing asks a question in a message box.
