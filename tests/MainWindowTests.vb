@@ -71,6 +71,8 @@ Public Class MainWindowTests
             Assert.False(List(form, "ResultsList").Items.ContainsKey(FilePath("a.docx")))
             Assert.Equal(0, List(form, "lstWordFiles").Items.Count)
             Assert.True(List(form, "lstOtherFiles").Items.ContainsKey(FilePath("b.txt")))
+            Run(form, "OnKeyDownHandler", List(form, "ResultsList"), New KeyEventArgs(Keys.Down))
+            Assert.Equal("1", CType(Part(form, "HintLabel"), Label).Text)
         End Using
     End Sub
 

@@ -1186,7 +1186,7 @@ Public Class StringTable
     End Function
 
     Public Shared Function GetString970() As String
-        Return "Files: "
+        Return ""
     End Function
 
     Public Shared Function GetString971() As String
