@@ -211,4 +211,18 @@ Public Class ExportAndScanTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ADoubleClickedRowAndTheHomePageReachTheDesktopsOpener()
+        Using form As frmMain = NewForm()
+            form.Show()
+            AddCounted(form, {New Object() {"/w/open me.docx", 1, 1, "", 1, 1, 1, 1}})
+            Dim list As ListView = C(Of ListView)(form, "ResultsList")
+            list.Items(0).Selected = True
+            Run(form, "OpenSelectedLink", list, New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0))
+            AssertOpened("/w/open me.docx")
+        End Using
+        App.Licensing.LicenseManager.OpenHomePage()
+        AssertOpened(StringTable.GetString1014())
+    End Sub
+
 End Class

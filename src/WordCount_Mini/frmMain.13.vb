@@ -230,7 +230,7 @@ Partial Public Class frmMain
         If optNotepadStats.Checked Then
             If Exists(Pt + StringTable.GetString945()) Then Delete(Pt + StringTable.GetString945())
             txtTemp.SaveFile(Pt + StringTable.GetString945(), RichTextBoxStreamType.UnicodePlainText)
-            OpenWrittenFile(Pt + StringTable.GetString945())
+            OpenWithDesktop(Pt + StringTable.GetString945())
         Else
             If optWordStats.Checked Then
                 Try
@@ -246,7 +246,7 @@ Partial Public Class frmMain
                 Try
                     ' SaveFile without a stream type writes rich text format.
                     txtTemp.SaveFile(Pt + StringTable.GetString946())
-                    OpenWrittenFile(Pt + StringTable.GetString946())
+                    OpenWithDesktop(Pt + StringTable.GetString946())
                 Catch
                     MsgBox(StringTable.GetString951(), vbCritical)
                 End Try
@@ -265,7 +265,7 @@ Partial Public Class frmMain
                 fileOutStream.Write(txtTemp.Text)
                 fileOutStream.Close()
                 out.Close()
-                OpenWrittenFile(Pt + StringTable.GetString952())
+                OpenWithDesktop(Pt + StringTable.GetString952())
             End If
         End If
     End Sub
@@ -436,17 +436,17 @@ Partial Public Class frmMain
                     rtf.SaveFile(fileName)
                 End Using
             End If
-            OpenWrittenFile(fileName)
+            OpenWithDesktop(fileName)
         Catch
             MsgBox(StringTable.GetString978(), vbCritical)
         End Try
     End Sub
 
     ''' <summary>
-    ''' Opens a written file with the program the desktop gives its type. Mono cannot hand a document
-    ''' to the desktop itself (it throws), so there the desktop's opener is started with the file.
+    ''' Opens a file or web address with the program the desktop gives it. Mono cannot hand either to
+    ''' the desktop itself (it throws), so there the desktop's opener is started with it.
     ''' </summary>
-    Private Sub OpenWrittenFile(ByVal fileName As String)
+    Friend Shared Sub OpenWithDesktop(ByVal fileName As String)
         Try
             Process.Start(fileName)
         Catch ex As System.ComponentModel.Win32Exception

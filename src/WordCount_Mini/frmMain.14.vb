@@ -275,7 +275,7 @@ Partial Public Class frmMain
         ' nothing starts.
         On Error Resume Next
         ' Column 1 text is passed to the shell, which opens it with its associated program.
-        Process.Start(ResultsList.Items.Item(ResultsList.SelectedIndices.Item(0)).SubItems.Item(1).Text)
+        OpenWithDesktop(ResultsList.Items.Item(ResultsList.SelectedIndices.Item(0)).SubItems.Item(1).Text)
     End Sub
 
     Private Sub GoToTabTwo(sender As System.Object, e As System.EventArgs)

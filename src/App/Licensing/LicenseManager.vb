@@ -478,7 +478,7 @@ Class LicenseManager
 
     Friend Shared Sub OpenHomePage()
         Try
-            Process.Start(AppState.ProductVersion)
+            WordCount_Mini.frmMain.OpenWithDesktop(AppState.ProductVersion)
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
@@ -486,7 +486,7 @@ Class LicenseManager
 
     Friend Shared Sub OpenSupportPage()
         Try
-            Process.Start(AppState.BuildNumber)
+            WordCount_Mini.frmMain.OpenWithDesktop(AppState.BuildNumber)
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
