@@ -1,5 +1,6 @@
-' Part of the Office stand-ins (Excel.vb, PowerPoint.vb): reads the parts of an Office Open XML
-' package (.xlsx, .pptx) and the 1-based collections that Office's automation objects hand out.
+' Part of the Office stand-ins (Word.vb, Excel.vb, PowerPoint.vb): reads the parts of an Office
+' Open XML package (.docx, .xlsx, .pptx) and the 1-based collections that Office's automation
+' objects hand out.
 Imports System.IO
 Imports System.IO.Compression
 Imports System.Xml.Linq

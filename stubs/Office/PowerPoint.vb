@@ -22,7 +22,6 @@ Public Class Presentations
 End Class
 
 Public Class Presentation
-    Private Shared ReadOnly P As XNamespace = "http://schemas.openxmlformats.org/presentationml/2006/main"
     Private ReadOnly _slides As New Items()
     Public Property SlideMaster As Slide
     Public Property NotesMaster As Slide
@@ -33,7 +32,7 @@ Public Class Presentation
         Dim package As New OpenXmlPackage(path)
         Dim name As String = package.Related("/", Nothing, "/officeDocument")
         Dim parts As Func(Of String, List(Of Slide)) =
-            Function(list) package.Part(name).Root.Elements(P + list).Elements().Select(Function(id) New Slide(package.Part(package.Related(name, id.Attribute(OpenXmlPackage.R + "id").Value)))).ToList()
+            Function(list) package.Part(name).Root.Elements(Shape.P + list).Elements().Select(Function(id) New Slide(package.Part(package.Related(name, id.Attribute(OpenXmlPackage.R + "id").Value)))).ToList()
         _slides.List.AddRange(parts("sldIdLst"))
         ' A missing notes or handout master reads as one without shapes.
         SlideMaster = If(parts("sldMasterIdLst").FirstOrDefault(), New Slide(Nothing))

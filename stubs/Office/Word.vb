@@ -1,7 +1,6 @@
 ' Stand-in for Word's automation object (ProgID Word.Application): opens a document and gives
 ' its word and character statistics. A .docx is read from its word/document.xml part (each
 ' paragraph one line); any other file is read as text.
-Imports System.IO.Compression
 Imports System.Runtime.InteropServices
 Imports System.Xml.Linq
 
@@ -52,13 +51,10 @@ Public Class WordDocument
 
     Friend Sub New(ByVal path As String, ByVal encoding As Text.Encoding)
         If IO.Path.GetExtension(path).ToLower() = ".docx" Then
-            Using zip As New ZipArchive(IO.File.OpenRead(path))
-                Dim w As XNamespace = "http://schemas.openxmlformats.org/wordprocessingml/2006/main"
-                Dim body As XDocument = XDocument.Load(zip.GetEntry("word/document.xml").Open())
-                For Each paragraph In body.Descendants(w + "p")
-                    _lines.Add(String.Concat(paragraph.Descendants().Select(Function(e) If(e.Name = w + "t", e.Value, If(e.Name = w + "tab", vbTab, "")))))
-                Next
-            End Using
+            Dim w As XNamespace = "http://schemas.openxmlformats.org/wordprocessingml/2006/main"
+            For Each paragraph In New OpenXmlPackage(path).Part("/word/document.xml").Descendants(w + "p")
+                _lines.Add(String.Concat(paragraph.Descendants().Select(Function(e) If(e.Name = w + "t", e.Value, If(e.Name = w + "tab", vbTab, "")))))
+            Next
         Else
             _lines.AddRange(IO.File.ReadAllLines(path, encoding))
         End If
