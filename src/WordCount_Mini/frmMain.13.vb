@@ -446,11 +446,11 @@ Partial Public Class frmMain
     ''' Opens a file or web address with the program the desktop gives it. Mono cannot hand either to
     ''' the desktop itself (it throws), so there the desktop's opener is started with it.
     ''' </summary>
-    Friend Shared Sub OpenWithDesktop(ByVal fileName As String)
+    Friend Shared Sub OpenWithDesktop(ByVal target As String)
         Try
-            Process.Start(fileName)
+            Process.Start(target)
         Catch ex As System.ComponentModel.Win32Exception
-            Process.Start(StringTable.GetString979(), StringTable.GetString976() + fileName + StringTable.GetString976())
+            Process.Start(StringTable.GetString979(), StringTable.GetString976() + target + StringTable.GetString976())
         End Try
     End Sub
 End Class
