@@ -70,6 +70,13 @@ Public Class ExportAndScanTests
             Directory.CreateDirectory(Path.GetDirectoryName(Path.Combine(dir, f)))
             File.WriteAllText(Path.Combine(dir, f), "x")
         Next
+        ' A folder whose files cannot be read, here because its path is too long, is passed over.
+        Dim deep As String = Path.Combine(dir, "deep")
+        Do Until deep.Length > 3850
+            deep = Path.Combine(deep, New String("d"c, 200))
+        Loop
+        Directory.CreateDirectory(deep)
+        Process.Start(New ProcessStartInfo("mkdir", New String("e"c, 250)) With {.WorkingDirectory = deep, .UseShellExecute = False}).WaitForExit()
         Dim scan = Function(ticks As String(), pattern As String, allDirectories As Boolean) As String()
                        Dim form As frmMain = NewForm()
                        Try

@@ -180,19 +180,23 @@ Partial Public Class frmMain
             If optAllDirectories.Checked = False Then
                 ' The marker from GetString798 is swapped for GetString799 before the pattern
                 ' reaches GetFiles.
-                _foundFiles = GetAllFiles.CustomDirectory.GetFiles(lblSelectedDir.Text, Searchdot.Replace(StringTable.GetString798(), StringTable.GetString799()), DirectoryOption)
-                If _foundFiles.Length > 0 Then
-                    ' The worker's DoWork reads _foundFiles, so the field must not change until
-                    ' the worker finishes.
-                    backgroundWorker1.RunWorkerAsync()
-                    ' Waiting here keeps the UI responsive and makes sure the worker is idle
-                    ' before the next RunWorkerAsync, which throws if it is still busy.
-                    Do While backgroundWorker1.IsBusy = True
-                        Application.DoEvents()
-                    Loop
-                    _foundFiles = Nothing
+                Try
+                    _foundFiles = GetAllFiles.CustomDirectory.GetFiles(lblSelectedDir.Text, Searchdot.Replace(StringTable.GetString798(), StringTable.GetString799()), DirectoryOption)
+                    If _foundFiles.Length > 0 Then
+                        ' The worker's DoWork reads _foundFiles, so the field must not change until
+                        ' the worker finishes.
+                        backgroundWorker1.RunWorkerAsync()
+                        ' Waiting here keeps the UI responsive and makes sure the worker is idle
+                        ' before the next RunWorkerAsync, which throws if it is still busy.
+                        Do While backgroundWorker1.IsBusy = True
+                            Application.DoEvents()
+                        Loop
+                        _foundFiles = Nothing
 
-                End If
+                    End If
+                Catch ex As Exception
+                    ' A folder whose files cannot be read lists nothing.
+                End Try
             Else
                 ' Breadth-first walk: irMainArray works as a queue that grows as subfolders are
                 ' found, and initialListLength tracks its size, so the loop ends when index
@@ -221,6 +225,8 @@ Partial Public Class frmMain
                             _foundFiles = Nothing
 
                         End If
+                    Catch ex As Exception
+                        ' A folder whose files cannot be read is skipped, so the scan goes on.
                     Finally
                         ' index advances even when GetFiles throws.
                         index = index + 1
