@@ -59,6 +59,8 @@ Partial Public Class frmMain
             ' as failed.
             SetControlText2(ResultsList, _selectedItem.SubItems(4), ex.Message)
             _hasError = True
+            ' A document the failure left open is released as after a count.
+            releaseObjects()
             ' Set culture back to what the user has it set to
             Threading.Thread.CurrentThread.CurrentCulture = CurrentCulture
         End Try

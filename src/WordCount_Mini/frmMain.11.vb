@@ -86,6 +86,9 @@ Namespace WordCount_Mini
                 ' Only this outer handler sets the error flag; failures in single parts never mark
                 ' the file as failed.
                 _hasError = True
+                ' A document the failure left open is closed, so none stays in the reused
+                ' application object.
+                If document IsNot Nothing Then CallByName(document, StringTable.GetString179(), CallType.Method)
             End Try
         End Sub
 

@@ -51,6 +51,11 @@ Partial Public Class frmMain
             ' The error goes into column 4 of the current row. The flag stays set for the caller.
             Me.SetControlText2(ResultsList, _selectedItem.SubItems(4), ex.Message)
             _hasError = True
+            ' A document the failure left open is closed, so none stays in the reused instance.
+            Try
+                CallByName(CallByName(_comRange, StringTable.GetString869(), CallType.Get), StringTable.GetString179(), CallType.Method)
+            Catch closeEx As Exception
+            End Try
         End Try
     End Sub
 
@@ -59,10 +64,11 @@ Partial Public Class frmMain
 
         ResetTotals()
 
+        Dim oDoc As org.pdfbox.pdmodel.PDDocument = Nothing
         Try
             ' Totals were reset before the try, so a file that fails here leaves partial counts
             ' and skips the averages.
-            Dim oDoc = org.pdfbox.pdmodel.PDDocument.load(_filePath)
+            oDoc = org.pdfbox.pdmodel.PDDocument.load(_filePath)
 
             Dim numberOfPages = oDoc.getNumberOfPages()
             Dim pagenum = 0
@@ -98,6 +104,9 @@ Partial Public Class frmMain
         Catch ex As Exception
             Me.SetControlText2(ResultsList, _selectedItem.SubItems(4), ex.Message)
             _hasError = True
+        Finally
+            ' Closed after a count or a failure alike, so no document keeps its file.
+            If oDoc IsNot Nothing Then oDoc.close()
         End Try
     End Sub
 #End Region

@@ -391,6 +391,8 @@ Partial Public Class frmMain
             SetControlText2(ResultsList, _selectedItem.SubItems(4), ex.Message)
             LogError(_outputFormat, ex.Message)
             _hasError = True
+            ' A document the failure left open is released as after a count.
+            releaseObjects()
         End Try
     End Sub
 

@@ -10,6 +10,9 @@ Public Class PDDocument
     Public Shared Function load(ByVal path As String) As PDDocument
         Return New PDDocument() With {.Document = PdfDocument.Open(IO.File.ReadAllBytes(path))}
     End Function
+    Public Sub close()
+        Document.Dispose()
+    End Sub
     Public Function getNumberOfPages() As Integer
         Return Document.NumberOfPages
     End Function
