@@ -44,7 +44,7 @@ Friend Class ColumnSorter
             ' Each pair is typed separately: "10" and "9" compare as numbers (10 > 9), while "10"
             ' and "x" fall back to text.
             If IsNumeric(textX) And IsNumeric(textY) Then
-                Return Val(textX).CompareTo(Val(textY))
+                Return CDbl(textX).CompareTo(CDbl(textY))
             ElseIf IsDate(textX) And IsDate(textY) Then
                 Return DateTime.Parse(textX).CompareTo(DateTime.Parse(textY))
             Else
@@ -53,7 +53,7 @@ Friend Class ColumnSorter
         Else
             ' Descending swaps the operands instead of negating the result.
             If IsNumeric(textX) And IsNumeric(textY) Then
-                Return Val(textY).CompareTo(Val(textX))
+                Return CDbl(textY).CompareTo(CDbl(textX))
             ElseIf IsDate(textX) And IsDate(textY) Then
                 Return DateTime.Parse(textY).CompareTo(DateTime.Parse(textX))
             Else
