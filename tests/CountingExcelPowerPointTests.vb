@@ -21,7 +21,7 @@ Public Class CountingExcelPowerPointTests
     Private Shared Function Count(ByVal file As String, ByVal tab As String, ByVal totals() As String, Optional ByVal shapes As Boolean = False) As String()
         Using form As New frmMain()
             form.Show()
-            CType(Part(form, "SkipStopWordsCheck"), CheckBox).Checked = shapes
+            CType(Part(form, "chkExcelShapes"), CheckBox).Checked = shapes
             SetPart(form, "_foundFiles", New String() {file})
             Run(form, "LoadSelectedFiles")
             Run(form, "StartProcessing")

@@ -72,7 +72,7 @@ Public Class CountingWordPdfTests
             Assert.Equal("4/20/23", Figures(form.ResultsList, pub))
             Assert.Equal("4/20/23", Figures(form.lstPublisherFiles, pub))
             Assert.Equal("4/20/23", Totals(form, "lblWordsPub", "lblCharsPub", "lblCharsSpPub"))
-            Assert.Equal("23/100/117", Totals(form, "ErrorLabel", "LineCountLabel", "ResultLabel"))
+            Assert.Equal("23/100/117", Totals(form, "lblWords", "lblChars", "lblCharsSp"))
             Assert.All(form.ResultsList.Items.Cast(Of ListViewItem)(), Sub(row) Assert.Equal(Localization.StringTable.GetString829(), row.SubItems(4).Text))
         End Using
     End Sub

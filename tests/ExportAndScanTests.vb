@@ -109,24 +109,24 @@ Public Class ExportAndScanTests
             AddCounted(form, {New Object() {"/w/a.docx", 100, 0, "", 0, 600, 0, 700}, New Object() {"/w/b.txt", 40, 0, "", 0, 250, 0, 300}})
             Dim amounts = Function() C(Of ListView)(form, "ResultsList").Items.Cast(Of ListViewItem)().Select(Function(i) CDbl(i.SubItems(7).Text)).ToArray()
             C(Of TextBox)(form, "txtRate").Text = "3"
-            C(Of ComboBox)(form, "LanguageBox").Text = StringTable.GetString190()
+            C(Of ComboBox)(form, "cmbRateUnit").Text = StringTable.GetString190()
             Run(form, "RefreshAllTotals", Nothing, EventArgs.Empty)
             Assert.Equal({300.0, 120.0}, amounts())
-            Assert.Equal(420.0, CDbl(C(Of Label)(form, "ProgressLabel").Text))
+            Assert.Equal(420.0, CDbl(C(Of Label)(form, "lblAmount").Text))
             Assert.Equal(300.0, CDbl(C(Of Label)(form, "lblAmountDoc").Text))
             Assert.Equal(120.0, CDbl(C(Of Label)(form, "lblAmountOther").Text))
-            C(Of ComboBox)(form, "LanguageBox").Text = StringTable.GetString216()
+            C(Of ComboBox)(form, "cmbRateUnit").Text = StringTable.GetString216()
             Run(form, "RefreshAllTotals", Nothing, EventArgs.Empty)
             Assert.Equal({1800.0, 750.0}, amounts())
 
-            C(Of ComboBox)(form, "FilterBox").Text = StringTable.GetString190()
+            C(Of ComboBox)(form, "cmbLineUnit").Text = StringTable.GetString190()
             C(Of TextBox)(form, "txtLine").Text = "10"
-            C(Of ComboBox)(form, "SortBox").Text = StringTable.GetString216()
+            C(Of ComboBox)(form, "cmbPageUnit").Text = StringTable.GetString216()
             C(Of TextBox)(form, "txtPage").Text = "50"
             Run(form, "RefreshAllStats", Nothing, EventArgs.Empty)
             Dim row As ListViewItem = C(Of ListView)(form, "ResultsList").Items("/w/a.docx")
             Assert.Equal({10.0, 12.0}, {CDbl(row.SubItems(3).Text), CDbl(row.SubItems(5).Text)})
-            Assert.Equal({14.0, 17.0}, {CDbl(C(Of Label)(form, "EncodingLabel").Text), CDbl(C(Of Label)(form, "SizeLabel").Text)})
+            Assert.Equal({14.0, 17.0}, {CDbl(C(Of Label)(form, "lblLines").Text), CDbl(C(Of Label)(form, "lblPages").Text)})
             Assert.Equal({4.0, 5.0}, {CDbl(C(Of Label)(form, "lblLinesOther").Text), CDbl(C(Of Label)(form, "lblPagesOther").Text)})
         End Using
     End Sub
@@ -139,15 +139,15 @@ Public Class ExportAndScanTests
             AddCounted(form, {New Object() {"/w/b.docx", 0, 0, "", 0, 0, 0, 0}, New Object() {"/w/c.txt", 0, 0, "", 0, 0, 0, 0}, New Object() {"/w/a.docx", 1, 1, counted, 1, 1, 5, 1},
                               New Object() {"/w/d.txt", 0, 0, counted, 0, 0, 0, 0}, New Object() {"/w/e.txt", 0, 0, counted, 0, 0, 0, 0}})
             Dim results As ListView = C(Of ListView)(form, "ResultsList")
-            C(Of RadioButton)(form, "WordsRadio").Checked = True
+            C(Of RadioButton)(form, "optRemoveUncounted").Checked = True
             Run(form, "OnCleanListClick", Nothing, EventArgs.Empty)
             Assert.Equal({"/w/a.docx", "/w/d.txt", "/w/e.txt"}, Keys(results))
             Assert.Equal({"/w/a.docx"}, Keys(C(Of ListView)(form, "lstWordFiles")))
-            C(Of RadioButton)(form, "LinesRadio").Checked = True
+            C(Of RadioButton)(form, "optRemoveZeroAmount").Checked = True
             Run(form, "OnCleanListClick", Nothing, EventArgs.Empty)
             Assert.Equal({"/w/a.docx"}, Keys(results))
             Assert.Empty(C(Of ListView)(form, "lstOtherFiles").Items)
-            Assert.Equal("1", C(Of Label)(form, "HintLabel").Text)
+            Assert.Equal("1", C(Of Label)(form, "lblFiles").Text)
         End Using
     End Sub
 
@@ -164,7 +164,7 @@ Public Class ExportAndScanTests
             Dim folder As String = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData)
             Dim save = Function(optionName As String, fileName As String) As String
                            C(Of RadioButton)(form, optionName).Checked = True
-                           Run(form, "OnSaveReportClick", Nothing, EventArgs.Empty)
+                           Run(form, "OnSaveStatsClick", Nothing, EventArgs.Empty)
                            AssertOpened(folder & fileName)
                            Return File.ReadAllText(folder & fileName, If(optionName = "optNotepadStats", System.Text.Encoding.Unicode, System.Text.Encoding.UTF8))
                        End Function
@@ -182,7 +182,7 @@ Public Class ExportAndScanTests
     Public Sub WordAndExcelReportsHoldEveryRowAndTheTotals()
         Using form As frmMain = NewForm()
             AddCounted(form, {New Object() {"/w/a.docx", 120, 3, "Counted", 1, 610, 240, 730}, New Object() {"/w/b.docx", 80, 2, "Counted", 1, 390, 160, 470}, New Object() {"/w/c.txt", 5, 1, "", 1, 20, 10, 24}})
-            Dim labels As String() = {"ErrorLabel", "205", "EncodingLabel", "6", "SizeLabel", "3", "LineCountLabel", "1020", "ResultLabel", "1224", "ProgressLabel", "410",
+            Dim labels As String() = {"lblWords", "205", "lblLines", "6", "lblPages", "3", "lblChars", "1020", "lblCharsSp", "1224", "lblAmount", "410",
                                       "lblWordsDoc", "200", "lblLinesDoc", "5", "lblPagesDoc", "2", "lblCharactersDoc", "1000", "lblCharsSpDoc", "1200", "lblAmountDoc", "400"}
             For i As Integer = 0 To labels.Length - 1 Step 2
                 C(Of Label)(form, labels(i)).Text = labels(i + 1)

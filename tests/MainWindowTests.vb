@@ -53,7 +53,7 @@ Public Class MainWindowTests
         Using form As frmMain = Window("a.docx", "b.txt")
             Dim row As ListViewItem = List(form, "ResultsList").Items(0)
             Dim figures() As Integer = {2, 3, 5, 6, 7, 8}
-            Dim totals() As String = {"ErrorLabel", "EncodingLabel", "SizeLabel", "LineCountLabel", "ProgressLabel", "ResultLabel"}
+            Dim totals() As String = {"lblWords", "lblLines", "lblPages", "lblChars", "lblAmount", "lblCharsSp"}
             Dim wordTotals() As String = {"lblWordsDoc", "lblLinesDoc", "lblPagesDoc", "lblCharactersDoc", "lblAmountDoc", "lblCharsSpDoc"}
             For i As Integer = 0 To 5
                 row.SubItems(figures(i)).Text = CStr(i + 1)
@@ -72,7 +72,7 @@ Public Class MainWindowTests
             Assert.Equal(0, List(form, "lstWordFiles").Items.Count)
             Assert.True(List(form, "lstOtherFiles").Items.ContainsKey(FilePath("b.txt")))
             Run(form, "OnKeyDownHandler", List(form, "ResultsList"), New KeyEventArgs(Keys.Down))
-            Assert.Equal("1", CType(Part(form, "HintLabel"), Label).Text)
+            Assert.Equal("1", CType(Part(form, "lblFiles"), Label).Text)
         End Using
     End Sub
 

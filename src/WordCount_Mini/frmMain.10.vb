@@ -8,13 +8,13 @@ Partial Public Class frmMain
 
 #Region "Variables"
 
-    Private _comApplication As Object
+    Private _excelApp As Object
 
 #End Region
 
 #Region "Execute Count"
 
-    Private Sub ProcessFile()
+    Private Sub CountWithExcel()
 
         ' The counters only ever add, so they must be cleared before each file.
         ResetTotals()
@@ -22,30 +22,30 @@ Partial Public Class frmMain
         ' Switch the thread to a fixed culture while counting
         Dim CurrentCulture As System.Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
         ' The fixed culture governs number formatting during counting, including the string test
-        ' on _totalWords in CountDocumentWords.
+        ' on _totalWords in CountWorkbookWords.
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo(StringTable.GetString886())
 
         Try
 
-            If _comApplication Is Nothing Then
+            If _excelApp Is Nothing Then
 
                 ' The automation instance is created once and reused for later files. Its three
                 ' properties are set only when it is created.
-                _comApplication = CreateObject(StringTable.GetString887(), StringTable.GetString81())
-                CallByName(_comApplication, StringTable.GetString888(), CallType.Let, True)
-                CallByName(_comApplication, StringTable.GetString889(), CallType.Let, False)
-                CallByName(_comApplication, StringTable.GetString844(), CallType.Let, False)
+                _excelApp = CreateObject(StringTable.GetString887(), StringTable.GetString81())
+                CallByName(_excelApp, StringTable.GetString888(), CallType.Let, True)
+                CallByName(_excelApp, StringTable.GetString889(), CallType.Let, False)
+                CallByName(_excelApp, StringTable.GetString844(), CallType.Let, False)
 
             End If
 
-            Dim mCollection As Object = CallByName(_comApplication, StringTable.GetString890(), CallType.Get)
+            Dim mCollection As Object = CallByName(_excelApp, StringTable.GetString890(), CallType.Get)
             ' The three names in the last array label the three values passed, in the same order.
             mCollection.GetType().InvokeMember(StringTable.GetString846(), BindingFlags.InvokeMethod, Nothing, mCollection, New Object() {_filePath, StringTable.GetString81(), False}, Nothing, Nothing, New String() {StringTable.GetString891(), StringTable.GetString892(), StringTable.GetString849()})
 
             ' If this property is Nothing, the totals stay at their reset values and the tab is
             ' not updated.
-            If CallByName(_comApplication, StringTable.GetString893(), CallType.Get) IsNot Nothing Then
-                CountDocumentWords()
+            If CallByName(_excelApp, StringTable.GetString893(), CallType.Get) IsNot Nothing Then
+                CountWorkbookWords()
                 UpdateTabTotals(StringTable.GetString777())
             End If
 
@@ -66,10 +66,10 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub CountDocumentWords()
+    Private Sub CountWorkbookWords()
 
         ' A failing late-bound call skips only its own statement, so that step adds nothing and
-        ' the loop goes on. Errors raised here never reach the Catch in ProcessFile.
+        ' the loop goes on. Errors raised here never reach the Catch in CountWithExcel.
         On Error Resume Next
 
         Dim mListItem As Object
@@ -77,19 +77,19 @@ Partial Public Class frmMain
         Dim mParaText As String
         Dim l As Integer
 
-        For mDoc = 1 To CInt(CallByName(CallByName(CallByName(_comApplication, StringTable.GetString894(), CallType.Get), StringTable.GetString895(), CallType.Get), StringTable.GetString843(), CallType.Get))
+        For mDoc = 1 To CInt(CallByName(CallByName(CallByName(_excelApp, StringTable.GetString894(), CallType.Get), StringTable.GetString895(), CallType.Get), StringTable.GetString843(), CallType.Get))
 
             ' The reads below go through an application-level object rather than sheet mDoc. This
             ' call on mDoc must therefore come first, or every pass would count the same sheet.
-            CallByName(CallByName(_comApplication, StringTable.GetString895(), CallType.Get, mDoc), StringTable.GetString623(), CallType.Method)
+            CallByName(CallByName(_excelApp, StringTable.GetString895(), CallType.Get, mDoc), StringTable.GetString623(), CallType.Method)
 
             ' This text is spliced into the three expressions evaluated below, so all three totals
             ' for the sheet depend on it.
-            mParaText = CStr(CallByName(CallByName(CallByName(CallByName(_comApplication, StringTable.GetString896(), CallType.Get), StringTable.GetString897(), CallType.Get), StringTable.GetString898(), CallType.Get), StringTable.GetString899(), CallType.Get))
+            mParaText = CStr(CallByName(CallByName(CallByName(CallByName(_excelApp, StringTable.GetString896(), CallType.Get), StringTable.GetString897(), CallType.Get), StringTable.GetString898(), CallType.Get), StringTable.GetString899(), CallType.Get))
 
-            _totalWords = _totalWords + CallByName(CallByName(_comApplication, StringTable.GetString896(), CallType.Get), StringTable.GetString139(), CallType.Get, StringTable.GetString900() & mParaText & StringTable.GetString901() & mParaText & StringTable.GetString902() & mParaText & StringTable.GetString903())
+            _totalWords = _totalWords + CallByName(CallByName(_excelApp, StringTable.GetString896(), CallType.Get), StringTable.GetString139(), CallType.Get, StringTable.GetString900() & mParaText & StringTable.GetString901() & mParaText & StringTable.GetString902() & mParaText & StringTable.GetString903())
 
-            ' The culture set in ProcessFile decides how _totalWords formats here. If that text
+            ' The culture set in CountWithExcel decides how _totalWords formats here. If that text
             ' starts with the string-table marker, the word total is zeroed and no further sheets
             ' are read. Totals already added to the two character counts are kept.
             If Mid(_totalWords.ToString, 1, 1) = StringTable.GetString904() Then
@@ -97,15 +97,15 @@ Partial Public Class frmMain
                 Exit For
             End If
 
-            _charactersNoSpaces = _charactersNoSpaces + CallByName(CallByName(_comApplication, StringTable.GetString896(), CallType.Get), StringTable.GetString139(), CallType.Get, StringTable.GetString905() & mParaText & StringTable.GetString906())
-            _charCount2 = _charCount2 + CallByName(CallByName(_comApplication, StringTable.GetString896(), CallType.Get), StringTable.GetString139(), CallType.Get, StringTable.GetString907() & mParaText & StringTable.GetString908())
+            _charactersNoSpaces = _charactersNoSpaces + CallByName(CallByName(_excelApp, StringTable.GetString896(), CallType.Get), StringTable.GetString139(), CallType.Get, StringTable.GetString905() & mParaText & StringTable.GetString906())
+            _charactersWithSpaces = _charactersWithSpaces + CallByName(CallByName(_excelApp, StringTable.GetString896(), CallType.Get), StringTable.GetString139(), CallType.Get, StringTable.GetString907() & mParaText & StringTable.GetString908())
 
-            ' Marker text is added only while SkipStopWordsCheck is ticked.
-            If SkipStopWordsCheck.Checked = True Then
+            ' Marker text is added only while chkExcelShapes is ticked.
+            If chkExcelShapes.Checked = True Then
 
                 ' Only items whose type value is 1, 17, 24 or 21 add to the totals; any other item
                 ' is passed over.
-                For Each mListItem In CallByName(CallByName(_comApplication, StringTable.GetString896(), CallType.Get), StringTable.GetString870(), CallType.Get)
+                For Each mListItem In CallByName(CallByName(_excelApp, StringTable.GetString896(), CallType.Get), StringTable.GetString870(), CallType.Get)
 
                     If CallByName(mListItem, StringTable.GetString875(), CallType.Get) = 1 Or CallByName(mListItem, StringTable.GetString875(), CallType.Get) = 17 Then
 
@@ -115,7 +115,7 @@ Partial Public Class frmMain
                         _totalWords = _totalWords + Len(CallByName(CallByName(CallByName(mListItem, StringTable.GetString871(), CallType.Get), StringTable.GetString216(), CallType.Get), StringTable.GetString877(), CallType.Get)) - Len(Replace(CStr(CallByName(CallByName(CallByName(mListItem, StringTable.GetString871(), CallType.Get), StringTable.GetString216(), CallType.Get), StringTable.GetString877(), CallType.Get)), StringTable.GetString878(), StringTable.GetString81(), 1)) + 1
                         ' Characters without spaces are the marker length after the Replace.
                         _charactersNoSpaces = _charactersNoSpaces + Len(Replace(CStr(CallByName(CallByName(CallByName(mListItem, StringTable.GetString871(), CallType.Get), StringTable.GetString216(), CallType.Get), StringTable.GetString877(), CallType.Get)), StringTable.GetString878(), StringTable.GetString81(), 1))
-                        _charCount2 = _charCount2 + Len(CallByName(CallByName(CallByName(mListItem, StringTable.GetString871(), CallType.Get), StringTable.GetString216(), CallType.Get), StringTable.GetString877(), CallType.Get))
+                        _charactersWithSpaces = _charactersWithSpaces + Len(CallByName(CallByName(CallByName(mListItem, StringTable.GetString871(), CallType.Get), StringTable.GetString216(), CallType.Get), StringTable.GetString877(), CallType.Get))
 
                     End If
 
@@ -126,7 +126,7 @@ Partial Public Class frmMain
                         For l = 1 To CInt(CallByName(CallByName(mListItem, StringTable.GetString909(), CallType.Get), StringTable.GetString843(), CallType.Get))
                             _totalWords = _totalWords + Len(CallByName(CallByName(CallByName(CallByName(mListItem, StringTable.GetString909(), CallType.Get), StringTable.GetString910(), CallType.Get, l), StringTable.GetString876(), CallType.Get), StringTable.GetString877(), CallType.Get)) - Len(Replace(CStr(CallByName(CallByName(CallByName(CallByName(mListItem, StringTable.GetString909(), CallType.Get), StringTable.GetString910(), CallType.Get, l), StringTable.GetString876(), CallType.Get), StringTable.GetString877(), CallType.Get)), StringTable.GetString878(), StringTable.GetString81(), 1)) + 1
                             _charactersNoSpaces = _charactersNoSpaces + Len(Replace(CStr(CallByName(CallByName(CallByName(CallByName(mListItem, StringTable.GetString909(), CallType.Get), StringTable.GetString910(), CallType.Get, l), StringTable.GetString876(), CallType.Get), StringTable.GetString877(), CallType.Get)), StringTable.GetString878(), StringTable.GetString81(), 1))
-                            _charCount2 = _charCount2 + Len(CallByName(CallByName(CallByName(CallByName(mListItem, StringTable.GetString909(), CallType.Get), StringTable.GetString910(), CallType.Get, l), StringTable.GetString876(), CallType.Get), StringTable.GetString877(), CallType.Get))
+                            _charactersWithSpaces = _charactersWithSpaces + Len(CallByName(CallByName(CallByName(CallByName(mListItem, StringTable.GetString909(), CallType.Get), StringTable.GetString910(), CallType.Get, l), StringTable.GetString876(), CallType.Get), StringTable.GetString877(), CallType.Get))
                         Next
 
                     End If
@@ -136,7 +136,7 @@ Partial Public Class frmMain
                         For l = 1 To CInt(CallByName(CallByName(mListItem, StringTable.GetString909(), CallType.Get), StringTable.GetString843(), CallType.Get))
                             _totalWords = _totalWords + Len(CallByName(CallByName(CallByName(CallByName(CallByName(mListItem, StringTable.GetString909(), CallType.Get), StringTable.GetString910(), CallType.Get, l), StringTable.GetString871(), CallType.Get), StringTable.GetString216(), CallType.Get), StringTable.GetString877(), CallType.Get)) - Len(Replace(CStr(CallByName(CallByName(CallByName(CallByName(CallByName(mListItem, StringTable.GetString909(), CallType.Get), StringTable.GetString910(), CallType.Get, l), StringTable.GetString871(), CallType.Get), StringTable.GetString216(), CallType.Get), StringTable.GetString877(), CallType.Get)), StringTable.GetString878(), StringTable.GetString81(), 1)) + 1
                             _charactersNoSpaces = _charactersNoSpaces + Len(Replace(CStr(CallByName(CallByName(CallByName(CallByName(CallByName(mListItem, StringTable.GetString909(), CallType.Get), StringTable.GetString910(), CallType.Get, l), StringTable.GetString871(), CallType.Get), StringTable.GetString216(), CallType.Get), StringTable.GetString877(), CallType.Get)), StringTable.GetString878(), StringTable.GetString81(), 1))
-                            _charCount2 = _charCount2 + Len(CallByName(CallByName(CallByName(CallByName(CallByName(mListItem, StringTable.GetString909(), CallType.Get), StringTable.GetString910(), CallType.Get, l), StringTable.GetString871(), CallType.Get), StringTable.GetString216(), CallType.Get), StringTable.GetString877(), CallType.Get))
+                            _charactersWithSpaces = _charactersWithSpaces + Len(CallByName(CallByName(CallByName(CallByName(CallByName(mListItem, StringTable.GetString909(), CallType.Get), StringTable.GetString910(), CallType.Get, l), StringTable.GetString871(), CallType.Get), StringTable.GetString216(), CallType.Get), StringTable.GetString877(), CallType.Get))
 
                         Next
 
@@ -149,7 +149,7 @@ Partial Public Class frmMain
         Next
 
         ' Averages are computed even after the loop stops early.
-        UpdateAverages()
+        UpdateLinesAndPages()
 
     End Sub
 

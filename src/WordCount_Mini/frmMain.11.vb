@@ -4,9 +4,9 @@ Namespace WordCount_Mini
     Partial Public Class frmMain
         Inherits Form
 
-        Private _comApplication2 As Object
+        Private _powerPointApp As Object
 
-        Private Sub RunWordCount()
+        Private Sub CountWithPowerPoint()
             Dim document As Object = Nothing
             ' Totals are cleared first so each run counts only this file.
             ResetTotals()
@@ -14,14 +14,14 @@ Namespace WordCount_Mini
                 Dim index As Integer
 
                 '-> Create the application object once
-                If _comApplication2 Is Nothing Then
+                If _powerPointApp Is Nothing Then
                     ' The application object is kept in a field and reused by later runs; it is
                     ' created only when none exists yet.
-                    _comApplication2 = CreateObject(StringTable.GetString911(), StringTable.GetString81())
+                    _powerPointApp = CreateObject(StringTable.GetString911(), StringTable.GetString81())
                 End If
 
                 '-> Open the document
-                document = CallByName(CallByName(_comApplication2, StringTable.GetString912(), CallType.Get), StringTable.GetString846(), CallType.Get, _filePath, -1, 0, 0)
+                document = CallByName(CallByName(_powerPointApp, StringTable.GetString912(), CallType.Get), StringTable.GetString846(), CallType.Get, _filePath, -1, 0, 0)
 
                 '-> Count every part of the document
                 For index = 1 To CInt(CallByName(CallByName(document, StringTable.GetString913(), CallType.Get), StringTable.GetString843(), CallType.Get))
@@ -29,8 +29,8 @@ Namespace WordCount_Mini
                     ' parts are still counted.
                     Try
                         Dim story As Object = CallByName(document, StringTable.GetString913(), CallType.Get, index)
-                        TallyDocument(story)
-                        ' The part is written back after counting because TallyDocument takes it
+                        TallyShapes(story)
+                        ' The part is written back after counting because TallyShapes takes it
                         ' ByRef and may replace the reference.
                         CallByName(document, StringTable.GetString913(), CallType.Let, index, story)
                     Catch ex As Exception
@@ -43,19 +43,19 @@ Namespace WordCount_Mini
                     ' guarded on its own for the same reason as above.
                     Try
                         Dim part As Object = CallByName(document, StringTable.GetString914(), CallType.Get)
-                        TallyDocument(part)
+                        TallyShapes(part)
                         CallByName(document, StringTable.GetString914(), CallType.Let, part)
                     Catch ex As Exception
                     End Try
                     Try
                         Dim part As Object = CallByName(document, StringTable.GetString915(), CallType.Get)
-                        TallyDocument(part)
+                        TallyShapes(part)
                         CallByName(document, StringTable.GetString915(), CallType.Let, part)
                     Catch ex As Exception
                     End Try
                     Try
                         Dim part As Object = CallByName(document, StringTable.GetString916(), CallType.Get)
-                        TallyDocument(part)
+                        TallyShapes(part)
                         CallByName(document, StringTable.GetString916(), CallType.Let, part)
                     Catch ex As Exception
                     End Try
@@ -64,7 +64,7 @@ Namespace WordCount_Mini
                         ' True.
                         If CBool(CallByName(document, StringTable.GetString917(), CallType.Get)) Then
                             Dim part As Object = CallByName(document, StringTable.GetString918(), CallType.Get)
-                            TallyDocument(part)
+                            TallyShapes(part)
                             CallByName(document, StringTable.GetString918(), CallType.Let, part)
                         End If
                     Catch ex As Exception
@@ -72,7 +72,7 @@ Namespace WordCount_Mini
                 End If
 
                 '-> Update totals
-                UpdateAverages()
+                UpdateLinesAndPages()
                 ' Averages and report totals are updated only after every part has been added in.
                 UpdateTabTotals(StringTable.GetString778())
 
@@ -92,7 +92,7 @@ Namespace WordCount_Mini
             End Try
         End Sub
 
-        Private Sub TallyDocument(ByRef target As Object)
+        Private Sub TallyShapes(ByRef target As Object)
             ' With Resume Next, a call that fails on one shape or cell moves on to the next
             ' statement, so one unreadable item does not stop the count.
             On Error Resume Next
@@ -109,7 +109,7 @@ Namespace WordCount_Mini
                             ' The length is measured after every occurrence of the GetString878
                             ' text has been removed from the range text.
                             _charactersNoSpaces += Len(Replace(CStr(CallByName(CallByName(textFrame, StringTable.GetString873(), CallType.Get), StringTable.GetString877(), CallType.Get)), StringTable.GetString878(), StringTable.GetString81()))
-                            _charCount2 = _charCount2 + CallByName(CallByName(CallByName(textFrame, StringTable.GetString873(), CallType.Get), StringTable.GetString216(), CallType.Get), StringTable.GetString843(), CallType.Get)
+                            _charactersWithSpaces = _charactersWithSpaces + CallByName(CallByName(CallByName(textFrame, StringTable.GetString873(), CallType.Get), StringTable.GetString216(), CallType.Get), StringTable.GetString843(), CallType.Get)
                             ' The cell's reference is cleared before the next cell is read.
                             textFrame = Nothing
                         Next
@@ -121,7 +121,7 @@ Namespace WordCount_Mini
                     If CBool(CallByName(CallByName(CallByName(target, StringTable.GetString870(), CallType.Get, shapeIndex), StringTable.GetString871(), CallType.Get), StringTable.GetString872(), CallType.Get)) Then
                         _totalWords = _totalWords + CallByName(CallByName(CallByName(CallByName(CallByName(target, StringTable.GetString870(), CallType.Get, shapeIndex), StringTable.GetString871(), CallType.Get), StringTable.GetString873(), CallType.Get), StringTable.GetString190(), CallType.Get), StringTable.GetString843(), CallType.Get)
                         _charactersNoSpaces = _charactersNoSpaces + Len(Replace(CStr(CallByName(CallByName(CallByName(CallByName(target, StringTable.GetString870(), CallType.Get, shapeIndex), StringTable.GetString871(), CallType.Get), StringTable.GetString873(), CallType.Get), StringTable.GetString877(), CallType.Get)), StringTable.GetString878(), StringTable.GetString81()))
-                        _charCount2 = _charCount2 + CallByName(CallByName(CallByName(CallByName(CallByName(target, StringTable.GetString870(), CallType.Get, shapeIndex), StringTable.GetString871(), CallType.Get), StringTable.GetString873(), CallType.Get), StringTable.GetString216(), CallType.Get), StringTable.GetString843(), CallType.Get)
+                        _charactersWithSpaces = _charactersWithSpaces + CallByName(CallByName(CallByName(CallByName(CallByName(target, StringTable.GetString870(), CallType.Get, shapeIndex), StringTable.GetString871(), CallType.Get), StringTable.GetString873(), CallType.Get), StringTable.GetString216(), CallType.Get), StringTable.GetString843(), CallType.Get)
                     End If
                 End If
             Next

@@ -4,26 +4,26 @@ Namespace WordCount_Mini
 Partial Public Class frmMain
     Inherits Form
 
-    Private _comRange As Object
+    Private _publisherApp As Object
 
 #Region "MS Word Functions"
-    Private Sub CountWordsInDocument()
+    Private Sub CountWithPublisher()
         ResetTotals()
 
         Try
 
             ' The automation object is created once and reused for later files. The property set
             ' below runs only at creation.
-            If _comRange Is Nothing Then
-                _comRange = CreateObject(StringTable.GetString924(), StringTable.GetString81())
-                CallByName(CallByName(_comRange, StringTable.GetString893(), CallType.Get), StringTable.GetString844(), CallType.Let, False)
+            If _publisherApp Is Nothing Then
+                _publisherApp = CreateObject(StringTable.GetString924(), StringTable.GetString81())
+                CallByName(CallByName(_publisherApp, StringTable.GetString893(), CallType.Get), StringTable.GetString844(), CallType.Let, False)
             End If
 
-            CallByName(_comRange, StringTable.GetString846(), CallType.Method, _filePath, True, False, 3)
+            CallByName(_publisherApp, StringTable.GetString846(), CallType.Method, _filePath, True, False, 3)
 
-            For i As Integer = 1 To CInt(CallByName(CallByName(CallByName(_comRange, StringTable.GetString869(), CallType.Get), StringTable.GetString193(), CallType.Get), StringTable.GetString843(), CallType.Get))
+            For i As Integer = 1 To CInt(CallByName(CallByName(CallByName(_publisherApp, StringTable.GetString869(), CallType.Get), StringTable.GetString193(), CallType.Get), StringTable.GetString843(), CallType.Get))
 
-                For Each wr As Object In CallByName(CallByName(CallByName(_comRange, StringTable.GetString869(), CallType.Get), StringTable.GetString193(), CallType.Get, i), StringTable.GetString870(), CallType.Get)
+                For Each wr As Object In CallByName(CallByName(CallByName(_publisherApp, StringTable.GetString869(), CallType.Get), StringTable.GetString193(), CallType.Get, i), StringTable.GetString870(), CallType.Get)
                     ' Only ranges of type 1, 17 or 15 are counted. Any other type is skipped.
                     If CallByName(wr, StringTable.GetString875(), CallType.Get) = 1 Or CallByName(wr, StringTable.GetString875(), CallType.Get) = 17 Then
                         ' Words are the separators removed plus one. An 11-character text that is
@@ -31,35 +31,35 @@ Partial Public Class frmMain
                         ' Every counted range adds at least 1, even when empty.
                         _totalWords = _totalWords + Len(CallByName(CallByName(CallByName(wr, StringTable.GetString871(), CallType.Get), StringTable.GetString873(), CallType.Get), StringTable.GetString877(), CallType.Get)) - Len(Replace(CallByName(CallByName(CallByName(wr, StringTable.GetString871(), CallType.Get), StringTable.GetString873(), CallType.Get), StringTable.GetString877(), CallType.Get), StringTable.GetString878(), StringTable.GetString81())) + 1
                         _charactersNoSpaces = _charactersNoSpaces + Len(Replace(CallByName(CallByName(CallByName(wr, StringTable.GetString871(), CallType.Get), StringTable.GetString873(), CallType.Get), StringTable.GetString877(), CallType.Get), StringTable.GetString878(), StringTable.GetString81()))
-                        _charCount2 = _charCount2 + Len(CallByName(CallByName(CallByName(wr, StringTable.GetString871(), CallType.Get), StringTable.GetString873(), CallType.Get), StringTable.GetString877(), CallType.Get))
+                        _charactersWithSpaces = _charactersWithSpaces + Len(CallByName(CallByName(CallByName(wr, StringTable.GetString871(), CallType.Get), StringTable.GetString873(), CallType.Get), StringTable.GetString877(), CallType.Get))
                     End If
                     ' Type 15 reads its text through a different property than types 1 and 17.
                     If CallByName(wr, StringTable.GetString875(), CallType.Get) = 15 Then
                         _totalWords = _totalWords + Len(CallByName(CallByName(wr, StringTable.GetString876(), CallType.Get), StringTable.GetString877(), CallType.Get)) - Len(Replace(CallByName(CallByName(wr, StringTable.GetString876(), CallType.Get), StringTable.GetString877(), CallType.Get), StringTable.GetString878(), StringTable.GetString81())) + 1
                         _charactersNoSpaces = _charactersNoSpaces + Len(Replace(CallByName(CallByName(wr, StringTable.GetString876(), CallType.Get), StringTable.GetString877(), CallType.Get), StringTable.GetString878(), StringTable.GetString81()))
-                        _charCount2 = _charCount2 + Len(CallByName(CallByName(wr, StringTable.GetString876(), CallType.Get), StringTable.GetString877(), CallType.Get))
+                        _charactersWithSpaces = _charactersWithSpaces + Len(CallByName(CallByName(wr, StringTable.GetString876(), CallType.Get), StringTable.GetString877(), CallType.Get))
                     End If
                 Next
 
             Next
 
-            UpdateAverages()
+            UpdateLinesAndPages()
             Me.UpdateTabTotals(StringTable.GetString779())
 
-            CallByName(CallByName(_comRange, StringTable.GetString869(), CallType.Get), StringTable.GetString179(), CallType.Method)
+            CallByName(CallByName(_publisherApp, StringTable.GetString869(), CallType.Get), StringTable.GetString179(), CallType.Method)
         Catch ex As Exception
             ' The error goes into column 4 of the current row. The flag stays set for the caller.
             Me.SetControlText2(ResultsList, _selectedItem.SubItems(4), ex.Message)
             _hasError = True
             ' A document the failure left open is closed, so none stays in the reused instance.
             Try
-                CallByName(CallByName(_comRange, StringTable.GetString869(), CallType.Get), StringTable.GetString179(), CallType.Method)
+                CallByName(CallByName(_publisherApp, StringTable.GetString869(), CallType.Get), StringTable.GetString179(), CallType.Method)
             Catch closeEx As Exception
             End Try
         End Try
     End Sub
 
-    Private Sub CountWordsInPdf(ByRef oWord As Object)
+    Private Sub CountWithPdf(ByRef oWord As Object)
         Dim str As String = StringTable.GetString81()
 
         ResetTotals()
@@ -95,10 +95,10 @@ Partial Public Class frmMain
                 ' adds at least one word.
                 _totalWords += Len(str) - Len(Replace(str, StringTable.GetString878(), StringTable.GetString81())) + 1
                 _charactersNoSpaces += Len(Replace(str, StringTable.GetString878(), StringTable.GetString81()))
-                _charCount2 += Len(str)
+                _charactersWithSpaces += Len(str)
             End While
 
-            UpdateAverages()
+            UpdateLinesAndPages()
             Me.UpdateTabTotals(StringTable.GetString780())
 
         Catch ex As Exception
@@ -118,7 +118,7 @@ Partial Public Class frmMain
     ''' </summary>
     Private Overloads Sub UpdateRowTotal(lvw As ListViewItem)
         Dim currentValue As String
-        currentValue = ReadControlText(LanguageBox)
+        currentValue = ReadControlText(cmbRateUnit)
 
         Try
             Select Case currentValue
@@ -147,7 +147,7 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub UpdateTotalsColumn(lvw As ListView, ItemName As String)
         Dim currentValue As String
-        currentValue = ReadControlText(LanguageBox)
+        currentValue = ReadControlText(cmbRateUnit)
 
         Try
             Select Case currentValue
@@ -156,11 +156,11 @@ Partial Public Class frmMain
                 Case StringTable.GetString216()
                     SetItemValue(lvw, ItemName, 7, CDbl(CStr(_charactersNoSpaces * txtRate.Text)))
                 Case StringTable.GetString217()
-                    SetItemValue(lvw, ItemName, 7, CDbl(CStr(_charCount2 * txtRate.Text)))
+                    SetItemValue(lvw, ItemName, 7, CDbl(CStr(_charactersWithSpaces * txtRate.Text)))
                 Case StringTable.GetString191()
-                    SetItemValue(lvw, ItemName, 7, CDbl(CStr(_averageWordsPerPage * txtRate.Text)))
+                    SetItemValue(lvw, ItemName, 7, CDbl(CStr(_totalLines * txtRate.Text)))
                 Case StringTable.GetString193()
-                    SetItemValue(lvw, ItemName, 7, CDbl(CStr(_averageCharsPerPage * txtRate.Text)))
+                    SetItemValue(lvw, ItemName, 7, CDbl(CStr(_totalPages * txtRate.Text)))
             End Select
         Catch ex As Exception
             MsgBox(ex.Message)

@@ -16,33 +16,33 @@ Partial Public Class frmMain
         Dim tb As Boolean = True
         Dim CurrWC As Double = 0
         Try
-            SetControlText2(ErrorLabel, _selectedItem.SubItems(2), CStr(_totalWords))
+            SetControlText2(lblWords, _selectedItem.SubItems(2), CStr(_totalWords))
             ' CDbl parses the label text with the current culture and throws on empty or
             ' non-numeric text. The outer Catch then shows the message, and every label already
             ' updated above keeps its new total, so a failure leaves totals partly applied.
-            SetControlText2(ErrorLabel, ErrorLabel, CStr(_totalWords + CDbl(ErrorLabel.Text)))
-            SetControlText2(EncodingLabel, _selectedItem.SubItems(3), CStr(_averageWordsPerPage))
-            SetControlText2(EncodingLabel, EncodingLabel, CStr(_averageWordsPerPage + CDbl(EncodingLabel.Text)))
-            SetControlText2(SizeLabel, _selectedItem.SubItems(5), CStr(_averageCharsPerPage))
-            SetControlText2(SizeLabel, SizeLabel, CStr(_averageCharsPerPage + CDbl(SizeLabel.Text)))
-            SetControlText2(LineCountLabel, _selectedItem.SubItems(6), CStr(_charactersNoSpaces))
-            SetControlText2(LineCountLabel, LineCountLabel, CStr(_charactersNoSpaces + CDbl(LineCountLabel.Text)))
-            SetControlText2(ResultLabel, _selectedItem.SubItems(8), CStr(_charCount2))
-            SetControlText2(ResultLabel, ResultLabel, CStr(_charCount2 + CDbl(ResultLabel.Text)))
+            SetControlText2(lblWords, lblWords, CStr(_totalWords + CDbl(lblWords.Text)))
+            SetControlText2(lblLines, _selectedItem.SubItems(3), CStr(_totalLines))
+            SetControlText2(lblLines, lblLines, CStr(_totalLines + CDbl(lblLines.Text)))
+            SetControlText2(lblPages, _selectedItem.SubItems(5), CStr(_totalPages))
+            SetControlText2(lblPages, lblPages, CStr(_totalPages + CDbl(lblPages.Text)))
+            SetControlText2(lblChars, _selectedItem.SubItems(6), CStr(_charactersNoSpaces))
+            SetControlText2(lblChars, lblChars, CStr(_charactersNoSpaces + CDbl(lblChars.Text)))
+            SetControlText2(lblCharsSp, _selectedItem.SubItems(8), CStr(_charactersWithSpaces))
+            SetControlText2(lblCharsSp, lblCharsSp, CStr(_charactersWithSpaces + CDbl(lblCharsSp.Text)))
             ' Column 7 is read only after this call, so moving UpdateRowTotal below the reads
             ' changes the word count added to the totals.
             UpdateRowTotal(_selectedItem)
-            SetControlText2(ProgressLabel, ProgressLabel, CStr(CDbl(_selectedItem.SubItems(7).Text) + CDbl(ProgressLabel.Text)))
+            SetControlText2(lblAmount, lblAmount, CStr(CDbl(_selectedItem.SubItems(7).Text) + CDbl(lblAmount.Text)))
             ' CurrWC holds the column 7 value so each category block can add it to its own
             ' word-count label.
             CurrWC = CDbl(_selectedItem.SubItems(7).Text)
             Dim nm As String = _selectedItem.Name
             If statsgroup = StringTable.GetString776() Then
                 SetItemValue(lstWordFiles, nm, 2, _totalWords)
-                SetItemValue(lstWordFiles, nm, 3, _averageWordsPerPage)
-                SetItemValue(lstWordFiles, nm, 5, _averageCharsPerPage)
+                SetItemValue(lstWordFiles, nm, 3, _totalLines)
+                SetItemValue(lstWordFiles, nm, 5, _totalPages)
                 SetItemValue(lstWordFiles, nm, 6, _charactersNoSpaces)
-                SetItemValue(lstWordFiles, nm, 8, _charCount2)
+                SetItemValue(lstWordFiles, nm, 8, _charactersWithSpaces)
                 UpdateTotalsColumn(lstWordFiles, nm)
                 ' A failure writing column 4 is swallowed so the label totals below are still
                 ' accumulated for this category.
@@ -52,19 +52,19 @@ Partial Public Class frmMain
 
                 End Try
                 SetControlText2(lblWordsDoc, lblWordsDoc, CStr(_totalWords + CDbl(lblWordsDoc.Text)))
-                SetControlText2(lblLinesDoc, lblLinesDoc, CStr(_averageWordsPerPage + CDbl(lblLinesDoc.Text)))
-                SetControlText2(lblPagesDoc, lblPagesDoc, CStr(_averageCharsPerPage + CDbl(lblPagesDoc.Text)))
+                SetControlText2(lblLinesDoc, lblLinesDoc, CStr(_totalLines + CDbl(lblLinesDoc.Text)))
+                SetControlText2(lblPagesDoc, lblPagesDoc, CStr(_totalPages + CDbl(lblPagesDoc.Text)))
                 SetControlText2(lblCharactersDoc, lblCharactersDoc, CStr(_charactersNoSpaces + CDbl(lblCharactersDoc.Text)))
-                SetControlText2(lblCharsSpDoc, lblCharsSpDoc, CStr(_charCount2 + CDbl(lblCharsSpDoc.Text)))
+                SetControlText2(lblCharsSpDoc, lblCharsSpDoc, CStr(_charactersWithSpaces + CDbl(lblCharsSpDoc.Text)))
                 SetControlText2(lblAmountDoc, lblAmountDoc, CStr(CurrWC + CDbl(lblAmountDoc.Text)))
                 tb = False
             End If
             If statsgroup = StringTable.GetString777() Then
                 SetItemValue(lstExcelFiles, nm, 2, _totalWords)
-                SetItemValue(lstExcelFiles, nm, 3, _averageWordsPerPage)
-                SetItemValue(lstExcelFiles, nm, 5, _averageCharsPerPage)
+                SetItemValue(lstExcelFiles, nm, 3, _totalLines)
+                SetItemValue(lstExcelFiles, nm, 5, _totalPages)
                 SetItemValue(lstExcelFiles, nm, 6, _charactersNoSpaces)
-                SetItemValue(lstExcelFiles, nm, 8, _charCount2)
+                SetItemValue(lstExcelFiles, nm, 8, _charactersWithSpaces)
                 UpdateTotalsColumn(lstExcelFiles, nm)
                 Try
                     SetItemText(lstExcelFiles, nm, 4, StringTable.GetString929())
@@ -72,19 +72,19 @@ Partial Public Class frmMain
 
                 End Try
                 SetControlText2(lblWordsXls, lblWordsXls, CStr(_totalWords + CDbl(lblWordsXls.Text)))
-                SetControlText2(lblLinesXls, lblLinesXls, CStr(_averageWordsPerPage + CDbl(lblLinesXls.Text)))
-                SetControlText2(lblPagesXls, lblPagesXls, CStr(_averageCharsPerPage + CDbl(lblPagesXls.Text)))
+                SetControlText2(lblLinesXls, lblLinesXls, CStr(_totalLines + CDbl(lblLinesXls.Text)))
+                SetControlText2(lblPagesXls, lblPagesXls, CStr(_totalPages + CDbl(lblPagesXls.Text)))
                 SetControlText2(lblCharsXls, lblCharsXls, CStr(_charactersNoSpaces + CDbl(lblCharsXls.Text)))
-                SetControlText2(lblCharsSpXls, lblCharsSpXls, CStr(_charCount2 + CDbl(lblCharsSpXls.Text)))
+                SetControlText2(lblCharsSpXls, lblCharsSpXls, CStr(_charactersWithSpaces + CDbl(lblCharsSpXls.Text)))
                 SetControlText2(lblAmountXls, lblAmountXls, CStr(CurrWC + CDbl(lblAmountXls.Text)))
                 tb = False
             End If
             If statsgroup = StringTable.GetString778() Then
                 SetItemValue(lstPowerPointFiles, nm, 2, _totalWords)
-                SetItemValue(lstPowerPointFiles, nm, 3, _averageWordsPerPage)
-                SetItemValue(lstPowerPointFiles, nm, 5, _averageCharsPerPage)
+                SetItemValue(lstPowerPointFiles, nm, 3, _totalLines)
+                SetItemValue(lstPowerPointFiles, nm, 5, _totalPages)
                 SetItemValue(lstPowerPointFiles, nm, 6, _charactersNoSpaces)
-                SetItemValue(lstPowerPointFiles, nm, 8, _charCount2)
+                SetItemValue(lstPowerPointFiles, nm, 8, _charactersWithSpaces)
                 UpdateTotalsColumn(lstPowerPointFiles, nm)
                 Try
                     SetItemText(lstPowerPointFiles, nm, 4, StringTable.GetString929())
@@ -92,19 +92,19 @@ Partial Public Class frmMain
 
                 End Try
                 SetControlText2(lblWordsPpt, lblWordsPpt, CStr(_totalWords + CDbl(lblWordsPpt.Text)))
-                SetControlText2(lblWordsPpt, lblLinesPpt, CStr(_averageWordsPerPage + CDbl(lblLinesPpt.Text)))
-                SetControlText2(lblWordsPpt, lblPagesPpt, CStr(_averageCharsPerPage + CDbl(lblPagesPpt.Text)))
+                SetControlText2(lblWordsPpt, lblLinesPpt, CStr(_totalLines + CDbl(lblLinesPpt.Text)))
+                SetControlText2(lblWordsPpt, lblPagesPpt, CStr(_totalPages + CDbl(lblPagesPpt.Text)))
                 SetControlText2(lblWordsPpt, lblCharsPpt, CStr(_charactersNoSpaces + CDbl(lblCharsPpt.Text)))
-                SetControlText2(lblWordsPpt, lblCharsSpPpt, CStr(_charCount2 + CDbl(lblCharsSpPpt.Text)))
+                SetControlText2(lblWordsPpt, lblCharsSpPpt, CStr(_charactersWithSpaces + CDbl(lblCharsSpPpt.Text)))
                 SetControlText2(lblWordsPpt, lblAmountPpt, CStr(CurrWC + CDbl(lblAmountPpt.Text)))
                 tb = False
             End If
             If statsgroup = StringTable.GetString779() Then
                 SetItemValue(lstPublisherFiles, nm, 2, _totalWords)
-                SetItemValue(lstPublisherFiles, nm, 3, _averageWordsPerPage)
-                SetItemValue(lstPublisherFiles, nm, 5, _averageCharsPerPage)
+                SetItemValue(lstPublisherFiles, nm, 3, _totalLines)
+                SetItemValue(lstPublisherFiles, nm, 5, _totalPages)
                 SetItemValue(lstPublisherFiles, nm, 6, _charactersNoSpaces)
-                SetItemValue(lstPublisherFiles, nm, 8, _charCount2)
+                SetItemValue(lstPublisherFiles, nm, 8, _charactersWithSpaces)
                 UpdateTotalsColumn(lstPublisherFiles, nm)
                 Try
                     SetItemText(lstPublisherFiles, nm, 4, StringTable.GetString929())
@@ -112,19 +112,19 @@ Partial Public Class frmMain
 
                 End Try
                 SetControlText2(lblWordsPub, lblWordsPub, CStr(_totalWords + CDbl(lblWordsPub.Text)))
-                SetControlText2(lblWordsPub, lblLinesPub, CStr(_averageWordsPerPage + CDbl(lblLinesPub.Text)))
-                SetControlText2(lblWordsPub, lblPagesPub, CStr(_averageCharsPerPage + CDbl(lblPagesPub.Text)))
+                SetControlText2(lblWordsPub, lblLinesPub, CStr(_totalLines + CDbl(lblLinesPub.Text)))
+                SetControlText2(lblWordsPub, lblPagesPub, CStr(_totalPages + CDbl(lblPagesPub.Text)))
                 SetControlText2(lblWordsPub, lblCharsPub, CStr(_charactersNoSpaces + CDbl(lblCharsPub.Text)))
-                SetControlText2(lblWordsPub, lblCharsSpPub, CStr(_charCount2 + CDbl(lblCharsSpPub.Text)))
+                SetControlText2(lblWordsPub, lblCharsSpPub, CStr(_charactersWithSpaces + CDbl(lblCharsSpPub.Text)))
                 SetControlText2(lblWordsPub, lblAmountPub, CStr(CurrWC + CDbl(lblAmountPub.Text)))
                 tb = False
             End If
             If statsgroup = StringTable.GetString780() Then
                 SetItemValue(lstPDFFiles, nm, 2, _totalWords)
-                SetItemValue(lstPDFFiles, nm, 3, _averageWordsPerPage)
-                SetItemValue(lstPDFFiles, nm, 5, _averageCharsPerPage)
+                SetItemValue(lstPDFFiles, nm, 3, _totalLines)
+                SetItemValue(lstPDFFiles, nm, 5, _totalPages)
                 SetItemValue(lstPDFFiles, nm, 6, _charactersNoSpaces)
-                SetItemValue(lstPDFFiles, nm, 8, _charCount2)
+                SetItemValue(lstPDFFiles, nm, 8, _charactersWithSpaces)
                 UpdateTotalsColumn(lstPDFFiles, nm)
                 Try
                     SetItemText(lstPDFFiles, nm, 4, StringTable.GetString929())
@@ -132,19 +132,19 @@ Partial Public Class frmMain
 
                 End Try
                 SetControlText2(lblWordsPdf, lblWordsPdf, CStr(_totalWords + CDbl(lblWordsPdf.Text)))
-                SetControlText2(lblLinesPdf, lblLinesPdf, CStr(_averageWordsPerPage + CDbl(lblLinesPdf.Text)))
-                SetControlText2(lblPagesPdf, lblPagesPdf, CStr(_averageCharsPerPage + CDbl(lblPagesPdf.Text)))
+                SetControlText2(lblLinesPdf, lblLinesPdf, CStr(_totalLines + CDbl(lblLinesPdf.Text)))
+                SetControlText2(lblPagesPdf, lblPagesPdf, CStr(_totalPages + CDbl(lblPagesPdf.Text)))
                 SetControlText2(lblCharsPdf, lblCharsPdf, CStr(_charactersNoSpaces + CDbl(lblCharsPdf.Text)))
-                SetControlText2(lblCharsSpPdf, lblCharsSpPdf, CStr(_charCount2 + CDbl(lblCharsSpPdf.Text)))
+                SetControlText2(lblCharsSpPdf, lblCharsSpPdf, CStr(_charactersWithSpaces + CDbl(lblCharsSpPdf.Text)))
                 SetControlText2(lblAmountPdf, lblAmountPdf, CStr(CurrWC + CDbl(lblAmountPdf.Text)))
                 tb = False
             End If
             If tb = True Then
                 SetItemValue(lstOtherFiles, nm, 2, _totalWords)
-                SetItemValue(lstOtherFiles, nm, 3, _averageWordsPerPage)
-                SetItemValue(lstOtherFiles, nm, 5, _averageCharsPerPage)
+                SetItemValue(lstOtherFiles, nm, 3, _totalLines)
+                SetItemValue(lstOtherFiles, nm, 5, _totalPages)
                 SetItemValue(lstOtherFiles, nm, 6, _charactersNoSpaces)
-                SetItemValue(lstOtherFiles, nm, 8, _charCount2)
+                SetItemValue(lstOtherFiles, nm, 8, _charactersWithSpaces)
                 UpdateTotalsColumn(lstOtherFiles, nm)
                 Try
                     SetItemText(lstOtherFiles, nm, 4, StringTable.GetString929())
@@ -152,10 +152,10 @@ Partial Public Class frmMain
 
                 End Try
                 SetControlText2(lblWordsOther, lblWordsOther, CStr(_totalWords + CDbl(lblWordsOther.Text)))
-                SetControlText2(lblLinesOther, lblLinesOther, CStr(_averageWordsPerPage + CDbl(lblLinesOther.Text)))
-                SetControlText2(lblPagesOther, lblPagesOther, CStr(_averageCharsPerPage + CDbl(lblPagesOther.Text)))
+                SetControlText2(lblLinesOther, lblLinesOther, CStr(_totalLines + CDbl(lblLinesOther.Text)))
+                SetControlText2(lblPagesOther, lblPagesOther, CStr(_totalPages + CDbl(lblPagesOther.Text)))
                 SetControlText2(lblCharsOther, lblCharsOther, CStr(_charactersNoSpaces + CDbl(lblCharsOther.Text)))
-                SetControlText2(lblCharsSpOther, lblCharsSpOther, CStr(_charCount2 + CDbl(lblCharsSpOther.Text)))
+                SetControlText2(lblCharsSpOther, lblCharsSpOther, CStr(_charactersWithSpaces + CDbl(lblCharsSpOther.Text)))
                 SetControlText2(lblAmountOther, lblAmountOther, CStr(CurrWC + CDbl(lblAmountOther.Text)))
             End If
         Catch ex As Exception
@@ -170,10 +170,10 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub ResetTotals()
         _totalWords = 0
-        _averageWordsPerPage = 0
-        _averageCharsPerPage = 0
+        _totalLines = 0
+        _totalPages = 0
         _charactersNoSpaces = 0
-        _charCount2 = 0
+        _charactersWithSpaces = 0
     End Sub
 
     ''' <summary>
@@ -223,7 +223,7 @@ Partial Public Class frmMain
     ''' gives rich text, and anything else gives wrapped markup. Each file goes under the user's
     ''' local application data folder and is then opened with its associated program.
     ''' </summary>
-    Private Sub OnSaveReportClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnSaveStatsClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
         panelStats.Visible = False
         tblMain.Enabled = True
         Dim Pt As String = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData)
@@ -284,7 +284,7 @@ Partial Public Class frmMain
             Select Case tabname
                 Case StringTable.GetString521()
                     ' Each tab passes its labels in this order: total words, characters without
-                    ' spaces, _charCount2, average words per page, average characters per page,
+                    ' spaces, _charactersWithSpaces, average words per page, average characters per page,
                     ' then the column 7 total as words.
                     Me.BuildReportText(lblFilesDoc.Text, lblWordsDoc.Text, lblCharactersDoc.Text, lblCharsSpDoc.Text, lblLinesDoc.Text, lblPagesDoc.Text, lblAmountDoc.Text)
                 Case StringTable.GetString524()
@@ -298,7 +298,7 @@ Partial Public Class frmMain
                 Case StringTable.GetString536()
                     Me.BuildReportText(lblFilesOther.Text, lblWordsOther.Text, lblCharsOther.Text, lblCharsSpOther.Text, lblLinesOther.Text, lblPagesOther.Text, lblAmountOther.Text)
                 Case StringTable.GetString501()
-                    Me.BuildReportText(HintLabel.Text, ErrorLabel.Text, LineCountLabel.Text, ResultLabel.Text, EncodingLabel.Text, SizeLabel.Text, ProgressLabel.Text)
+                    Me.BuildReportText(lblFiles.Text, lblWords.Text, lblChars.Text, lblCharsSp.Text, lblLines.Text, lblPages.Text, lblAmount.Text)
             End Select
             ' Lets pending window messages run so the text box shows the new report before the
             ' panel appears.
@@ -333,7 +333,7 @@ Partial Public Class frmMain
     ''' <summary>
     ''' Maps the tab name to its list and labels; a name that matches no case exports nothing.
     ''' Labels here go in a different order than in BuildReportText: total words, average words per
-    ''' page, average characters per page, characters without spaces, then _charCount2.
+    ''' page, average characters per page, characters without spaces, then _charactersWithSpaces.
     ''' </summary>
     Private Sub WriteTabReport(ByVal isDupe As Boolean, ByVal lstname As String)
         Select Case lstname
@@ -351,7 +351,7 @@ Partial Public Class frmMain
             Case StringTable.GetString536()
                 Me.exportProjectStats(isDupe, lstOtherFiles, CDbl(lblAmountOther.Text), lblWordsOther.Text, lblLinesOther.Text, lblPagesOther.Text, lblCharsOther.Text, lblCharsSpOther.Text)
             Case StringTable.GetString501()
-                Me.exportProjectStats(isDupe, ResultsList, CDbl(ProgressLabel.Text), ErrorLabel.Text, EncodingLabel.Text, SizeLabel.Text, LineCountLabel.Text, ResultLabel.Text)
+                Me.exportProjectStats(isDupe, ResultsList, CDbl(lblAmount.Text), lblWords.Text, lblLines.Text, lblPages.Text, lblChars.Text, lblCharsSp.Text)
         End Select
     End Sub
 
@@ -371,14 +371,14 @@ Partial Public Class frmMain
             ' With chkAllFilesReport checked, the overall ResultsList totals are exported whatever tab
             ' is selected.
             If chkAllFilesReport.Checked Then
-                Me.exportProjectStats(False, ResultsList, CDbl(ProgressLabel.Text), ErrorLabel.Text, EncodingLabel.Text, SizeLabel.Text, LineCountLabel.Text, ResultLabel.Text)
+                Me.exportProjectStats(False, ResultsList, CDbl(lblAmount.Text), lblWords.Text, lblLines.Text, lblPages.Text, lblChars.Text, lblCharsSp.Text)
             Else
                 Me.WriteTabReport(False, tabMain.SelectedTab.Text)
             End If
         End If
         If optXlReport.Checked Then
             If chkAllFilesReport.Checked Then
-                Me.exportProjectStats(True, ResultsList, CDbl(ProgressLabel.Text), ErrorLabel.Text, EncodingLabel.Text, SizeLabel.Text, LineCountLabel.Text, ResultLabel.Text)
+                Me.exportProjectStats(True, ResultsList, CDbl(lblAmount.Text), lblWords.Text, lblLines.Text, lblPages.Text, lblChars.Text, lblCharsSp.Text)
             Else
                 Me.WriteTabReport(True, tabMain.SelectedTab.Text)
             End If

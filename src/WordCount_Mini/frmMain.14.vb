@@ -16,7 +16,7 @@ Partial Public Class frmMain
     Delegate Sub AddItemsTo(des_ctrl As Object, i As Integer, Filename As String, Filepath As String)
     Delegate Sub SetControlText(iControl As Object, temp As Object, text As String)
 
-    Private Sub ExportStatsClick(sender As Object, e As EventArgs)
+    Private Sub OnExportStatsMenuClick(sender As Object, e As EventArgs)
         exportStats()
     End Sub
 
@@ -95,7 +95,7 @@ Partial Public Class frmMain
     End Sub
 
 
-    Private Sub SyncSecondCheckBox(sender As Object, e As EventArgs)
+    Private Sub SyncActiveListStats(sender As Object, e As EventArgs)
         If chkActiveListStats.Checked Then
             chkAllFilesStats.Checked = False
         Else
@@ -107,7 +107,7 @@ Partial Public Class frmMain
     ''' Checking 10 clears 92 and jumps to the first tab. Setting Checked to its current value
     ''' raises no CheckedChanged, so the two handlers settle after one round.
     ''' </summary>
-    Private Sub SyncFirstCheckBox(sender As Object, e As EventArgs)
+    Private Sub SyncAllFilesStats(sender As Object, e As EventArgs)
         If chkAllFilesStats.Checked Then
             chkActiveListStats.Checked = False
             tabMain.SelectedIndex = 0
@@ -118,7 +118,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub SyncFourthCheckBox(sender As Object, e As EventArgs)
+    Private Sub SyncActiveListReport(sender As Object, e As EventArgs)
         If chkActiveListReport.Checked Then
             chkAllFilesReport.Checked = False
         Else
@@ -126,7 +126,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub SyncThirdCheckBox(sender As Object, e As EventArgs)
+    Private Sub SyncAllFilesReport(sender As Object, e As EventArgs)
         If chkAllFilesReport.Checked Then
             chkActiveListReport.Checked = False
             tabMain.SelectedIndex = 0
@@ -139,7 +139,7 @@ Partial Public Class frmMain
 
     ''' <summary>
     ''' Recomputes column 3 (Active) and column 5 (Skip) for each row, then sums them into the two
-    ''' labels. For example, with FilterBox on GetString216, column 6 = 1100 and txtLine =
+    ''' labels. For example, with cmbLineUnit on GetString216, column 6 = 1100 and txtLine =
     ''' 55, column 3 becomes 20.00 and 20 is added to Label5.
     ''' </summary>
     Private Overloads Sub UpdateTotals(ByVal lst As ListView, ByVal Label5 As Label, ByVal Label6 As Label)
@@ -156,11 +156,11 @@ Partial Public Class frmMain
         For Each lstitem In lst.Items
             '/* Active List
             If Not lstitem.SubItems.Item(3).Text = StringTable.GetString81 Then
-                If FilterBox.Text = StringTable.GetString216 Then
+                If cmbLineUnit.Text = StringTable.GetString216 Then
                     lstitem.SubItems.Item(3).Text = FormatNumber(lstitem.SubItems.Item(6).Text / CType(CType(txtLine, TextBox).Text, Double), 2, , , TriState.False)
-                ElseIf FilterBox.Text = StringTable.GetString196 Then
+                ElseIf cmbLineUnit.Text = StringTable.GetString196 Then
                     lstitem.SubItems.Item(3).Text = FormatNumber(lstitem.SubItems.Item(8).Text / CType(CType(txtLine, TextBox).Text, Double), 2, , , TriState.False)
-                ElseIf FilterBox.Text = StringTable.GetString190 Then
+                ElseIf cmbLineUnit.Text = StringTable.GetString190 Then
                     lstitem.SubItems.Item(3).Text = FormatNumber(lstitem.SubItems.Item(2).Text / CType(CType(txtLine, TextBox).Text, Double), 2, , , TriState.False)
                 End If
 
@@ -169,13 +169,13 @@ Partial Public Class frmMain
 
             '/* Skip List
             If Not lstitem.SubItems.Item(5).Text = StringTable.GetString81 Then
-                If SortBox.Text = StringTable.GetString216 Then
+                If cmbPageUnit.Text = StringTable.GetString216 Then
                     lstitem.SubItems.Item(5).Text = FormatNumber(lstitem.SubItems.Item(6).Text / CType(CType(txtPage, TextBox).Text, Double), 2, , , TriState.False)
-                ElseIf SortBox.Text = StringTable.GetString196 Then
+                ElseIf cmbPageUnit.Text = StringTable.GetString196 Then
                     lstitem.SubItems.Item(5).Text = FormatNumber(lstitem.SubItems.Item(8).Text / CType(CType(txtPage, TextBox).Text, Double), 2, , , TriState.False)
-                ElseIf SortBox.Text = StringTable.GetString190 Then
+                ElseIf cmbPageUnit.Text = StringTable.GetString190 Then
                     lstitem.SubItems.Item(5).Text = FormatNumber(lstitem.SubItems.Item(2).Text / CType(CType(txtPage, TextBox).Text, Double), 2, , , TriState.False)
-                ElseIf SortBox.Text = StringTable.GetString220 Then
+                ElseIf cmbPageUnit.Text = StringTable.GetString220 Then
                     lstitem.SubItems.Item(5).Text = FormatNumber(lstitem.SubItems.Item(3).Text / CType(CType(txtPage, TextBox).Text, Double), 2, , , TriState.False)
                 End If
                 Label6.Text = CType(Label6.Text, Double) + CType(lstitem.SubItems.Item(5).Text, Double)
@@ -208,7 +208,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub RefreshAllTotals(ByVal sender As Object, ByVal e As System.EventArgs)
-        UpdateRowTotal(ResultsList, ProgressLabel)
+        UpdateRowTotal(ResultsList, lblAmount)
         UpdateRowTotal(lstWordFiles, lblAmountDoc)
         UpdateRowTotal(lstExcelFiles, lblAmountXls)
         UpdateRowTotal(lstPowerPointFiles, lblAmountPpt)
@@ -218,7 +218,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub RefreshAllStats(ByVal sender As Object, ByVal e As System.EventArgs)
-        UpdateTotals(ResultsList, EncodingLabel, SizeLabel)
+        UpdateTotals(ResultsList, lblLines, lblPages)
         UpdateTotals(lstWordFiles, lblLinesDoc, lblPagesDoc)
         UpdateTotals(lstExcelFiles, lblLinesXls, lblPagesXls)
         UpdateTotals(lstPowerPointFiles, lblLinesPpt, lblPagesPpt)
@@ -228,7 +228,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub SortListOnColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs)
+    Private Sub OnWordListColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs)
         SortListByColumn(e, lstWordFiles)
     End Sub
 
@@ -236,15 +236,15 @@ Partial Public Class frmMain
         Me.Close()
     End Sub
 
-    Private Sub OnFirstActionClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnHomePageClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
         LicenseManager.OpenHomePage()
     End Sub
 
-    Private Sub OnSecondActionClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnHomePageMenuClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
         LicenseManager.OpenHomePage()
     End Sub
 
-    Private Sub OnThirdActionClick(sender As System.Object, e As System.EventArgs)
+    Private Sub OnSupportClick(sender As System.Object, e As System.EventArgs)
         LicenseManager.OpenSupportPage()
     End Sub
 
@@ -278,28 +278,28 @@ Partial Public Class frmMain
         OpenWithDesktop(ResultsList.Items.Item(ResultsList.SelectedIndices.Item(0)).SubItems.Item(1).Text)
     End Sub
 
-    Private Sub GoToTabTwo(sender As System.Object, e As System.EventArgs)
+    Private Sub ShowSettingsTab(sender As System.Object, e As System.EventArgs)
         tabControl1.SelectedIndex = 1
     End Sub
 
-    Private Sub ReloadData(sender As System.Object, e As System.EventArgs)
+    Private Sub OnCountMenuClick(sender As System.Object, e As System.EventArgs)
         StartProcessing()
     End Sub
 
-    Private Sub GoToTabTwoOnClick(sender As System.Object, e As System.EventArgs)
+    Private Sub ShowSettingsTabMenu(sender As System.Object, e As System.EventArgs)
         tabControl1.SelectedIndex = 1
     End Sub
 
-    Private Sub GoToTabOne(sender As System.Object, e As System.EventArgs)
+    Private Sub ShowFilesTab(sender As System.Object, e As System.EventArgs)
         tabControl1.SelectedIndex = 0
     End Sub
 
-    Private Sub HideFirstPanel(sender As Object, e As EventArgs)
+    Private Sub HideReportPanel(sender As Object, e As EventArgs)
         panelReport.Visible = False
         tblMain.Enabled = True
     End Sub
 
-    Private Sub HideSecondPanel(sender As Object, e As EventArgs)
+    Private Sub HideStatsPanel(sender As Object, e As EventArgs)
         panelStats.Visible = False
         tblMain.Enabled = True
     End Sub
@@ -343,7 +343,7 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub ResetFirstBoxIfEmpty(sender As Object, e As EventArgs)
+    Private Sub ResetTaxIfEmpty(sender As Object, e As EventArgs)
         ' Empty numeric fields become "0" so that later Double conversions do not fail.
         If txtTax.TextLength = 0 Then
             txtTax.Text = CType(0, String)
@@ -351,7 +351,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub ResetSecondBoxIfEmpty(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ResetDiscountIfEmpty(ByVal sender As Object, ByVal e As System.EventArgs)
         If txtDiscount.TextLength = 0 Then
             txtDiscount.Text = CType(0, String)
         End If
@@ -364,14 +364,14 @@ Partial Public Class frmMain
 
     ''' <summary>
     ''' SelectedIndex = 0 throws if a combo box has no items, so each box must be filled before
-    ''' Load. FilterBox and SortBox pick the column UpdateTotals divides.
+    ''' Load. cmbLineUnit and cmbPageUnit pick the column UpdateTotals divides.
     ''' </summary>
     Private Sub ResetComboBoxes(sender As Object, e As EventArgs) Handles MyBase.Load
 
         cmbLoadOnly.SelectedIndex = 0
-        LanguageBox.SelectedIndex = 0
-        SortBox.SelectedIndex = 0
-        FilterBox.SelectedIndex = 0
+        cmbRateUnit.SelectedIndex = 0
+        cmbPageUnit.SelectedIndex = 0
+        cmbLineUnit.SelectedIndex = 0
         ApplyLicenseVisibility()
 
 
@@ -395,14 +395,14 @@ Partial Public Class frmMain
         WindowFactory.GetHelpForm().Show()
     End Sub
 
-    Private Sub SetDefaultTextOne(sender As Object, e As EventArgs)
+    Private Sub ResetRateIfEmpty(sender As Object, e As EventArgs)
         If txtRate.TextLength = 0 Then
             txtRate.Text = StringTable.GetString293
         End If
 
     End Sub
 
-    Private Sub SetDefaultTextFiftyFive(sender As Object, e As EventArgs)
+    Private Sub ResetLineIfEmpty(sender As Object, e As EventArgs)
         ' An empty divisor field is reset to 55, so UpdateTotals still has a number to divide by.
         If txtLine.TextLength = 0 Then
             txtLine.Text = CType(55, String)
@@ -410,7 +410,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub SetDefaultTextKilobyte(sender As Object, e As EventArgs)
+    Private Sub ResetPageIfEmpty(sender As Object, e As EventArgs)
         If txtPage.TextLength = 0 Then
             ' Same for the Skip divisor, which is reset to 1024 when empty.
             txtPage.Text = CType(1024, String)
@@ -419,7 +419,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub ReloadDataOnLoad(sender As Object, e As EventArgs)
+    Private Sub OnCountButtonClick(sender As Object, e As EventArgs)
         StartProcessing()
     End Sub
 
@@ -427,10 +427,10 @@ Partial Public Class frmMain
     Public Sub releaseObjects()
         Try
 
-            If Not _comWorkbook Is Nothing Then
-                CallByName(_comWorkbook, StringTable.GetString821, CallType.Method, False)
-                System.Runtime.InteropServices.Marshal.ReleaseComObject(_comWorkbook)
-                _comWorkbook = Nothing
+            If Not _wordApp Is Nothing Then
+                CallByName(_wordApp, StringTable.GetString821, CallType.Method, False)
+                System.Runtime.InteropServices.Marshal.ReleaseComObject(_wordApp)
+                _wordApp = Nothing
                 GC.Collect()
                 GC.WaitForPendingFinalizers()
             End If
@@ -443,34 +443,34 @@ Partial Public Class frmMain
                 GC.WaitForPendingFinalizers()
             End If
 
-            If Not _comRange Is Nothing Then
-                CallByName(_comRange, StringTable.GetString821, CallType.Method)
-                System.Runtime.InteropServices.Marshal.ReleaseComObject(_comRange)
-                _comRange = Nothing
+            If Not _publisherApp Is Nothing Then
+                CallByName(_publisherApp, StringTable.GetString821, CallType.Method)
+                System.Runtime.InteropServices.Marshal.ReleaseComObject(_publisherApp)
+                _publisherApp = Nothing
                 GC.Collect()
                 GC.WaitForPendingFinalizers()
             End If
 
-            If Not _comApplication Is Nothing Then
+            If Not _excelApp Is Nothing Then
                 ' The application object gets a property set to False before its method call; only
                 ' this object receives that extra step.
-                CallByName(_comApplication, StringTable.GetString888, CallType.Let, False)
-                CallByName(_comApplication, StringTable.GetString821, CallType.Method)
-                System.Runtime.InteropServices.Marshal.ReleaseComObject(_comApplication)
-                _comApplication = Nothing
+                CallByName(_excelApp, StringTable.GetString888, CallType.Let, False)
+                CallByName(_excelApp, StringTable.GetString821, CallType.Method)
+                System.Runtime.InteropServices.Marshal.ReleaseComObject(_excelApp)
+                _excelApp = Nothing
                 GC.Collect()
                 GC.WaitForPendingFinalizers()
             End If
 
-            If Not _comHelper Is Nothing Then
-                ' _comHelper is only dropped, never passed to ReleaseComObject.
-                _comHelper = Nothing
+            If Not _pdfStripper Is Nothing Then
+                ' _pdfStripper is only dropped, never passed to ReleaseComObject.
+                _pdfStripper = Nothing
             End If
 
-            If Not _comApplication2 Is Nothing Then
-                CallByName(_comApplication2, StringTable.GetString821, CallType.Method)
-                System.Runtime.InteropServices.Marshal.ReleaseComObject(_comApplication2)
-                _comApplication2 = Nothing
+            If Not _powerPointApp Is Nothing Then
+                CallByName(_powerPointApp, StringTable.GetString821, CallType.Method)
+                System.Runtime.InteropServices.Marshal.ReleaseComObject(_powerPointApp)
+                _powerPointApp = Nothing
                 GC.Collect()
                 GC.WaitForPendingFinalizers()
             End If
@@ -480,7 +480,7 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub ShowSaveConfirmation(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnStopClick(ByVal sender As Object, ByVal e As System.EventArgs)
 
         lblProcessStatus.Text = StringTable.GetString993
 
@@ -497,12 +497,12 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub HideAndAllowClose(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnCancelScanClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
         panelSearchDir.Visible = False
         SetButtonsEnabled(True)
     End Sub
 
-    Private Sub UncheckAllFromAllBox(sender As Object, e As EventArgs)
+    Private Sub OnWordFilesChecked(sender As Object, e As EventArgs)
         allFileOff(chkWordFiles)
     End Sub
 
@@ -518,24 +518,24 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub ClearFilesFromSecondBox(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnExcelFilesChecked(ByVal sender As System.Object, ByVal e As System.EventArgs)
         allFileOff(chkExcelFiles)
     End Sub
 
-    Private Sub ClearFilesFromThirdBox(sender As Object, e As EventArgs)
+    Private Sub OnPowerPointFilesChecked(sender As Object, e As EventArgs)
         allFileOff(chkPowerpointFiles)
     End Sub
 
-    Private Sub ClearFilesFromFourthBox(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnPdfFilesChecked(ByVal sender As System.Object, ByVal e As System.EventArgs)
         allFileOff(chkPDFFiles)
     End Sub
 
-    Private Sub ClearFilesFromSixthBox(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnPublisherFilesChecked(ByVal sender As System.Object, ByVal e As System.EventArgs)
         allFileOff(chkPublisherFiles)
     End Sub
 
 
-    Private Sub ClearFilesFromFifthBox(sender As Object, e As EventArgs)
+    Private Sub OnTextFilesChecked(sender As Object, e As EventArgs)
         allFileOff(chkTextFiles)
     End Sub
 
@@ -543,7 +543,7 @@ Partial Public Class frmMain
     ''' 62 is exclusive with every per-type box, and cmbLoadOnly is enabled only while 62 is
     ''' checked.
     ''' </summary>
-    Private Sub SyncAllFilesCheckBox(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnLoadOnlyChecked(ByVal sender As Object, ByVal e As EventArgs)
         If chkLoadOnly.Checked Then
             chkAllFilesSerOn.Checked = False
             chkWordFiles.Checked = False
@@ -562,7 +562,7 @@ Partial Public Class frmMain
     ''' <summary>
     ''' 32 is exclusive with every other file-type box.
     ''' </summary>
-    Private Sub ClearAllFilesWhenChecked(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnAllFilesChecked(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If chkAllFilesSerOn.Checked Then
             chkLoadOnly.Checked = False
             chkWordFiles.Checked = False
@@ -574,41 +574,41 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub HideAndRecount(ByVal sender As System.Object, ByVal e As EventArgs)
+    Private Sub OnChangeFolderClick(ByVal sender As System.Object, ByVal e As EventArgs)
         panelSearchDir.Visible = False
         SelectFolder()
     End Sub
 
-    Private Sub ResetFieldZero(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If SecondInput.TextLength = 0 Then
-            SecondInput.Text = CType(0, String)
+    Private Sub ResetTaxStatsIfEmpty(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If txtTaxStats.TextLength = 0 Then
+            txtTaxStats.Text = CType(0, String)
         End If
     End Sub
 
     ''' <summary>
-    ''' This and CopyBackFirst mirror the two fields in both directions; CopySecondField and
-    ''' CopyBackSecond do the same for the other pair.
+    ''' This and CopyTaxToTaxStats mirror the two fields in both directions; CopyDiscountStatsToDiscount and
+    ''' CopyDiscountToDiscountStats do the same for the other pair.
     ''' </summary>
-    Private Sub CopyFirstField(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        txtTax.Text = SecondInput.Text
+    Private Sub CopyTaxStatsToTax(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        txtTax.Text = txtTaxStats.Text
     End Sub
 
-    Private Sub ResetSecondField(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If FirstInput.TextLength = 0 Then
-            FirstInput.Text = CType(0, String)
+    Private Sub ResetDiscountStatsIfEmpty(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If txtDiscountStats.TextLength = 0 Then
+            txtDiscountStats.Text = CType(0, String)
         End If
     End Sub
 
-    Private Sub CopySecondField(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        txtDiscount.Text = FirstInput.Text
+    Private Sub CopyDiscountStatsToDiscount(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        txtDiscount.Text = txtDiscountStats.Text
     End Sub
 
-    Private Sub CopyBackFirst(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        SecondInput.Text = txtTax.Text
+    Private Sub CopyTaxToTaxStats(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        txtTaxStats.Text = txtTax.Text
     End Sub
 
-    Private Sub CopyBackSecond(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        FirstInput.Text = txtDiscount.Text
+    Private Sub CopyDiscountToDiscountStats(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        txtDiscountStats.Text = txtDiscount.Text
     End Sub
 
     Public Sub lstViewResize()
@@ -624,19 +624,19 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' With a DoWork signature this runs on a thread-pool thread, so ExportSelected must not touch
+    ''' With a DoWork signature this runs on a thread-pool thread, so CountSelectedFile must not touch
     ''' controls directly.
     ''' </summary>
     Private Sub RunBackgroundWork(sender As Object, e As DoWorkEventArgs)
-        ExportSelected()
+        CountSelectedFile()
     End Sub
 
-    Private Sub OnRefreshClick(sender As Object, e As EventArgs)
+    Private Sub OnBuyClick(sender As Object, e As EventArgs)
         LicenseManager.ShowBuyDialog(WindowFactory.GetBuyForm())
         ApplyLicenseVisibility()
     End Sub
 
-    Private Sub OnRefreshAltClick(sender As Object, e As EventArgs)
+    Private Sub OnEnterKeyClick(sender As Object, e As EventArgs)
         LicenseManager.ShowBuyDialog(WindowFactory.GetBuyForm())
         ApplyLicenseVisibility()
     End Sub
@@ -647,8 +647,8 @@ Partial Public Class frmMain
         panelFileProcessing.Visible = True
         ' Lets the progress panel paint before the long clean runs on the UI thread.
         Application.DoEvents()
-        WordsPanel.Visible = False
-        cleanList(ResultsList, WordsRadio.Checked)
+        panelCleanList.Visible = False
+        cleanList(ResultsList, optRemoveUncounted.Checked)
         lblProcessStatus.Text = StringTable.GetString81
         panelFileProcessing.Visible = False
         tblMain.Enabled = True
@@ -677,23 +677,23 @@ Partial Public Class frmMain
             End If
         Next
         ' Shows the number of rows left after cleaning.
-        HintLabel.Text = ResultsList.Items.Count
+        lblFiles.Text = ResultsList.Items.Count
     End Sub
 
-    Private Sub OnShowExportClick(sender As Object, e As EventArgs)
+    Private Sub OnShowCleanListClick(sender As Object, e As EventArgs)
         ' With an empty list only a message is shown, and the main layout stays enabled.
         If ResultsList.Items.Count = 0 Then
             MsgBox(StringTable.GetString997)
         Else
-            ' Disabled while the export panel is open; HideExportPanel re-enables it.
+            ' Disabled while the export panel is open; HideCleanListPanel re-enables it.
             tblMain.Enabled = False
-            WordsPanel.BringToFront()
-            WordsPanel.Visible = True
+            panelCleanList.BringToFront()
+            panelCleanList.Visible = True
         End If
     End Sub
 
-    Private Sub HideExportPanel(sender As Object, e As EventArgs)
-        WordsPanel.Visible = False
+    Private Sub HideCleanListPanel(sender As Object, e As EventArgs)
+        panelCleanList.Visible = False
         tblMain.Enabled = True
     End Sub
 
@@ -731,7 +731,7 @@ Partial Public Class frmMain
             cmdRemoveSelected.PerformClick()
         End If
         ' The hint count is refreshed on every key, not only the matched one.
-        HintLabel.Text = StringTable.GetString970 & ResultsList.Items.Count
+        lblFiles.Text = StringTable.GetString970 & ResultsList.Items.Count
     End Sub
 
 

@@ -31,22 +31,22 @@ Partial Public Class frmMain
     Friend WithEvents TextBox9 As TextBox
     Friend WithEvents MenuItem6 As ToolStripMenuItem
 
-    Private Sub ResetResults(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnAddFilesClick(ByVal sender As Object, ByVal e As EventArgs)
         Call OpenFilesAndLoad()
         lblProcessStatus.Text = Localization.StringTable.GetString81()
     End Sub
 
-    Private Sub ResetFilteredResults(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnAddFolderClick(ByVal sender As Object, ByVal e As EventArgs)
         Call SelectFolder()
         lblProcessStatus.Text = Localization.StringTable.GetString81()
     End Sub
 
-    Private Sub RefreshResults(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnAddFilesMenuClick(ByVal sender As Object, ByVal e As EventArgs)
         Call OpenFilesAndLoad()
         lblProcessStatus.Text = Localization.StringTable.GetString81()
     End Sub
 
-    Private Sub RefreshFilteredResults(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnAddFolderMenuClick(ByVal sender As Object, ByVal e As EventArgs)
         Call SelectFolder()
         lblProcessStatus.Text = Localization.StringTable.GetString81()
     End Sub
@@ -114,7 +114,7 @@ Partial Public Class frmMain
             End If
 
             Call SetControlText2(lblProcessStatus, lblProcessStatus, Localization.StringTable.GetString773() & fileIndex & Localization.StringTable.GetString774())
-            Call SetControlText2(HintLabel, HintLabel, CStr(fileIndex))
+            Call SetControlText2(lblFiles, lblFiles, CStr(fileIndex))
             ' The labels are updated first, so the last progress text stays visible after a
             ' cancel.
             If _cancelRequested Then

@@ -61,7 +61,7 @@ Partial Public Class frmMain
                 _foundFiles = Nothing
             End If
 
-            HintLabel.Text = ResultsList.Items.Count()
+            lblFiles.Text = ResultsList.Items.Count()
             panelFileProcessing.Visible = False
             lblStatus.Text = StringTable.GetString788()
             ' Must pair with BeginUpdate on every exit path, or the list stops redrawing.
@@ -95,7 +95,7 @@ Partial Public Class frmMain
 
         ' On this branch the scan is not started; the buttons stay disabled and the panel stays
         ' open until ScanFolder is called later, for example from OnScanClick.
-        If CaseSensitiveBox.Checked = True Then
+        If chkFolderOptions.Checked = True Then
             'sub directories
 
             panelSearchDir.Top = (Me.Height / 2) - 210
@@ -275,7 +275,7 @@ Partial Public Class frmMain
             Exit Sub
         End If
 
-        HintLabel.Text = ResultsList.Items.Count()
+        lblFiles.Text = ResultsList.Items.Count()
         panelFileProcessing.Visible = False
         lblStatus.Text = StringTable.GetString488()
         ResultsList.EndUpdate()
@@ -321,12 +321,12 @@ Partial Public Class frmMain
         Try
             ' Subitems 2, 3, 5, 6, 8 and 7 map to the same label order in every group below; keep
             ' the order when adding groups.
-            ErrorLabel.Text = ErrorLabel.Text - Alstview.SubItems(2).Text
-            EncodingLabel.Text = EncodingLabel.Text - Alstview.SubItems(3).Text
-            SizeLabel.Text = SizeLabel.Text - Alstview.SubItems(5).Text
-            LineCountLabel.Text = LineCountLabel.Text - Alstview.SubItems(6).Text
-            ResultLabel.Text = ResultLabel.Text - Alstview.SubItems(8).Text
-            ProgressLabel.Text = ProgressLabel.Text - Alstview.SubItems(7).Text
+            lblWords.Text = lblWords.Text - Alstview.SubItems(2).Text
+            lblLines.Text = lblLines.Text - Alstview.SubItems(3).Text
+            lblPages.Text = lblPages.Text - Alstview.SubItems(5).Text
+            lblChars.Text = lblChars.Text - Alstview.SubItems(6).Text
+            lblCharsSp.Text = lblCharsSp.Text - Alstview.SubItems(8).Text
+            lblAmount.Text = lblAmount.Text - Alstview.SubItems(7).Text
 
             _handledByType = False
 
@@ -454,7 +454,7 @@ Partial Public Class frmMain
 
                     ' Updated only when something was deleted; the busy panel is hidden either
                     ' way.
-                    HintLabel.Text = ResultsList.Items.Count()
+                    lblFiles.Text = ResultsList.Items.Count()
                 End If
 
                 lblProcessStatus.Text = StringTable.GetString81()
@@ -523,27 +523,27 @@ Partial Public Class frmMain
                 ResetCounters()
             End If
         End If
-        HintLabel.Text = ResultsList.Items.Count()
+        lblFiles.Text = ResultsList.Items.Count()
     End Sub
 
-    Private Sub OnFirstListColumnClick(sender As Object, e As ColumnClickEventArgs)
+    Private Sub OnAllFilesColumnClick(sender As Object, e As ColumnClickEventArgs)
         ' Determine whether the column is the same as the last column clicked.
         SortListByColumn(e, ResultsList)
     End Sub
 
-    Private Sub OnSecondListColumnClick(sender As Object, e As ColumnClickEventArgs)
+    Private Sub OnExcelListColumnClick(sender As Object, e As ColumnClickEventArgs)
         SortListByColumn(e, lstExcelFiles)
     End Sub
 
-    Private Sub OnThirdListColumnClick(sender As Object, e As ColumnClickEventArgs)
+    Private Sub OnPdfListColumnClick(sender As Object, e As ColumnClickEventArgs)
         SortListByColumn(e, lstPDFFiles)
     End Sub
 
-    Private Sub OnFourthListColumnClick(sender As Object, e As ColumnClickEventArgs)
+    Private Sub OnPowerPointListColumnClick(sender As Object, e As ColumnClickEventArgs)
         SortListByColumn(e, lstPowerPointFiles)
     End Sub
 
-    Private Sub OnFifthListColumnClick(sender As Object, e As ColumnClickEventArgs)
+    Private Sub OnOtherListColumnClick(sender As Object, e As ColumnClickEventArgs)
         SortListByColumn(e, lstOtherFiles)
     End Sub
 
@@ -634,7 +634,7 @@ Partial Public Class frmMain
         Next
     End Sub
 
-    Private Sub OnReportClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnCountClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
         StartProcessing()
     End Sub
 End Class

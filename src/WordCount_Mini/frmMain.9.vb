@@ -7,14 +7,14 @@ Partial Public Class frmMain
     Inherits Form
 
     Dim _convertedCount As Long
-    Dim _endTicks As Long
-    Dim _comWorkbook As Object
+    Dim _failedCount As Long
+    Dim _wordApp As Object
     Dim _fileExtension As String
-    Dim _comHelper As Object
+    Dim _pdfStripper As Object
     Dim _totalWords As Double
-    Dim _averageWordsPerPage As Double
-    Dim _averageCharsPerPage As Double
-    Dim _charCount2 As Double
+    Dim _totalLines As Double
+    Dim _totalPages As Double
+    Dim _charactersWithSpaces As Double
     Dim _charactersNoSpaces As Double
 
     Private Sub StartProcessing()
@@ -46,12 +46,12 @@ Partial Public Class frmMain
 
     End Sub
     Private Sub ResetCounters()
-        ErrorLabel.Text = 0
-        SizeLabel.Text = 0
-        EncodingLabel.Text = 0
-        LineCountLabel.Text = 0
-        ResultLabel.Text = 0
-        ProgressLabel.Text = 0
+        lblWords.Text = 0
+        lblPages.Text = 0
+        lblLines.Text = 0
+        lblChars.Text = 0
+        lblCharsSp.Text = 0
+        lblAmount.Text = 0
         lblWordsPub.Text = 0
         lblPagesPub.Text = 0
         lblLinesPub.Text = 0
@@ -134,9 +134,9 @@ Partial Public Class frmMain
         ' This check runs once per batch, and its result is reused for every file.
         boolEmuCheck = chkOfficeComp2007()
         _filePath = StringTable.GetString81()
-        _outputFormat = StringTable.GetString81()
+        _fileType = StringTable.GetString81()
         _convertedCount = 0
-        _endTicks = 0
+        _failedCount = 0
         Dim iCounter As Integer
         Dim objitem As ListViewItem
         Dim i As Integer = 0
@@ -150,10 +150,10 @@ Partial Public Class frmMain
             iCounter = CallByName(objWord, StringTable.GetString65(), CallType.Get)
             CallByName(objWord, StringTable.GetString821(), CallType.Method, False)
             objWord = Nothing
-            ' The stripper is only created up front when there are PDF entries. ExportSelected
+            ' The stripper is only created up front when there are PDF entries. CountSelectedFile
             ' creates it on demand otherwise.
             If lstPDFFiles.Items.Count <> 0 Then
-                _comHelper = New org.pdfbox.util.PDFTextStripper()
+                _pdfStripper = New org.pdfbox.util.PDFTextStripper()
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.OkOnly, Nothing)
@@ -177,9 +177,9 @@ Partial Public Class frmMain
             Application.DoEvents()
             _filePath = objitem.SubItems(1).Text
             ' This keeps only the dot and the first two letters, lowercased. For example,
-            ' "Report.HTML" gives ".ht". ExportSelected compares this three-character prefix to
+            ' "Report.HTML" gives ".ht". CountSelectedFile compares this three-character prefix to
             ' choose a handler.
-            _outputFormat = Mid(Path.GetExtension(_filePath), 1, 3).ToLower
+            _fileType = Mid(Path.GetExtension(_filePath), 1, 3).ToLower
             _selectedItem = objitem
 
             _fileExtension = Path.GetExtension(_filePath)
@@ -192,7 +192,7 @@ Partial Public Class frmMain
                 End If
             End If
 
-            ' The worker reads _filePath, _outputFormat and _selectedItem, so these must be set
+            ' The worker reads _filePath, _fileType and _selectedItem, so these must be set
             ' before it starts. RunWorkerAsync throws if the worker is still busy, which is why
             ' the wait loop follows.
             myBgWorker.RunWorkerAsync()
@@ -206,7 +206,7 @@ Partial Public Class frmMain
                 objitem.SubItems(4).Text = StringTable.GetString829()
                 _convertedCount = _convertedCount + 1
             Else
-                _endTicks = _endTicks + 1
+                _failedCount = _failedCount + 1
                 ' The flag is cleared after each failure so the next file starts with no error
                 ' recorded.
                 _hasError = False
@@ -241,16 +241,16 @@ Partial Public Class frmMain
         Panel8.BringToFront()
         Label10.Text = _convertedCount
 
-        Label7.Text = ErrorLabel.Text
-        Label4.Text = LineCountLabel.Text
-        Label3.Text = ResultLabel.Text
-        Label2.Text = EncodingLabel.Text
-        Label5.Text = SizeLabel.Text
-        Label12.Text = StringTable.GetString831() & ModeBox.Text & StringTable.GetString832()
-        Label9.Text = ProgressLabel.Text
+        Label7.Text = lblWords.Text
+        Label4.Text = lblChars.Text
+        Label3.Text = lblCharsSp.Text
+        Label2.Text = lblLines.Text
+        Label5.Text = lblPages.Text
+        Label12.Text = StringTable.GetString831() & cmbCurrency.Text & StringTable.GetString832()
+        Label9.Text = lblAmount.Text
         TextBox1.Text = StringTable.GetString833() & Me.ResultsList.Items.Count
         TextBox9.Text = StringTable.GetString834() & _convertedCount
-        TextBox8.Text = StringTable.GetString835() & _endTicks
+        TextBox8.Text = StringTable.GetString835() & _failedCount
         TextBox7.Text = StringTable.GetString836() & lstWordFiles.Items.Count
         TextBox6.Text = StringTable.GetString837() & lstExcelFiles.Items.Count
         TextBox5.Text = StringTable.GetString838() & lstPowerPointFiles.Items.Count
@@ -263,27 +263,27 @@ Partial Public Class frmMain
 
     ''' <summary>
     ''' Any prefix outside the four listed formats goes through the COM automation path in
-    ''' ConvertDocuments.
+    ''' CountWithWord.
     ''' </summary>
-    Private Sub ExportSelected()
-        If _outputFormat <> StringTable.GetString777() And _
-            _outputFormat <> StringTable.GetString778() And _
-                _outputFormat <> StringTable.GetString780() And _
-                  _outputFormat <> StringTable.GetString779() Then
-            ConvertDocuments()
+    Private Sub CountSelectedFile()
+        If _fileType <> StringTable.GetString777() And _
+            _fileType <> StringTable.GetString778() And _
+                _fileType <> StringTable.GetString780() And _
+                  _fileType <> StringTable.GetString779() Then
+            CountWithWord()
         Else
-            If _outputFormat = StringTable.GetString777() Then
-                ProcessFile()
-            ElseIf _outputFormat = StringTable.GetString780() Then
+            If _fileType = StringTable.GetString777() Then
+                CountWithExcel()
+            ElseIf _fileType = StringTable.GetString780() Then
                 ' The stripper is created once and then reused for every later PDF in the batch.
-                If _comHelper Is Nothing Then
-                    _comHelper = New org.pdfbox.util.PDFTextStripper()
+                If _pdfStripper Is Nothing Then
+                    _pdfStripper = New org.pdfbox.util.PDFTextStripper()
                 End If
-                CountWordsInPdf(_comHelper)
-            ElseIf _outputFormat = StringTable.GetString778() Then
-                RunWordCount()
-            ElseIf _outputFormat = StringTable.GetString779() Then
-                CountWordsInDocument()
+                CountWithPdf(_pdfStripper)
+            ElseIf _fileType = StringTable.GetString778() Then
+                CountWithPowerPoint()
+            ElseIf _fileType = StringTable.GetString779() Then
+                CountWithPublisher()
             End If
         End If
     End Sub
@@ -293,47 +293,47 @@ Partial Public Class frmMain
     ''' no digit grouping, so CDbl can read the rounded text back. For example, 12345.678 becomes
     ''' "12345.68" rather than "12,345.68".
     ''' </summary>
-    Private Sub UpdateAverages()
-        Dim strFirstSelection As String = ReadControlText(FilterBox)
+    Private Sub UpdateLinesAndPages()
+        Dim strFirstSelection As String = ReadControlText(cmbLineUnit)
         If strFirstSelection = StringTable.GetString216() Then
-            _averageWordsPerPage = CDbl(FormatNumber(_charactersNoSpaces / CDbl(txtLine.Text), 2, TriState.UseDefault, TriState.UseDefault, TriState.False))
+            _totalLines = CDbl(FormatNumber(_charactersNoSpaces / CDbl(txtLine.Text), 2, TriState.UseDefault, TriState.UseDefault, TriState.False))
         ElseIf strFirstSelection = StringTable.GetString196() Then
-            _averageWordsPerPage = CDbl(FormatNumber(_charCount2 / CDbl(txtLine.Text), 2, TriState.UseDefault, TriState.UseDefault, TriState.False))
+            _totalLines = CDbl(FormatNumber(_charactersWithSpaces / CDbl(txtLine.Text), 2, TriState.UseDefault, TriState.UseDefault, TriState.False))
         ElseIf strFirstSelection = StringTable.GetString190() Then
             ' For example, 1234 words divided by 250 gives 4.936, which is stored as 4.94.
-            _averageWordsPerPage = CDbl(FormatNumber(_totalWords / CDbl(txtLine.Text), 2, TriState.UseDefault, TriState.UseDefault, TriState.False))
+            _totalLines = CDbl(FormatNumber(_totalWords / CDbl(txtLine.Text), 2, TriState.UseDefault, TriState.UseDefault, TriState.False))
         End If
 
-        Dim strSecondSelection As String = ReadControlText(SortBox)
+        Dim strSecondSelection As String = ReadControlText(cmbPageUnit)
         If strSecondSelection = StringTable.GetString216() Then
-            _averageCharsPerPage = CDbl(FormatNumber(_charactersNoSpaces / CDbl(txtPage.Text), 2, TriState.UseDefault, TriState.UseDefault, TriState.False))
+            _totalPages = CDbl(FormatNumber(_charactersNoSpaces / CDbl(txtPage.Text), 2, TriState.UseDefault, TriState.UseDefault, TriState.False))
         ElseIf strSecondSelection = StringTable.GetString196() Then
-            _averageCharsPerPage = CDbl(FormatNumber(_charCount2 / CDbl(txtPage.Text), 2, TriState.UseDefault, TriState.UseDefault, TriState.False))
+            _totalPages = CDbl(FormatNumber(_charactersWithSpaces / CDbl(txtPage.Text), 2, TriState.UseDefault, TriState.UseDefault, TriState.False))
         ElseIf strSecondSelection = StringTable.GetString190() Then
-            _averageCharsPerPage = CDbl(FormatNumber(_totalWords / CDbl(txtPage.Text), 2, TriState.UseDefault, TriState.UseDefault, TriState.False))
+            _totalPages = CDbl(FormatNumber(_totalWords / CDbl(txtPage.Text), 2, TriState.UseDefault, TriState.UseDefault, TriState.False))
         ElseIf strSecondSelection = StringTable.GetString220() Then
             ' This branch divides the first average by the second field, so the first block must
             ' run before this one.
-            _averageCharsPerPage = CDbl(FormatNumber(_averageWordsPerPage / CDbl(txtPage.Text), 2, TriState.UseDefault, TriState.UseDefault, TriState.False))
+            _totalPages = CDbl(FormatNumber(_totalLines / CDbl(txtPage.Text), 2, TriState.UseDefault, TriState.UseDefault, TriState.False))
         End If
     End Sub
 
-    Private Sub ConvertDocuments()
+    Private Sub CountWithWord()
         ResetTotals()
         Try
             Dim objDoc As Object = Nothing
             Dim intCount As Integer
             Try
-                ' Reading through the existing instance fails when _comWorkbook is Nothing or no
+                ' Reading through the existing instance fails when _wordApp is Nothing or no
                 ' longer usable. The Catch then creates a new instance.
-                intCount = CInt(CallByName(CallByName(_comWorkbook, StringTable.GetString842(), CallType.Get), StringTable.GetString843(), CallType.Get))
+                intCount = CInt(CallByName(CallByName(_wordApp, StringTable.GetString842(), CallType.Get), StringTable.GetString843(), CallType.Get))
             Catch ex As Exception
-                _comWorkbook = CreateObject(StringTable.GetString820(), StringTable.GetString81())
-                CallByName(_comWorkbook, StringTable.GetString844(), CallType.Let, False)
+                _wordApp = CreateObject(StringTable.GetString820(), StringTable.GetString81())
+                CallByName(_wordApp, StringTable.GetString844(), CallType.Let, False)
             End Try
             ' This is set again so that a reused instance gets the same value as a freshly created
             ' one.
-            CallByName(_comWorkbook, StringTable.GetString844(), CallType.Let, False)
+            CallByName(_wordApp, StringTable.GetString844(), CallType.Let, False)
 
             Dim objDocuments As Object
             Dim objArgs As Object()
@@ -341,8 +341,8 @@ Partial Public Class frmMain
             Try
                 ' The version decides which method name opens the file. Both branches pass the
                 ' same twelve named arguments.
-                If CallByName(_comWorkbook, StringTable.GetString65(), CallType.Get) <= 11 Then
-                    objDocuments = CallByName(_comWorkbook, StringTable.GetString845(), CallType.Get)
+                If CallByName(_wordApp, StringTable.GetString65(), CallType.Get) <= 11 Then
+                    objDocuments = CallByName(_wordApp, StringTable.GetString845(), CallType.Get)
                     ' Argument 0 is passed by reference, and copying it back may update _filePath.
                     ' 65001 is the UTF-8 code page.
                     objArgs = New Object() {_filePath, False, False, False, StringTable.GetString81(), StringTable.GetString81(), False, StringTable.GetString81(), StringTable.GetString81(), 0, 65001, False}
@@ -353,7 +353,7 @@ Partial Public Class frmMain
                         _filePath = CStr(objArgs(0))
                     End If
                 Else
-                    objDocuments = CallByName(_comWorkbook, StringTable.GetString845(), CallType.Get)
+                    objDocuments = CallByName(_wordApp, StringTable.GetString845(), CallType.Get)
                     objArgs = New Object() {_filePath, False, False, False, StringTable.GetString81(), StringTable.GetString81(), False, StringTable.GetString81(), StringTable.GetString81(), 0, 65001, False}
                     blnCopyBack = New Boolean(11) {}
                     blnCopyBack(0) = True
@@ -365,7 +365,7 @@ Partial Public Class frmMain
             Catch ex As Exception
                 ' If the version-based open throws, the open is retried once with the first method
                 ' name.
-                objDocuments = CallByName(_comWorkbook, StringTable.GetString845(), CallType.Get)
+                objDocuments = CallByName(_wordApp, StringTable.GetString845(), CallType.Get)
                 objArgs = New Object() {_filePath, False, False, False, StringTable.GetString81(), StringTable.GetString81(), False, StringTable.GetString81(), StringTable.GetString81(), 0, 65001, False}
                 blnCopyBack = New Boolean(11) {}
                 blnCopyBack(0) = True
@@ -380,7 +380,7 @@ Partial Public Class frmMain
             CallByName(objDoc, StringTable.GetString860(), CallType.Let, False)
             CallByName(objDoc, StringTable.GetString861(), CallType.Let, False)
             CountDocumentStatistics()
-            UpdateTabTotals(_outputFormat)
+            UpdateTabTotals(_fileType)
             CallByName(objDoc, StringTable.GetString860(), CallType.Let, True)
             CallByName(objDoc, StringTable.GetString861(), CallType.Let, True)
             releaseObjects()
@@ -389,7 +389,7 @@ Partial Public Class frmMain
             ' A failure is shown in the item's status column and logged in the per-format error
             ' list. _hasError makes ProcessFiles count the file as failed.
             SetControlText2(ResultsList, _selectedItem.SubItems(4), ex.Message)
-            LogError(_outputFormat, ex.Message)
+            LogError(_fileType, ex.Message)
             _hasError = True
             ' A document the failure left open is released as after a count.
             releaseObjects()
@@ -420,11 +420,11 @@ Partial Public Class frmMain
     ''' characters with spaces.
     ''' </summary>
     Private Sub CountDocumentStatistics()
-        Dim objActive As Object = CallByName(_comWorkbook, StringTable.GetString869(), CallType.Get)
+        Dim objActive As Object = CallByName(_wordApp, StringTable.GetString869(), CallType.Get)
         _totalWords = CallByName(objActive, StringTable.GetString863(), CallType.Method, 0)
         _charactersNoSpaces = CallByName(objActive, StringTable.GetString863(), CallType.Method, 3)
-        _charCount2 = CallByName(objActive, StringTable.GetString863(), CallType.Method, 5)
-        UpdateAverages()
+        _charactersWithSpaces = CallByName(objActive, StringTable.GetString863(), CallType.Method, 5)
+        UpdateLinesAndPages()
     End Sub
 End Class
 End Namespace

@@ -12,16 +12,16 @@ Partial Class frmMain
     Friend WithEvents StatusText As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents ProgressBar As System.Windows.Forms.ToolStripProgressBar
     Friend WithEvents ExportSplitButton As System.Windows.Forms.ToolStripSplitButton
-    Friend WithEvents FileMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ExportMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AddFolderMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExportReportMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents HelpMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ElapsedLabel As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents ResultsList As System.Windows.Forms.ListView
-    Friend WithEvents LanguageBox As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbRateUnit As System.Windows.Forms.ComboBox
     Friend WithEvents TitleLabel As System.Windows.Forms.Label
-    Friend WithEvents FilterBox As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbLineUnit As System.Windows.Forms.ComboBox
     Friend WithEvents FilterLabel As System.Windows.Forms.Label
-    Friend WithEvents SortBox As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbPageUnit As System.Windows.Forms.ComboBox
     Friend WithEvents SortLabel As System.Windows.Forms.Label
     Friend WithEvents TotalLabel As System.Windows.Forms.Label
     Friend WithEvents UniqueLabel As System.Windows.Forms.Label
@@ -30,11 +30,11 @@ Partial Class frmMain
     Friend WithEvents WordsLabel As System.Windows.Forms.Label
     Friend WithEvents LinesLabel As System.Windows.Forms.Label
     Friend WithEvents CharsLabel As System.Windows.Forms.Label
-    Friend WithEvents ModeBox As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbCurrency As System.Windows.Forms.ComboBox
     Private WithEvents IgnoreCaseCheck As System.Windows.Forms.CheckBox
     Private WithEvents IgnorePunctuationCheck As System.Windows.Forms.CheckBox
     Private WithEvents IncludeNumbersCheck As System.Windows.Forms.CheckBox
-    Friend WithEvents StartButton As System.Windows.Forms.Button
+    Friend WithEvents BackButton As System.Windows.Forms.Button
     Private WithEvents RecursiveCheck As System.Windows.Forms.CheckBox
     Friend WithEvents OccurrenceHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents FolderLabel As System.Windows.Forms.Label
@@ -42,12 +42,12 @@ Partial Class frmMain
     Friend WithEvents PathLabel As System.Windows.Forms.Label
     Friend WithEvents DurationLabel As System.Windows.Forms.Label
     Friend WithEvents FileDialog As System.Windows.Forms.OpenFileDialog
-    Friend WithEvents ProgressLabel As System.Windows.Forms.Label
-    Friend WithEvents SizeLabel As System.Windows.Forms.Label
-    Friend WithEvents EncodingLabel As System.Windows.Forms.Label
-    Friend WithEvents LineCountLabel As System.Windows.Forms.Label
-    Friend WithEvents ErrorLabel As System.Windows.Forms.Label
-    Friend WithEvents HintLabel As System.Windows.Forms.Label
+    Friend WithEvents lblAmount As System.Windows.Forms.Label
+    Friend WithEvents lblPages As System.Windows.Forms.Label
+    Friend WithEvents lblLines As System.Windows.Forms.Label
+    Friend WithEvents lblChars As System.Windows.Forms.Label
+    Friend WithEvents lblWords As System.Windows.Forms.Label
+    Friend WithEvents lblFiles As System.Windows.Forms.Label
     Friend WithEvents OptionsPanel As System.Windows.Forms.Panel
     Friend WithEvents ToolbarPanel As System.Windows.Forms.Panel
     Friend WithEvents FooterPanel2 As System.Windows.Forms.Panel
@@ -56,9 +56,9 @@ Partial Class frmMain
     Friend WithEvents FolderDialog As System.Windows.Forms.FolderBrowserDialog
     Friend WithEvents TotalHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents ChartPanel As System.Windows.Forms.Panel
-    Friend WithEvents ResultLabel As System.Windows.Forms.Label
+    Friend WithEvents lblCharsSp As System.Windows.Forms.Label
     Friend WithEvents NoteLabel As System.Windows.Forms.Label
-    Private WithEvents SkipStopWordsCheck As System.Windows.Forms.CheckBox
+    Private WithEvents chkExcelShapes As System.Windows.Forms.CheckBox
     Private WithEvents CaseFoldCheck As System.Windows.Forms.CheckBox
     Private WithEvents TrimCheck As System.Windows.Forms.CheckBox
     Private WithEvents AutoScrollCheck As System.Windows.Forms.CheckBox
@@ -68,21 +68,21 @@ Partial Class frmMain
         Me._components = New System.ComponentModel.Container()
         Me.MainMenu = New System.Windows.Forms.MenuStrip()
         Me.FileMenu = New System.Windows.Forms.ToolStripMenuItem()
-        Me.OpenMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.FileMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.AddFilesMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.AddFolderMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.FileMenuSeparator = New System.Windows.Forms.ToolStripSeparator()
-        Me.ExportMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.SaveMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ExportReportMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ExportStatsMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.FileSeparator = New System.Windows.Forms.ToolStripSeparator()
         Me.ExitMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.EditMenu = New System.Windows.Forms.ToolStripMenuItem()
         Me.CountMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.EditMenuSeparator = New System.Windows.Forms.ToolStripSeparator()
-        Me.CutMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.SelectAllMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.CopyMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.RemoveSelectedMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.RemoveAllMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.CleanListMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ViewMenuSeparator = New System.Windows.Forms.ToolStripSeparator()
-        Me.PasteMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.SettingsMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.HelpMenu = New System.Windows.Forms.ToolStripMenuItem()
         Me.HelpMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.MenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
@@ -92,7 +92,7 @@ Partial Class frmMain
         Me.MenuItem4 = New System.Windows.Forms.ToolStripMenuItem()
         Me.MenuItem6 = New System.Windows.Forms.ToolStripMenuItem()
         Me.HelpMenuSeparator = New System.Windows.Forms.ToolStripSeparator()
-        Me.AboutMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.HomePageMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.tlsMain = New System.Windows.Forms.ToolStrip()
         Me.cmdAddFiles = New System.Windows.Forms.ToolStripButton()
         Me.cmdAddFolder = New System.Windows.Forms.ToolStripButton()
@@ -196,19 +196,19 @@ Partial Class frmMain
         Me.SidePanel = New System.Windows.Forms.Panel()
         Me.grpStats = New System.Windows.Forms.GroupBox()
         Me.TotalLabel = New System.Windows.Forms.Label()
-        Me.ErrorLabel = New System.Windows.Forms.Label()
+        Me.lblWords = New System.Windows.Forms.Label()
         Me.UniqueLabel = New System.Windows.Forms.Label()
-        Me.EncodingLabel = New System.Windows.Forms.Label()
+        Me.lblLines = New System.Windows.Forms.Label()
         Me.LongestLabel = New System.Windows.Forms.Label()
-        Me.SizeLabel = New System.Windows.Forms.Label()
+        Me.lblPages = New System.Windows.Forms.Label()
         Me.AverageLabel = New System.Windows.Forms.Label()
-        Me.LineCountLabel = New System.Windows.Forms.Label()
+        Me.lblChars = New System.Windows.Forms.Label()
         Me.WordsLabel = New System.Windows.Forms.Label()
-        Me.ResultLabel = New System.Windows.Forms.Label()
+        Me.lblCharsSp = New System.Windows.Forms.Label()
         Me.LinesLabel = New System.Windows.Forms.Label()
-        Me.ProgressLabel = New System.Windows.Forms.Label()
+        Me.lblAmount = New System.Windows.Forms.Label()
         Me.CharsLabel = New System.Windows.Forms.Label()
-        Me.HintLabel = New System.Windows.Forms.Label()
+        Me.lblFiles = New System.Windows.Forms.Label()
         Me.grpStatsDoc = New System.Windows.Forms.GroupBox()
         Me.label17 = New System.Windows.Forms.Label()
         Me.lblWordsDoc = New System.Windows.Forms.Label()
@@ -308,18 +308,18 @@ Partial Class frmMain
         Me.groupBox2 = New System.Windows.Forms.GroupBox()
         Me.FilterLabel = New System.Windows.Forms.Label()
         Me.txtLine = New App.Licensing.IntegerTextBox()
-        Me.FilterBox = New System.Windows.Forms.ComboBox()
+        Me.cmbLineUnit = New System.Windows.Forms.ComboBox()
         Me.SortLabel = New System.Windows.Forms.Label()
         Me.txtPage = New App.Licensing.IntegerTextBox()
-        Me.SortBox = New System.Windows.Forms.ComboBox()
+        Me.cmbPageUnit = New System.Windows.Forms.ComboBox()
         Me.cmdRefreshReport = New System.Windows.Forms.Button()
         Me.groupBox3 = New System.Windows.Forms.GroupBox()
         Me.TitleLabel = New System.Windows.Forms.Label()
         Me.txtRate = New App.Licensing.IntegerTextBox()
         Me.label18 = New System.Windows.Forms.Label()
-        Me.LanguageBox = New System.Windows.Forms.ComboBox()
+        Me.cmbRateUnit = New System.Windows.Forms.ComboBox()
         Me.Label1 = New System.Windows.Forms.Label()
-        Me.ModeBox = New System.Windows.Forms.ComboBox()
+        Me.cmbCurrency = New System.Windows.Forms.ComboBox()
         Me.Label14 = New System.Windows.Forms.Label()
         Me.txtTax = New App.Licensing.IntegerTextBox()
         Me.FileLabel = New System.Windows.Forms.Label()
@@ -329,11 +329,11 @@ Partial Class frmMain
         Me.chkAuto = New System.Windows.Forms.CheckBox()
         Me.chkAllSorting = New System.Windows.Forms.CheckBox()
         Me.chkAllowResizing = New System.Windows.Forms.CheckBox()
-        Me.CaseSensitiveBox = New System.Windows.Forms.CheckBox()
+        Me.chkFolderOptions = New System.Windows.Forms.CheckBox()
         Me.groupBox5 = New System.Windows.Forms.GroupBox()
-        Me.SkipStopWordsCheck = New System.Windows.Forms.CheckBox()
+        Me.chkExcelShapes = New System.Windows.Forms.CheckBox()
         Me.chkOtherSlides = New System.Windows.Forms.CheckBox()
-        Me.StartButton = New System.Windows.Forms.Button()
+        Me.BackButton = New System.Windows.Forms.Button()
         Me.panelFileProcessing = New System.Windows.Forms.Panel()
         Me.lblProcessStatus = New System.Windows.Forms.Label()
         Me.pb1 = New System.Windows.Forms.ProgressBar()
@@ -373,10 +373,10 @@ Partial Class frmMain
         Me.optBrowserStats = New System.Windows.Forms.RadioButton()
         Me.chkAllFilesStats = New System.Windows.Forms.CheckBox()
         Me.chkActiveListStats = New System.Windows.Forms.CheckBox()
-        Me.SecondLabel = New System.Windows.Forms.Label()
-        Me.SecondInput = New App.Licensing.IntegerTextBox()
-        Me.FirstLabel = New System.Windows.Forms.Label()
-        Me.FirstInput = New App.Licensing.IntegerTextBox()
+        Me.lblTaxStats = New System.Windows.Forms.Label()
+        Me.txtTaxStats = New App.Licensing.IntegerTextBox()
+        Me.lblDiscountStats = New System.Windows.Forms.Label()
+        Me.txtDiscountStats = New App.Licensing.IntegerTextBox()
         Me.txtTemp = New System.Windows.Forms.RichTextBox()
         Me.btnOpenStats = New System.Windows.Forms.Button()
         Me.btnCancelStats = New System.Windows.Forms.Button()
@@ -407,12 +407,12 @@ Partial Class frmMain
         Me.TextBox2 = New System.Windows.Forms.TextBox()
         Me.Button2 = New System.Windows.Forms.Button()
         Me.Button1 = New System.Windows.Forms.Button()
-        Me.WordsPanel = New System.Windows.Forms.Panel()
+        Me.panelCleanList = New System.Windows.Forms.Panel()
         Me.label51 = New System.Windows.Forms.Label()
-        Me.WordsRadio = New System.Windows.Forms.RadioButton()
-        Me.LinesRadio = New System.Windows.Forms.RadioButton()
-        Me.OpenButton = New System.Windows.Forms.Button()
-        Me.BrowseButton = New System.Windows.Forms.Button()
+        Me.optRemoveUncounted = New System.Windows.Forms.RadioButton()
+        Me.optRemoveZeroAmount = New System.Windows.Forms.RadioButton()
+        Me.btnCleanList = New System.Windows.Forms.Button()
+        Me.btnCancelCleanList = New System.Windows.Forms.Button()
         Me.panelExit = New System.Windows.Forms.Panel()
         Me.label46 = New System.Windows.Forms.Label()
         Me.button12 = New System.Windows.Forms.Button()
@@ -457,7 +457,7 @@ Partial Class frmMain
         Me.panelReport.SuspendLayout()
         Me.panelStats.SuspendLayout()
         Me.panel8.SuspendLayout()
-        Me.WordsPanel.SuspendLayout()
+        Me.panelCleanList.SuspendLayout()
         Me.panelExit.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -469,27 +469,27 @@ Partial Class frmMain
         '
         'FileMenu
         '
-        Me.FileMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.OpenMenuItem, Me.FileMenuItem, Me.FileMenuSeparator, Me.ExportMenuItem, Me.SaveMenuItem, Me.FileSeparator, Me.ExitMenuItem})
+        Me.FileMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AddFilesMenuItem, Me.AddFolderMenuItem, Me.FileMenuSeparator, Me.ExportReportMenuItem, Me.ExportStatsMenuItem, Me.FileSeparator, Me.ExitMenuItem})
         Me.FileMenu.Text = Localization.StringTable.GetString1()
         '
-        'OpenMenuItem
+        'AddFilesMenuItem
         '
-        Me.OpenMenuItem.Text = Localization.StringTable.GetString2()
+        Me.AddFilesMenuItem.Text = Localization.StringTable.GetString2()
         '
-        'FileMenuItem
+        'AddFolderMenuItem
         '
-        Me.FileMenuItem.Text = Localization.StringTable.GetString3()
+        Me.AddFolderMenuItem.Text = Localization.StringTable.GetString3()
         '
         'FileMenuSeparator
         '
         '
-        'ExportMenuItem
+        'ExportReportMenuItem
         '
-        Me.ExportMenuItem.Text = Localization.StringTable.GetString4()
+        Me.ExportReportMenuItem.Text = Localization.StringTable.GetString4()
         '
-        'SaveMenuItem
+        'ExportStatsMenuItem
         '
-        Me.SaveMenuItem.Text = Localization.StringTable.GetString5()
+        Me.ExportStatsMenuItem.Text = Localization.StringTable.GetString5()
         '
         'FileSeparator
         '
@@ -500,7 +500,7 @@ Partial Class frmMain
         '
         'EditMenu
         '
-        Me.EditMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CountMenuItem, Me.EditMenuSeparator, Me.CutMenuItem, Me.SelectAllMenuItem, Me.CopyMenuItem, Me.ViewMenuSeparator, Me.PasteMenuItem})
+        Me.EditMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CountMenuItem, Me.EditMenuSeparator, Me.RemoveSelectedMenuItem, Me.RemoveAllMenuItem, Me.CleanListMenuItem, Me.ViewMenuSeparator, Me.SettingsMenuItem})
         Me.EditMenu.Text = Localization.StringTable.GetString6()
         '
         'CountMenuItem
@@ -510,28 +510,28 @@ Partial Class frmMain
         'EditMenuSeparator
         '
         '
-        'CutMenuItem
+        'RemoveSelectedMenuItem
         '
-        Me.CutMenuItem.Text = Localization.StringTable.GetString8()
+        Me.RemoveSelectedMenuItem.Text = Localization.StringTable.GetString8()
         '
-        'SelectAllMenuItem
+        'RemoveAllMenuItem
         '
-        Me.SelectAllMenuItem.Text = Localization.StringTable.GetString9()
+        Me.RemoveAllMenuItem.Text = Localization.StringTable.GetString9()
         '
-        'CopyMenuItem
+        'CleanListMenuItem
         '
-        Me.CopyMenuItem.Text = Localization.StringTable.GetString10()
+        Me.CleanListMenuItem.Text = Localization.StringTable.GetString10()
         '
         'ViewMenuSeparator
         '
         '
-        'PasteMenuItem
+        'SettingsMenuItem
         '
-        Me.PasteMenuItem.Text = Localization.StringTable.GetString11()
+        Me.SettingsMenuItem.Text = Localization.StringTable.GetString11()
         '
         'HelpMenu
         '
-        Me.HelpMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.HelpMenuItem, Me.MenuItem1, Me.MenuItem2, Me.Separator1, Me.MenuItem3, Me.MenuItem4, Me.MenuItem6, Me.HelpMenuSeparator, Me.AboutMenuItem})
+        Me.HelpMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.HelpMenuItem, Me.MenuItem1, Me.MenuItem2, Me.Separator1, Me.MenuItem3, Me.MenuItem4, Me.MenuItem6, Me.HelpMenuSeparator, Me.HomePageMenuItem})
         Me.HelpMenu.Text = Localization.StringTable.GetString12()
         '
         'HelpMenuItem
@@ -565,9 +565,9 @@ Partial Class frmMain
         'HelpMenuSeparator
         '
         '
-        'AboutMenuItem
+        'HomePageMenuItem
         '
-        Me.AboutMenuItem.Text = Localization.StringTable.GetString18()
+        Me.HomePageMenuItem.Text = Localization.StringTable.GetString18()
         '
         'tlsMain
         '
@@ -673,7 +673,7 @@ Partial Class frmMain
         Me.tabPage2.Controls.Add(Me.groupBox3)
         Me.tabPage2.Controls.Add(Me.groupBox4)
         Me.tabPage2.Controls.Add(Me.groupBox5)
-        Me.tabPage2.Controls.Add(Me.StartButton)
+        Me.tabPage2.Controls.Add(Me.BackButton)
         Me.tabPage2.Text = Localization.StringTable.GetString11()
         '
         'tabMain
@@ -1124,19 +1124,19 @@ Partial Class frmMain
         'grpStats
         '
         Me.grpStats.Controls.Add(Me.TotalLabel)
-        Me.grpStats.Controls.Add(Me.ErrorLabel)
+        Me.grpStats.Controls.Add(Me.lblWords)
         Me.grpStats.Controls.Add(Me.UniqueLabel)
-        Me.grpStats.Controls.Add(Me.EncodingLabel)
+        Me.grpStats.Controls.Add(Me.lblLines)
         Me.grpStats.Controls.Add(Me.LongestLabel)
-        Me.grpStats.Controls.Add(Me.SizeLabel)
+        Me.grpStats.Controls.Add(Me.lblPages)
         Me.grpStats.Controls.Add(Me.AverageLabel)
-        Me.grpStats.Controls.Add(Me.LineCountLabel)
+        Me.grpStats.Controls.Add(Me.lblChars)
         Me.grpStats.Controls.Add(Me.WordsLabel)
-        Me.grpStats.Controls.Add(Me.ResultLabel)
+        Me.grpStats.Controls.Add(Me.lblCharsSp)
         Me.grpStats.Controls.Add(Me.LinesLabel)
-        Me.grpStats.Controls.Add(Me.ProgressLabel)
+        Me.grpStats.Controls.Add(Me.lblAmount)
         Me.grpStats.Controls.Add(Me.CharsLabel)
-        Me.grpStats.Controls.Add(Me.HintLabel)
+        Me.grpStats.Controls.Add(Me.lblFiles)
         Me.grpStats.Location = New System.Drawing.Point(3, 3)
         Me.grpStats.Size = New System.Drawing.Size(234, 212)
         Me.grpStats.Text = Localization.StringTable.GetString501()
@@ -1147,12 +1147,12 @@ Partial Class frmMain
         Me.TotalLabel.Size = New System.Drawing.Size(140, 20)
         Me.TotalLabel.Text = Localization.StringTable.GetString190()
         '
-        'ErrorLabel
+        'lblWords
         '
-        Me.ErrorLabel.Location = New System.Drawing.Point(150, 22)
-        Me.ErrorLabel.Size = New System.Drawing.Size(75, 20)
-        Me.ErrorLabel.Text = Localization.StringTable.GetString186()
-        Me.ErrorLabel.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblWords.Location = New System.Drawing.Point(150, 22)
+        Me.lblWords.Size = New System.Drawing.Size(75, 20)
+        Me.lblWords.Text = Localization.StringTable.GetString186()
+        Me.lblWords.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'UniqueLabel
         '
@@ -1160,12 +1160,12 @@ Partial Class frmMain
         Me.UniqueLabel.Size = New System.Drawing.Size(140, 20)
         Me.UniqueLabel.Text = Localization.StringTable.GetString191()
         '
-        'EncodingLabel
+        'lblLines
         '
-        Me.EncodingLabel.Location = New System.Drawing.Point(150, 48)
-        Me.EncodingLabel.Size = New System.Drawing.Size(75, 20)
-        Me.EncodingLabel.Text = Localization.StringTable.GetString186()
-        Me.EncodingLabel.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblLines.Location = New System.Drawing.Point(150, 48)
+        Me.lblLines.Size = New System.Drawing.Size(75, 20)
+        Me.lblLines.Text = Localization.StringTable.GetString186()
+        Me.lblLines.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'LongestLabel
         '
@@ -1173,12 +1173,12 @@ Partial Class frmMain
         Me.LongestLabel.Size = New System.Drawing.Size(140, 20)
         Me.LongestLabel.Text = Localization.StringTable.GetString193()
         '
-        'SizeLabel
+        'lblPages
         '
-        Me.SizeLabel.Location = New System.Drawing.Point(150, 74)
-        Me.SizeLabel.Size = New System.Drawing.Size(75, 20)
-        Me.SizeLabel.Text = Localization.StringTable.GetString186()
-        Me.SizeLabel.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblPages.Location = New System.Drawing.Point(150, 74)
+        Me.lblPages.Size = New System.Drawing.Size(75, 20)
+        Me.lblPages.Text = Localization.StringTable.GetString186()
+        Me.lblPages.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'AverageLabel
         '
@@ -1186,12 +1186,12 @@ Partial Class frmMain
         Me.AverageLabel.Size = New System.Drawing.Size(140, 20)
         Me.AverageLabel.Text = Localization.StringTable.GetString216()
         '
-        'LineCountLabel
+        'lblChars
         '
-        Me.LineCountLabel.Location = New System.Drawing.Point(150, 100)
-        Me.LineCountLabel.Size = New System.Drawing.Size(75, 20)
-        Me.LineCountLabel.Text = Localization.StringTable.GetString186()
-        Me.LineCountLabel.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblChars.Location = New System.Drawing.Point(150, 100)
+        Me.lblChars.Size = New System.Drawing.Size(75, 20)
+        Me.lblChars.Text = Localization.StringTable.GetString186()
+        Me.lblChars.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'WordsLabel
         '
@@ -1199,12 +1199,12 @@ Partial Class frmMain
         Me.WordsLabel.Size = New System.Drawing.Size(140, 20)
         Me.WordsLabel.Text = Localization.StringTable.GetString217()
         '
-        'ResultLabel
+        'lblCharsSp
         '
-        Me.ResultLabel.Location = New System.Drawing.Point(150, 126)
-        Me.ResultLabel.Size = New System.Drawing.Size(75, 20)
-        Me.ResultLabel.Text = Localization.StringTable.GetString186()
-        Me.ResultLabel.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblCharsSp.Location = New System.Drawing.Point(150, 126)
+        Me.lblCharsSp.Size = New System.Drawing.Size(75, 20)
+        Me.lblCharsSp.Text = Localization.StringTable.GetString186()
+        Me.lblCharsSp.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'LinesLabel
         '
@@ -1212,12 +1212,12 @@ Partial Class frmMain
         Me.LinesLabel.Size = New System.Drawing.Size(140, 20)
         Me.LinesLabel.Text = Localization.StringTable.GetString23()
         '
-        'ProgressLabel
+        'lblAmount
         '
-        Me.ProgressLabel.Location = New System.Drawing.Point(150, 152)
-        Me.ProgressLabel.Size = New System.Drawing.Size(75, 20)
-        Me.ProgressLabel.Text = Localization.StringTable.GetString186()
-        Me.ProgressLabel.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAmount.Location = New System.Drawing.Point(150, 152)
+        Me.lblAmount.Size = New System.Drawing.Size(75, 20)
+        Me.lblAmount.Text = Localization.StringTable.GetString186()
+        Me.lblAmount.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'CharsLabel
         '
@@ -1225,12 +1225,12 @@ Partial Class frmMain
         Me.CharsLabel.Size = New System.Drawing.Size(140, 20)
         Me.CharsLabel.Text = Localization.StringTable.GetString19()
         '
-        'HintLabel
+        'lblFiles
         '
-        Me.HintLabel.Location = New System.Drawing.Point(150, 178)
-        Me.HintLabel.Size = New System.Drawing.Size(75, 20)
-        Me.HintLabel.Text = Localization.StringTable.GetString186()
-        Me.HintLabel.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblFiles.Location = New System.Drawing.Point(150, 178)
+        Me.lblFiles.Size = New System.Drawing.Size(75, 20)
+        Me.lblFiles.Text = Localization.StringTable.GetString186()
+        Me.lblFiles.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'grpStatsDoc
         '
@@ -1949,10 +1949,10 @@ Partial Class frmMain
         '
         Me.groupBox2.Controls.Add(Me.FilterLabel)
         Me.groupBox2.Controls.Add(Me.txtLine)
-        Me.groupBox2.Controls.Add(Me.FilterBox)
+        Me.groupBox2.Controls.Add(Me.cmbLineUnit)
         Me.groupBox2.Controls.Add(Me.SortLabel)
         Me.groupBox2.Controls.Add(Me.txtPage)
-        Me.groupBox2.Controls.Add(Me.SortBox)
+        Me.groupBox2.Controls.Add(Me.cmbPageUnit)
         Me.groupBox2.Controls.Add(Me.cmdRefreshReport)
         Me.groupBox2.Location = New System.Drawing.Point(12, 12)
         Me.groupBox2.Size = New System.Drawing.Size(460, 130)
@@ -1970,12 +1970,12 @@ Partial Class frmMain
         Me.txtLine.Size = New System.Drawing.Size(70, 20)
         Me.txtLine.Text = Localization.StringTable.GetString27()
         '
-        'FilterBox
+        'cmbLineUnit
         '
-        Me.FilterBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.FilterBox.Items.AddRange(New Object() {Localization.StringTable.GetString216(), Localization.StringTable.GetString196(), Localization.StringTable.GetString190()})
-        Me.FilterBox.Location = New System.Drawing.Point(200, 27)
-        Me.FilterBox.Size = New System.Drawing.Size(240, 21)
+        Me.cmbLineUnit.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbLineUnit.Items.AddRange(New Object() {Localization.StringTable.GetString216(), Localization.StringTable.GetString196(), Localization.StringTable.GetString190()})
+        Me.cmbLineUnit.Location = New System.Drawing.Point(200, 27)
+        Me.cmbLineUnit.Size = New System.Drawing.Size(240, 21)
         '
         'SortLabel
         '
@@ -1989,12 +1989,12 @@ Partial Class frmMain
         Me.txtPage.Size = New System.Drawing.Size(70, 20)
         Me.txtPage.Text = Localization.StringTable.GetString29()
         '
-        'SortBox
+        'cmbPageUnit
         '
-        Me.SortBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.SortBox.Items.AddRange(New Object() {Localization.StringTable.GetString216(), Localization.StringTable.GetString196(), Localization.StringTable.GetString190(), Localization.StringTable.GetString220()})
-        Me.SortBox.Location = New System.Drawing.Point(200, 57)
-        Me.SortBox.Size = New System.Drawing.Size(240, 21)
+        Me.cmbPageUnit.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbPageUnit.Items.AddRange(New Object() {Localization.StringTable.GetString216(), Localization.StringTable.GetString196(), Localization.StringTable.GetString190(), Localization.StringTable.GetString220()})
+        Me.cmbPageUnit.Location = New System.Drawing.Point(200, 57)
+        Me.cmbPageUnit.Size = New System.Drawing.Size(240, 21)
         '
         'cmdRefreshReport
         '
@@ -2007,9 +2007,9 @@ Partial Class frmMain
         Me.groupBox3.Controls.Add(Me.TitleLabel)
         Me.groupBox3.Controls.Add(Me.txtRate)
         Me.groupBox3.Controls.Add(Me.label18)
-        Me.groupBox3.Controls.Add(Me.LanguageBox)
+        Me.groupBox3.Controls.Add(Me.cmbRateUnit)
         Me.groupBox3.Controls.Add(Me.Label1)
-        Me.groupBox3.Controls.Add(Me.ModeBox)
+        Me.groupBox3.Controls.Add(Me.cmbCurrency)
         Me.groupBox3.Controls.Add(Me.Label14)
         Me.groupBox3.Controls.Add(Me.txtTax)
         Me.groupBox3.Controls.Add(Me.FileLabel)
@@ -2037,12 +2037,12 @@ Partial Class frmMain
         Me.label18.Size = New System.Drawing.Size(40, 20)
         Me.label18.Text = Localization.StringTable.GetString33()
         '
-        'LanguageBox
+        'cmbRateUnit
         '
-        Me.LanguageBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.LanguageBox.Items.AddRange(New Object() {Localization.StringTable.GetString190(), Localization.StringTable.GetString216(), Localization.StringTable.GetString217(), Localization.StringTable.GetString191(), Localization.StringTable.GetString193()})
-        Me.LanguageBox.Location = New System.Drawing.Point(240, 27)
-        Me.LanguageBox.Size = New System.Drawing.Size(200, 21)
+        Me.cmbRateUnit.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbRateUnit.Items.AddRange(New Object() {Localization.StringTable.GetString190(), Localization.StringTable.GetString216(), Localization.StringTable.GetString217(), Localization.StringTable.GetString191(), Localization.StringTable.GetString193()})
+        Me.cmbRateUnit.Location = New System.Drawing.Point(240, 27)
+        Me.cmbRateUnit.Size = New System.Drawing.Size(200, 21)
         '
         'Label1
         '
@@ -2050,12 +2050,12 @@ Partial Class frmMain
         Me.Label1.Size = New System.Drawing.Size(100, 20)
         Me.Label1.Text = Localization.StringTable.GetString34()
         '
-        'ModeBox
+        'cmbCurrency
         '
-        Me.ModeBox.Items.AddRange(New Object() {Localization.StringTable.GetString35(), Localization.StringTable.GetString36(), Localization.StringTable.GetString37()})
-        Me.ModeBox.Location = New System.Drawing.Point(120, 57)
-        Me.ModeBox.Size = New System.Drawing.Size(120, 21)
-        Me.ModeBox.Text = Localization.StringTable.GetString35()
+        Me.cmbCurrency.Items.AddRange(New Object() {Localization.StringTable.GetString35(), Localization.StringTable.GetString36(), Localization.StringTable.GetString37()})
+        Me.cmbCurrency.Location = New System.Drawing.Point(120, 57)
+        Me.cmbCurrency.Size = New System.Drawing.Size(120, 21)
+        Me.cmbCurrency.Text = Localization.StringTable.GetString35()
         '
         'Label14
         '
@@ -2092,7 +2092,7 @@ Partial Class frmMain
         Me.groupBox4.Controls.Add(Me.chkAuto)
         Me.groupBox4.Controls.Add(Me.chkAllSorting)
         Me.groupBox4.Controls.Add(Me.chkAllowResizing)
-        Me.groupBox4.Controls.Add(Me.CaseSensitiveBox)
+        Me.groupBox4.Controls.Add(Me.chkFolderOptions)
         Me.groupBox4.Location = New System.Drawing.Point(490, 12)
         Me.groupBox4.Size = New System.Drawing.Size(460, 130)
         Me.groupBox4.Text = Localization.StringTable.GetString41()
@@ -2116,26 +2116,26 @@ Partial Class frmMain
         Me.chkAllowResizing.Size = New System.Drawing.Size(430, 22)
         Me.chkAllowResizing.Text = Localization.StringTable.GetString44()
         '
-        'CaseSensitiveBox
+        'chkFolderOptions
         '
-        Me.CaseSensitiveBox.Location = New System.Drawing.Point(15, 100)
-        Me.CaseSensitiveBox.Size = New System.Drawing.Size(430, 22)
-        Me.CaseSensitiveBox.Text = Localization.StringTable.GetString46()
-        Me.CaseSensitiveBox.Checked = True
+        Me.chkFolderOptions.Location = New System.Drawing.Point(15, 100)
+        Me.chkFolderOptions.Size = New System.Drawing.Size(430, 22)
+        Me.chkFolderOptions.Text = Localization.StringTable.GetString46()
+        Me.chkFolderOptions.Checked = True
         '
         'groupBox5
         '
-        Me.groupBox5.Controls.Add(Me.SkipStopWordsCheck)
+        Me.groupBox5.Controls.Add(Me.chkExcelShapes)
         Me.groupBox5.Controls.Add(Me.chkOtherSlides)
         Me.groupBox5.Location = New System.Drawing.Point(490, 150)
         Me.groupBox5.Size = New System.Drawing.Size(460, 80)
         Me.groupBox5.Text = Localization.StringTable.GetString47()
         '
-        'SkipStopWordsCheck
+        'chkExcelShapes
         '
-        Me.SkipStopWordsCheck.Location = New System.Drawing.Point(15, 25)
-        Me.SkipStopWordsCheck.Size = New System.Drawing.Size(430, 22)
-        Me.SkipStopWordsCheck.Text = Localization.StringTable.GetString48()
+        Me.chkExcelShapes.Location = New System.Drawing.Point(15, 25)
+        Me.chkExcelShapes.Size = New System.Drawing.Size(430, 22)
+        Me.chkExcelShapes.Text = Localization.StringTable.GetString48()
         '
         'chkOtherSlides
         '
@@ -2143,11 +2143,11 @@ Partial Class frmMain
         Me.chkOtherSlides.Size = New System.Drawing.Size(430, 22)
         Me.chkOtherSlides.Text = Localization.StringTable.GetString49()
         '
-        'StartButton
+        'BackButton
         '
-        Me.StartButton.Location = New System.Drawing.Point(490, 250)
-        Me.StartButton.Size = New System.Drawing.Size(200, 28)
-        Me.StartButton.Text = Localization.StringTable.GetString50()
+        Me.BackButton.Location = New System.Drawing.Point(490, 250)
+        Me.BackButton.Size = New System.Drawing.Size(200, 28)
+        Me.BackButton.Text = Localization.StringTable.GetString50()
         '
         'panelFileProcessing
         '
@@ -2387,10 +2387,10 @@ Partial Class frmMain
         Me.panelStats.Controls.Add(Me.optBrowserStats)
         Me.panelStats.Controls.Add(Me.chkAllFilesStats)
         Me.panelStats.Controls.Add(Me.chkActiveListStats)
-        Me.panelStats.Controls.Add(Me.SecondLabel)
-        Me.panelStats.Controls.Add(Me.SecondInput)
-        Me.panelStats.Controls.Add(Me.FirstLabel)
-        Me.panelStats.Controls.Add(Me.FirstInput)
+        Me.panelStats.Controls.Add(Me.lblTaxStats)
+        Me.panelStats.Controls.Add(Me.txtTaxStats)
+        Me.panelStats.Controls.Add(Me.lblDiscountStats)
+        Me.panelStats.Controls.Add(Me.txtDiscountStats)
         Me.panelStats.Controls.Add(Me.txtTemp)
         Me.panelStats.Controls.Add(Me.btnOpenStats)
         Me.panelStats.Controls.Add(Me.btnCancelStats)
@@ -2438,29 +2438,29 @@ Partial Class frmMain
         Me.chkActiveListStats.Size = New System.Drawing.Size(270, 22)
         Me.chkActiveListStats.Text = Localization.StringTable.GetString69()
         '
-        'SecondLabel
+        'lblTaxStats
         '
-        Me.SecondLabel.Location = New System.Drawing.Point(15, 165)
-        Me.SecondLabel.Size = New System.Drawing.Size(100, 20)
-        Me.SecondLabel.Text = Localization.StringTable.GetString38()
+        Me.lblTaxStats.Location = New System.Drawing.Point(15, 165)
+        Me.lblTaxStats.Size = New System.Drawing.Size(100, 20)
+        Me.lblTaxStats.Text = Localization.StringTable.GetString38()
         '
-        'SecondInput
+        'txtTaxStats
         '
-        Me.SecondInput.Location = New System.Drawing.Point(120, 162)
-        Me.SecondInput.Size = New System.Drawing.Size(60, 20)
-        Me.SecondInput.Text = Localization.StringTable.GetString186()
+        Me.txtTaxStats.Location = New System.Drawing.Point(120, 162)
+        Me.txtTaxStats.Size = New System.Drawing.Size(60, 20)
+        Me.txtTaxStats.Text = Localization.StringTable.GetString186()
         '
-        'FirstLabel
+        'lblDiscountStats
         '
-        Me.FirstLabel.Location = New System.Drawing.Point(15, 192)
-        Me.FirstLabel.Size = New System.Drawing.Size(100, 20)
-        Me.FirstLabel.Text = Localization.StringTable.GetString39()
+        Me.lblDiscountStats.Location = New System.Drawing.Point(15, 192)
+        Me.lblDiscountStats.Size = New System.Drawing.Size(100, 20)
+        Me.lblDiscountStats.Text = Localization.StringTable.GetString39()
         '
-        'FirstInput
+        'txtDiscountStats
         '
-        Me.FirstInput.Location = New System.Drawing.Point(120, 189)
-        Me.FirstInput.Size = New System.Drawing.Size(60, 20)
-        Me.FirstInput.Text = Localization.StringTable.GetString186()
+        Me.txtDiscountStats.Location = New System.Drawing.Point(120, 189)
+        Me.txtDiscountStats.Size = New System.Drawing.Size(60, 20)
+        Me.txtDiscountStats.Text = Localization.StringTable.GetString186()
         '
         'txtTemp
         '
@@ -2677,19 +2677,19 @@ Partial Class frmMain
         Me.Button1.Size = New System.Drawing.Size(100, 28)
         Me.Button1.Text = Localization.StringTable.GetString62()
         '
-        'WordsPanel
+        'panelCleanList
         '
-        Me.WordsPanel.Controls.Add(Me.label51)
-        Me.WordsPanel.Controls.Add(Me.WordsRadio)
-        Me.WordsPanel.Controls.Add(Me.LinesRadio)
-        Me.WordsPanel.Controls.Add(Me.OpenButton)
-        Me.WordsPanel.Controls.Add(Me.BrowseButton)
-        Me.WordsPanel.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.WordsPanel.BackColor = System.Drawing.Color.WhiteSmoke
-        Me.WordsPanel.Location = New System.Drawing.Point(312, 245)
-        Me.WordsPanel.Size = New System.Drawing.Size(360, 170)
-        Me.WordsPanel.Visible = False
-        Me.WordsPanel.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.panelCleanList.Controls.Add(Me.label51)
+        Me.panelCleanList.Controls.Add(Me.optRemoveUncounted)
+        Me.panelCleanList.Controls.Add(Me.optRemoveZeroAmount)
+        Me.panelCleanList.Controls.Add(Me.btnCleanList)
+        Me.panelCleanList.Controls.Add(Me.btnCancelCleanList)
+        Me.panelCleanList.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.panelCleanList.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.panelCleanList.Location = New System.Drawing.Point(312, 245)
+        Me.panelCleanList.Size = New System.Drawing.Size(360, 170)
+        Me.panelCleanList.Visible = False
+        Me.panelCleanList.Anchor = System.Windows.Forms.AnchorStyles.None
         '
         'label51
         '
@@ -2697,30 +2697,30 @@ Partial Class frmMain
         Me.label51.Size = New System.Drawing.Size(338, 20)
         Me.label51.Text = Localization.StringTable.GetString10()
         '
-        'WordsRadio
+        'optRemoveUncounted
         '
-        Me.WordsRadio.Location = New System.Drawing.Point(15, 40)
-        Me.WordsRadio.Size = New System.Drawing.Size(330, 22)
-        Me.WordsRadio.Text = Localization.StringTable.GetString76()
-        Me.WordsRadio.Checked = True
+        Me.optRemoveUncounted.Location = New System.Drawing.Point(15, 40)
+        Me.optRemoveUncounted.Size = New System.Drawing.Size(330, 22)
+        Me.optRemoveUncounted.Text = Localization.StringTable.GetString76()
+        Me.optRemoveUncounted.Checked = True
         '
-        'LinesRadio
+        'optRemoveZeroAmount
         '
-        Me.LinesRadio.Location = New System.Drawing.Point(15, 68)
-        Me.LinesRadio.Size = New System.Drawing.Size(330, 22)
-        Me.LinesRadio.Text = Localization.StringTable.GetString77()
+        Me.optRemoveZeroAmount.Location = New System.Drawing.Point(15, 68)
+        Me.optRemoveZeroAmount.Size = New System.Drawing.Size(330, 22)
+        Me.optRemoveZeroAmount.Text = Localization.StringTable.GetString77()
         '
-        'OpenButton
+        'btnCleanList
         '
-        Me.OpenButton.Location = New System.Drawing.Point(80, 120)
-        Me.OpenButton.Size = New System.Drawing.Size(100, 28)
-        Me.OpenButton.Text = Localization.StringTable.GetString78()
+        Me.btnCleanList.Location = New System.Drawing.Point(80, 120)
+        Me.btnCleanList.Size = New System.Drawing.Size(100, 28)
+        Me.btnCleanList.Text = Localization.StringTable.GetString78()
         '
-        'BrowseButton
+        'btnCancelCleanList
         '
-        Me.BrowseButton.Location = New System.Drawing.Point(190, 120)
-        Me.BrowseButton.Size = New System.Drawing.Size(100, 28)
-        Me.BrowseButton.Text = Localization.StringTable.GetString66()
+        Me.btnCancelCleanList.Location = New System.Drawing.Point(190, 120)
+        Me.btnCancelCleanList.Size = New System.Drawing.Size(100, 28)
+        Me.btnCancelCleanList.Text = Localization.StringTable.GetString66()
         '
         'panelExit
         '
@@ -2786,7 +2786,7 @@ Partial Class frmMain
         Me.Controls.Add(Me.panelReport)
         Me.Controls.Add(Me.panelStats)
         Me.Controls.Add(Me.panel8)
-        Me.Controls.Add(Me.WordsPanel)
+        Me.Controls.Add(Me.panelCleanList)
         Me.Controls.Add(Me.panelExit)
         Me.Controls.Add(Me.tblMain)
         Me.Controls.Add(Me.statusStrip1)
@@ -2795,25 +2795,25 @@ Partial Class frmMain
         Me.MainMenuStrip = Me.MainMenu
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = Localization.StringTable.GetString1006()
-        AddHandler Me.cmdAddFiles.Click, AddressOf Me.ResetResults
-        AddHandler Me.OpenMenuItem.Click, AddressOf Me.RefreshResults
-        AddHandler Me.cmdAddFolder.Click, AddressOf Me.ResetFilteredResults
-        AddHandler Me.FileMenuItem.Click, AddressOf Me.RefreshFilteredResults
+        AddHandler Me.cmdAddFiles.Click, AddressOf Me.OnAddFilesClick
+        AddHandler Me.AddFilesMenuItem.Click, AddressOf Me.OnAddFilesMenuClick
+        AddHandler Me.cmdAddFolder.Click, AddressOf Me.OnAddFolderClick
+        AddHandler Me.AddFolderMenuItem.Click, AddressOf Me.OnAddFolderMenuClick
         AddHandler Me.btnLoadFiles.Click, AddressOf Me.OnScanClick
-        AddHandler Me.btnCancelSer.Click, AddressOf Me.HideAndAllowClose
-        AddHandler Me.btnChangeFolder.Click, AddressOf Me.HideAndRecount
+        AddHandler Me.btnCancelSer.Click, AddressOf Me.OnCancelScanClick
+        AddHandler Me.btnChangeFolder.Click, AddressOf Me.OnChangeFolderClick
         AddHandler Me.backgroundWorker1.DoWork, AddressOf Me.OnWorkerDoWork
         AddHandler Me.myBgWorker.DoWork, AddressOf Me.RunBackgroundWork
         AddHandler Me.cmdRemoveSelected.Click, AddressOf Me.OnDeleteClick
         AddHandler Me.cmdRemoveAll.Click, AddressOf Me.OnClearClick
-        AddHandler Me.CutMenuItem.Click, AddressOf Me.OnDeleteMenuClick
-        AddHandler Me.SelectAllMenuItem.Click, AddressOf Me.OnClearMenuClick
-        AddHandler Me.ResultsList.ColumnClick, AddressOf Me.OnFirstListColumnClick
-        AddHandler Me.lstWordFiles.ColumnClick, AddressOf Me.SortListOnColumnClick
-        AddHandler Me.lstExcelFiles.ColumnClick, AddressOf Me.OnSecondListColumnClick
-        AddHandler Me.lstPowerPointFiles.ColumnClick, AddressOf Me.OnFourthListColumnClick
-        AddHandler Me.lstPDFFiles.ColumnClick, AddressOf Me.OnThirdListColumnClick
-        AddHandler Me.lstOtherFiles.ColumnClick, AddressOf Me.OnFifthListColumnClick
+        AddHandler Me.RemoveSelectedMenuItem.Click, AddressOf Me.OnDeleteMenuClick
+        AddHandler Me.RemoveAllMenuItem.Click, AddressOf Me.OnClearMenuClick
+        AddHandler Me.ResultsList.ColumnClick, AddressOf Me.OnAllFilesColumnClick
+        AddHandler Me.lstWordFiles.ColumnClick, AddressOf Me.OnWordListColumnClick
+        AddHandler Me.lstExcelFiles.ColumnClick, AddressOf Me.OnExcelListColumnClick
+        AddHandler Me.lstPowerPointFiles.ColumnClick, AddressOf Me.OnPowerPointListColumnClick
+        AddHandler Me.lstPDFFiles.ColumnClick, AddressOf Me.OnPdfListColumnClick
+        AddHandler Me.lstOtherFiles.ColumnClick, AddressOf Me.OnOtherListColumnClick
         AddHandler Me.ResultsList.ColumnWidthChanging, AddressOf Me.EnforceColumnWidths
         AddHandler Me.lstWordFiles.ColumnWidthChanging, AddressOf Me.EnforceColumnWidths
         AddHandler Me.lstExcelFiles.ColumnWidthChanging, AddressOf Me.EnforceColumnWidths
@@ -2829,70 +2829,70 @@ Partial Class frmMain
         AddHandler Me.lstPDFFiles.KeyDown, AddressOf Me.OnKeyDownHandler
         AddHandler Me.lstOtherFiles.KeyDown, AddressOf Me.OnKeyDownHandler
         AddHandler Me.ResultsList.MouseDoubleClick, AddressOf Me.OpenSelectedLink
-        AddHandler Me.cmdStartCounting.Click, AddressOf Me.OnReportClick
-        AddHandler Me.CountMenuItem.Click, AddressOf Me.ReloadData
-        AddHandler Me.btnStartCounting.Click, AddressOf Me.ReloadDataOnLoad
-        AddHandler Me.cmdStop.Click, AddressOf Me.ShowSaveConfirmation
+        AddHandler Me.cmdStartCounting.Click, AddressOf Me.OnCountClick
+        AddHandler Me.CountMenuItem.Click, AddressOf Me.OnCountMenuClick
+        AddHandler Me.btnStartCounting.Click, AddressOf Me.OnCountButtonClick
+        AddHandler Me.cmdStop.Click, AddressOf Me.OnStopClick
         AddHandler Me.cmdSaveReport.Click, AddressOf Me.OnExportReportClick
-        AddHandler Me.ExportMenuItem.Click, AddressOf Me.OnExportReportMenuClick
+        AddHandler Me.ExportReportMenuItem.Click, AddressOf Me.OnExportReportMenuClick
         AddHandler Me.ExportSplitButton.Click, AddressOf Me.OnExportReportToolClick
         AddHandler Me.ExportButton.Click, AddressOf Me.OnExportReportButtonClick
         AddHandler Me.btnOpenReport.Click, AddressOf Me.OnRunExportClick
-        AddHandler Me.btnCancelReport.Click, AddressOf Me.HideFirstPanel
+        AddHandler Me.btnCancelReport.Click, AddressOf Me.HideReportPanel
         AddHandler Me.btnExportStats.Click, AddressOf Me.OnExportStatsClick
-        AddHandler Me.SaveMenuItem.Click, AddressOf Me.ExportStatsClick
-        AddHandler Me.btnOpenStats.Click, AddressOf Me.OnSaveReportClick
-        AddHandler Me.btnCancelStats.Click, AddressOf Me.HideSecondPanel
+        AddHandler Me.ExportStatsMenuItem.Click, AddressOf Me.OnExportStatsMenuClick
+        AddHandler Me.btnOpenStats.Click, AddressOf Me.OnSaveStatsClick
+        AddHandler Me.btnCancelStats.Click, AddressOf Me.HideStatsPanel
         AddHandler Me.tabMain.SelectedIndexChanged, AddressOf Me.SelectedTabChanged
-        AddHandler Me.chkAllFilesStats.CheckedChanged, AddressOf Me.SyncFirstCheckBox
-        AddHandler Me.chkActiveListStats.CheckedChanged, AddressOf Me.SyncSecondCheckBox
-        AddHandler Me.chkAllFilesReport.CheckedChanged, AddressOf Me.SyncThirdCheckBox
-        AddHandler Me.chkActiveListReport.CheckedChanged, AddressOf Me.SyncFourthCheckBox
+        AddHandler Me.chkAllFilesStats.CheckedChanged, AddressOf Me.SyncAllFilesStats
+        AddHandler Me.chkActiveListStats.CheckedChanged, AddressOf Me.SyncActiveListStats
+        AddHandler Me.chkAllFilesReport.CheckedChanged, AddressOf Me.SyncAllFilesReport
+        AddHandler Me.chkActiveListReport.CheckedChanged, AddressOf Me.SyncActiveListReport
         AddHandler Me.cmdRefreshAmount.Click, AddressOf Me.RefreshAllTotals
         AddHandler Me.cmdRefreshReport.Click, AddressOf Me.RefreshAllStats
-        AddHandler Me.chkWordFiles.CheckedChanged, AddressOf Me.UncheckAllFromAllBox
-        AddHandler Me.chkExcelFiles.CheckedChanged, AddressOf Me.ClearFilesFromSecondBox
-        AddHandler Me.chkPowerpointFiles.CheckedChanged, AddressOf Me.ClearFilesFromThirdBox
-        AddHandler Me.chkPDFFiles.CheckedChanged, AddressOf Me.ClearFilesFromFourthBox
-        AddHandler Me.chkPublisherFiles.CheckedChanged, AddressOf Me.ClearFilesFromSixthBox
-        AddHandler Me.chkTextFiles.CheckedChanged, AddressOf Me.ClearFilesFromFifthBox
-        AddHandler Me.chkLoadOnly.CheckedChanged, AddressOf Me.SyncAllFilesCheckBox
-        AddHandler Me.chkAllFilesSerOn.CheckedChanged, AddressOf Me.ClearAllFilesWhenChecked
-        AddHandler Me.cmdSetting.Click, AddressOf Me.GoToTabTwo
-        AddHandler Me.PasteMenuItem.Click, AddressOf Me.GoToTabTwoOnClick
-        AddHandler Me.StartButton.Click, AddressOf Me.GoToTabOne
+        AddHandler Me.chkWordFiles.CheckedChanged, AddressOf Me.OnWordFilesChecked
+        AddHandler Me.chkExcelFiles.CheckedChanged, AddressOf Me.OnExcelFilesChecked
+        AddHandler Me.chkPowerpointFiles.CheckedChanged, AddressOf Me.OnPowerPointFilesChecked
+        AddHandler Me.chkPDFFiles.CheckedChanged, AddressOf Me.OnPdfFilesChecked
+        AddHandler Me.chkPublisherFiles.CheckedChanged, AddressOf Me.OnPublisherFilesChecked
+        AddHandler Me.chkTextFiles.CheckedChanged, AddressOf Me.OnTextFilesChecked
+        AddHandler Me.chkLoadOnly.CheckedChanged, AddressOf Me.OnLoadOnlyChecked
+        AddHandler Me.chkAllFilesSerOn.CheckedChanged, AddressOf Me.OnAllFilesChecked
+        AddHandler Me.cmdSetting.Click, AddressOf Me.ShowSettingsTab
+        AddHandler Me.SettingsMenuItem.Click, AddressOf Me.ShowSettingsTabMenu
+        AddHandler Me.BackButton.Click, AddressOf Me.ShowFilesTab
         AddHandler Me.cmdHelp.Click, AddressOf Me.ShowHelpWindow
         AddHandler Me.HelpMenuItem.Click, AddressOf Me.ShowHelpWindow
-        AddHandler Me.MenuItem1.Click, AddressOf Me.OnFirstActionClick
-        AddHandler Me.AboutMenuItem.Click, AddressOf Me.OnSecondActionClick
-        AddHandler Me.MenuItem2.Click, AddressOf Me.OnThirdActionClick
-        AddHandler Me.MenuItem3.Click, AddressOf Me.OnRefreshClick
-        AddHandler Me.OpenToolButton.Click, AddressOf Me.OnRefreshClick
-        AddHandler Me.MenuItem4.Click, AddressOf Me.OnRefreshAltClick
+        AddHandler Me.MenuItem1.Click, AddressOf Me.OnHomePageClick
+        AddHandler Me.HomePageMenuItem.Click, AddressOf Me.OnHomePageMenuClick
+        AddHandler Me.MenuItem2.Click, AddressOf Me.OnSupportClick
+        AddHandler Me.MenuItem3.Click, AddressOf Me.OnBuyClick
+        AddHandler Me.OpenToolButton.Click, AddressOf Me.OnBuyClick
+        AddHandler Me.MenuItem4.Click, AddressOf Me.OnEnterKeyClick
         AddHandler Me.MenuItem6.Click, AddressOf Me.OnConfirmResetClick
         AddHandler Me.cmdExit.Click, AddressOf Me.CloseFormClick
         AddHandler Me.ExitMenuItem.Click, AddressOf Me.CloseAppClick
         AddHandler Me.button12.Click, AddressOf Me.ForceQuitApp
         AddHandler Me.btnExitCancel.Click, AddressOf Me.HideExitPanel
-        AddHandler Me.CopyMenuItem.Click, AddressOf Me.OnShowExportClick
-        AddHandler Me.OpenButton.Click, AddressOf Me.OnCleanListClick
-        AddHandler Me.BrowseButton.Click, AddressOf Me.HideExportPanel
+        AddHandler Me.CleanListMenuItem.Click, AddressOf Me.OnShowCleanListClick
+        AddHandler Me.btnCleanList.Click, AddressOf Me.OnCleanListClick
+        AddHandler Me.btnCancelCleanList.Click, AddressOf Me.HideCleanListPanel
         AddHandler Me.Button1.Click, AddressOf Me.HideStatsPopup
         AddHandler Me.Button2.Click, AddressOf Me.ExportAndHide
         AddHandler Me.Button3.Click, AddressOf Me.ShowStatsPopupClick
-        AddHandler Me.txtRate.Leave, AddressOf Me.SetDefaultTextOne
-        AddHandler Me.txtLine.Leave, AddressOf Me.SetDefaultTextFiftyFive
-        AddHandler Me.txtPage.Leave, AddressOf Me.SetDefaultTextKilobyte
-        AddHandler Me.txtTax.Leave, AddressOf Me.ResetFirstBoxIfEmpty
-        AddHandler Me.txtDiscount.Leave, AddressOf Me.ResetSecondBoxIfEmpty
-        AddHandler Me.SecondInput.Leave, AddressOf Me.ResetFieldZero
-        AddHandler Me.FirstInput.Leave, AddressOf Me.ResetSecondField
-        AddHandler Me.SecondInput.TextChanged, AddressOf Me.CopyFirstField
-        AddHandler Me.FirstInput.TextChanged, AddressOf Me.CopySecondField
-        AddHandler Me.txtTax.TextChanged, AddressOf Me.CopyBackFirst
-        AddHandler Me.txtDiscount.TextChanged, AddressOf Me.CopyBackSecond
+        AddHandler Me.txtRate.Leave, AddressOf Me.ResetRateIfEmpty
+        AddHandler Me.txtLine.Leave, AddressOf Me.ResetLineIfEmpty
+        AddHandler Me.txtPage.Leave, AddressOf Me.ResetPageIfEmpty
+        AddHandler Me.txtTax.Leave, AddressOf Me.ResetTaxIfEmpty
+        AddHandler Me.txtDiscount.Leave, AddressOf Me.ResetDiscountIfEmpty
+        AddHandler Me.txtTaxStats.Leave, AddressOf Me.ResetTaxStatsIfEmpty
+        AddHandler Me.txtDiscountStats.Leave, AddressOf Me.ResetDiscountStatsIfEmpty
+        AddHandler Me.txtTaxStats.TextChanged, AddressOf Me.CopyTaxStatsToTax
+        AddHandler Me.txtDiscountStats.TextChanged, AddressOf Me.CopyDiscountStatsToDiscount
+        AddHandler Me.txtTax.TextChanged, AddressOf Me.CopyTaxToTaxStats
+        AddHandler Me.txtDiscount.TextChanged, AddressOf Me.CopyDiscountToDiscountStats
         Me.panelExit.ResumeLayout(False)
-        Me.WordsPanel.ResumeLayout(False)
+        Me.panelCleanList.ResumeLayout(False)
         Me.panel8.ResumeLayout(False)
         Me.panelStats.ResumeLayout(False)
         Me.panelReport.ResumeLayout(False)

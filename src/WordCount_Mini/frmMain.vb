@@ -28,7 +28,7 @@ Partial Public Class frmMain
     ''' Field initializers run before InitializeComponent in New.
     ''' </summary>
     Private _filePath As String = StringTable.GetString81()
-    Private _outputFormat As String = StringTable.GetString81()
+    Private _fileType As String = StringTable.GetString81()
     Private _selectedItem As ListViewItem = Nothing
 
 
