@@ -20,7 +20,7 @@ Partial Public Class frmMain
         ResetTotals()
 
         ' Switch the thread to a fixed culture while counting
-        Dim CurrentCulture As System.Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Dim userCulture As System.Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
         ' The fixed culture governs number formatting during counting, including the string test
         ' on _totalWords in CountWorkbookWords.
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo(StringTable.GetString886())
@@ -38,9 +38,9 @@ Partial Public Class frmMain
 
             End If
 
-            Dim mCollection As Object = CallByName(_excelApp, StringTable.GetString890(), CallType.Get)
+            Dim workbooks As Object = CallByName(_excelApp, StringTable.GetString890(), CallType.Get)
             ' The three names in the last array label the three values passed, in the same order.
-            mCollection.GetType().InvokeMember(StringTable.GetString846(), BindingFlags.InvokeMethod, Nothing, mCollection, New Object() {_filePath, StringTable.GetString81(), False}, Nothing, Nothing, New String() {StringTable.GetString891(), StringTable.GetString892(), StringTable.GetString849()})
+            workbooks.GetType().InvokeMember(StringTable.GetString846(), BindingFlags.InvokeMethod, Nothing, workbooks, New Object() {_filePath, StringTable.GetString81(), False}, Nothing, Nothing, New String() {StringTable.GetString891(), StringTable.GetString892(), StringTable.GetString849()})
 
             ' If this property is Nothing, the totals stay at their reset values and the tab is
             ' not updated.
@@ -52,7 +52,7 @@ Partial Public Class frmMain
             releaseObjects()
 
             ' Set culture back to what the user has it set to
-            Threading.Thread.CurrentThread.CurrentCulture = CurrentCulture
+            Threading.Thread.CurrentThread.CurrentCulture = userCulture
 
         Catch ex As Exception
             ' The error text goes into subitem 4 of the selected row, and the flag marks that file
@@ -62,7 +62,7 @@ Partial Public Class frmMain
             ' A document the failure left open is released as after a count.
             releaseObjects()
             ' Set culture back to what the user has it set to
-            Threading.Thread.CurrentThread.CurrentCulture = CurrentCulture
+            Threading.Thread.CurrentThread.CurrentCulture = userCulture
         End Try
     End Sub
 
@@ -72,22 +72,22 @@ Partial Public Class frmMain
         ' the loop goes on. Errors raised here never reach the Catch in CountWithExcel.
         On Error Resume Next
 
-        Dim mListItem As Object
-        Dim mDoc As Integer
-        Dim mParaText As String
-        Dim l As Integer
+        Dim shape As Object
+        Dim sheetIndex As Integer
+        Dim rangeAddress As String
+        Dim itemIndex As Integer
 
-        For mDoc = 1 To CInt(CallByName(CallByName(CallByName(_excelApp, StringTable.GetString894(), CallType.Get), StringTable.GetString895(), CallType.Get), StringTable.GetString843(), CallType.Get))
+        For sheetIndex = 1 To CInt(CallByName(CallByName(CallByName(_excelApp, StringTable.GetString894(), CallType.Get), StringTable.GetString895(), CallType.Get), StringTable.GetString843(), CallType.Get))
 
-            ' The reads below go through an application-level object rather than sheet mDoc. This
-            ' call on mDoc must therefore come first, or every pass would count the same sheet.
-            CallByName(CallByName(_excelApp, StringTable.GetString895(), CallType.Get, mDoc), StringTable.GetString623(), CallType.Method)
+            ' The reads below go through an application-level object rather than the sheet at sheetIndex. This
+            ' call on sheetIndex must therefore come first, or every pass would count the same sheet.
+            CallByName(CallByName(_excelApp, StringTable.GetString895(), CallType.Get, sheetIndex), StringTable.GetString623(), CallType.Method)
 
             ' This text is spliced into the three expressions evaluated below, so all three totals
             ' for the sheet depend on it.
-            mParaText = CStr(CallByName(CallByName(CallByName(CallByName(_excelApp, StringTable.GetString896(), CallType.Get), StringTable.GetString897(), CallType.Get), StringTable.GetString898(), CallType.Get), StringTable.GetString899(), CallType.Get))
+            rangeAddress = CStr(CallByName(CallByName(CallByName(CallByName(_excelApp, StringTable.GetString896(), CallType.Get), StringTable.GetString897(), CallType.Get), StringTable.GetString898(), CallType.Get), StringTable.GetString899(), CallType.Get))
 
-            _totalWords = _totalWords + CallByName(CallByName(_excelApp, StringTable.GetString896(), CallType.Get), StringTable.GetString139(), CallType.Get, StringTable.GetString900() & mParaText & StringTable.GetString901() & mParaText & StringTable.GetString902() & mParaText & StringTable.GetString903())
+            _totalWords = _totalWords + CallByName(CallByName(_excelApp, StringTable.GetString896(), CallType.Get), StringTable.GetString139(), CallType.Get, StringTable.GetString900() & rangeAddress & StringTable.GetString901() & rangeAddress & StringTable.GetString902() & rangeAddress & StringTable.GetString903())
 
             ' The culture set in CountWithExcel decides how _totalWords formats here. If that text
             ' starts with the string-table marker, the word total is zeroed and no further sheets
@@ -97,46 +97,46 @@ Partial Public Class frmMain
                 Exit For
             End If
 
-            _charactersNoSpaces = _charactersNoSpaces + CallByName(CallByName(_excelApp, StringTable.GetString896(), CallType.Get), StringTable.GetString139(), CallType.Get, StringTable.GetString905() & mParaText & StringTable.GetString906())
-            _charactersWithSpaces = _charactersWithSpaces + CallByName(CallByName(_excelApp, StringTable.GetString896(), CallType.Get), StringTable.GetString139(), CallType.Get, StringTable.GetString907() & mParaText & StringTable.GetString908())
+            _charactersNoSpaces = _charactersNoSpaces + CallByName(CallByName(_excelApp, StringTable.GetString896(), CallType.Get), StringTable.GetString139(), CallType.Get, StringTable.GetString905() & rangeAddress & StringTable.GetString906())
+            _charactersWithSpaces = _charactersWithSpaces + CallByName(CallByName(_excelApp, StringTable.GetString896(), CallType.Get), StringTable.GetString139(), CallType.Get, StringTable.GetString907() & rangeAddress & StringTable.GetString908())
 
             ' Marker text is added only while chkExcelShapes is ticked.
             If chkExcelShapes.Checked = True Then
 
                 ' Only items whose type value is 1, 17, 24 or 21 add to the totals; any other item
                 ' is passed over.
-                For Each mListItem In CallByName(CallByName(_excelApp, StringTable.GetString896(), CallType.Get), StringTable.GetString870(), CallType.Get)
+                For Each shape In CallByName(CallByName(_excelApp, StringTable.GetString896(), CallType.Get), StringTable.GetString870(), CallType.Get)
 
-                    If CallByName(mListItem, StringTable.GetString875(), CallType.Get) = 1 Or CallByName(mListItem, StringTable.GetString875(), CallType.Get) = 17 Then
+                    If CallByName(shape, StringTable.GetString875(), CallType.Get) = 1 Or CallByName(shape, StringTable.GetString875(), CallType.Get) = 17 Then
 
                         ' Words are the number of characters the Replace removes from the marker
                         ' text, plus one. A counted marker therefore adds one word when nothing is
                         ' removed.
-                        _totalWords = _totalWords + Len(CallByName(CallByName(CallByName(mListItem, StringTable.GetString871(), CallType.Get), StringTable.GetString216(), CallType.Get), StringTable.GetString877(), CallType.Get)) - Len(Replace(CStr(CallByName(CallByName(CallByName(mListItem, StringTable.GetString871(), CallType.Get), StringTable.GetString216(), CallType.Get), StringTable.GetString877(), CallType.Get)), StringTable.GetString878(), StringTable.GetString81(), 1)) + 1
+                        _totalWords = _totalWords + Len(CallByName(CallByName(CallByName(shape, StringTable.GetString871(), CallType.Get), StringTable.GetString216(), CallType.Get), StringTable.GetString877(), CallType.Get)) - Len(Replace(CStr(CallByName(CallByName(CallByName(shape, StringTable.GetString871(), CallType.Get), StringTable.GetString216(), CallType.Get), StringTable.GetString877(), CallType.Get)), StringTable.GetString878(), StringTable.GetString81(), 1)) + 1
                         ' Characters without spaces are the marker length after the Replace.
-                        _charactersNoSpaces = _charactersNoSpaces + Len(Replace(CStr(CallByName(CallByName(CallByName(mListItem, StringTable.GetString871(), CallType.Get), StringTable.GetString216(), CallType.Get), StringTable.GetString877(), CallType.Get)), StringTable.GetString878(), StringTable.GetString81(), 1))
-                        _charactersWithSpaces = _charactersWithSpaces + Len(CallByName(CallByName(CallByName(mListItem, StringTable.GetString871(), CallType.Get), StringTable.GetString216(), CallType.Get), StringTable.GetString877(), CallType.Get))
+                        _charactersNoSpaces = _charactersNoSpaces + Len(Replace(CStr(CallByName(CallByName(CallByName(shape, StringTable.GetString871(), CallType.Get), StringTable.GetString216(), CallType.Get), StringTable.GetString877(), CallType.Get)), StringTable.GetString878(), StringTable.GetString81(), 1))
+                        _charactersWithSpaces = _charactersWithSpaces + Len(CallByName(CallByName(CallByName(shape, StringTable.GetString871(), CallType.Get), StringTable.GetString216(), CallType.Get), StringTable.GetString877(), CallType.Get))
 
                     End If
 
-                    If CallByName(mListItem, StringTable.GetString875(), CallType.Get) = 24 Then
+                    If CallByName(shape, StringTable.GetString875(), CallType.Get) = 24 Then
 
                         ' Sub-items are indexed from 1 up to their count, so an item with no
                         ' sub-items adds nothing.
-                        For l = 1 To CInt(CallByName(CallByName(mListItem, StringTable.GetString909(), CallType.Get), StringTable.GetString843(), CallType.Get))
-                            _totalWords = _totalWords + Len(CallByName(CallByName(CallByName(CallByName(mListItem, StringTable.GetString909(), CallType.Get), StringTable.GetString910(), CallType.Get, l), StringTable.GetString876(), CallType.Get), StringTable.GetString877(), CallType.Get)) - Len(Replace(CStr(CallByName(CallByName(CallByName(CallByName(mListItem, StringTable.GetString909(), CallType.Get), StringTable.GetString910(), CallType.Get, l), StringTable.GetString876(), CallType.Get), StringTable.GetString877(), CallType.Get)), StringTable.GetString878(), StringTable.GetString81(), 1)) + 1
-                            _charactersNoSpaces = _charactersNoSpaces + Len(Replace(CStr(CallByName(CallByName(CallByName(CallByName(mListItem, StringTable.GetString909(), CallType.Get), StringTable.GetString910(), CallType.Get, l), StringTable.GetString876(), CallType.Get), StringTable.GetString877(), CallType.Get)), StringTable.GetString878(), StringTable.GetString81(), 1))
-                            _charactersWithSpaces = _charactersWithSpaces + Len(CallByName(CallByName(CallByName(CallByName(mListItem, StringTable.GetString909(), CallType.Get), StringTable.GetString910(), CallType.Get, l), StringTable.GetString876(), CallType.Get), StringTable.GetString877(), CallType.Get))
+                        For itemIndex = 1 To CInt(CallByName(CallByName(shape, StringTable.GetString909(), CallType.Get), StringTable.GetString843(), CallType.Get))
+                            _totalWords = _totalWords + Len(CallByName(CallByName(CallByName(CallByName(shape, StringTable.GetString909(), CallType.Get), StringTable.GetString910(), CallType.Get, itemIndex), StringTable.GetString876(), CallType.Get), StringTable.GetString877(), CallType.Get)) - Len(Replace(CStr(CallByName(CallByName(CallByName(CallByName(shape, StringTable.GetString909(), CallType.Get), StringTable.GetString910(), CallType.Get, itemIndex), StringTable.GetString876(), CallType.Get), StringTable.GetString877(), CallType.Get)), StringTable.GetString878(), StringTable.GetString81(), 1)) + 1
+                            _charactersNoSpaces = _charactersNoSpaces + Len(Replace(CStr(CallByName(CallByName(CallByName(CallByName(shape, StringTable.GetString909(), CallType.Get), StringTable.GetString910(), CallType.Get, itemIndex), StringTable.GetString876(), CallType.Get), StringTable.GetString877(), CallType.Get)), StringTable.GetString878(), StringTable.GetString81(), 1))
+                            _charactersWithSpaces = _charactersWithSpaces + Len(CallByName(CallByName(CallByName(CallByName(shape, StringTable.GetString909(), CallType.Get), StringTable.GetString910(), CallType.Get, itemIndex), StringTable.GetString876(), CallType.Get), StringTable.GetString877(), CallType.Get))
                         Next
 
                     End If
 
-                    If CallByName(mListItem, StringTable.GetString875(), CallType.Get) = 21 Then
+                    If CallByName(shape, StringTable.GetString875(), CallType.Get) = 21 Then
 
-                        For l = 1 To CInt(CallByName(CallByName(mListItem, StringTable.GetString909(), CallType.Get), StringTable.GetString843(), CallType.Get))
-                            _totalWords = _totalWords + Len(CallByName(CallByName(CallByName(CallByName(CallByName(mListItem, StringTable.GetString909(), CallType.Get), StringTable.GetString910(), CallType.Get, l), StringTable.GetString871(), CallType.Get), StringTable.GetString216(), CallType.Get), StringTable.GetString877(), CallType.Get)) - Len(Replace(CStr(CallByName(CallByName(CallByName(CallByName(CallByName(mListItem, StringTable.GetString909(), CallType.Get), StringTable.GetString910(), CallType.Get, l), StringTable.GetString871(), CallType.Get), StringTable.GetString216(), CallType.Get), StringTable.GetString877(), CallType.Get)), StringTable.GetString878(), StringTable.GetString81(), 1)) + 1
-                            _charactersNoSpaces = _charactersNoSpaces + Len(Replace(CStr(CallByName(CallByName(CallByName(CallByName(CallByName(mListItem, StringTable.GetString909(), CallType.Get), StringTable.GetString910(), CallType.Get, l), StringTable.GetString871(), CallType.Get), StringTable.GetString216(), CallType.Get), StringTable.GetString877(), CallType.Get)), StringTable.GetString878(), StringTable.GetString81(), 1))
-                            _charactersWithSpaces = _charactersWithSpaces + Len(CallByName(CallByName(CallByName(CallByName(CallByName(mListItem, StringTable.GetString909(), CallType.Get), StringTable.GetString910(), CallType.Get, l), StringTable.GetString871(), CallType.Get), StringTable.GetString216(), CallType.Get), StringTable.GetString877(), CallType.Get))
+                        For itemIndex = 1 To CInt(CallByName(CallByName(shape, StringTable.GetString909(), CallType.Get), StringTable.GetString843(), CallType.Get))
+                            _totalWords = _totalWords + Len(CallByName(CallByName(CallByName(CallByName(CallByName(shape, StringTable.GetString909(), CallType.Get), StringTable.GetString910(), CallType.Get, itemIndex), StringTable.GetString871(), CallType.Get), StringTable.GetString216(), CallType.Get), StringTable.GetString877(), CallType.Get)) - Len(Replace(CStr(CallByName(CallByName(CallByName(CallByName(CallByName(shape, StringTable.GetString909(), CallType.Get), StringTable.GetString910(), CallType.Get, itemIndex), StringTable.GetString871(), CallType.Get), StringTable.GetString216(), CallType.Get), StringTable.GetString877(), CallType.Get)), StringTable.GetString878(), StringTable.GetString81(), 1)) + 1
+                            _charactersNoSpaces = _charactersNoSpaces + Len(Replace(CStr(CallByName(CallByName(CallByName(CallByName(CallByName(shape, StringTable.GetString909(), CallType.Get), StringTable.GetString910(), CallType.Get, itemIndex), StringTable.GetString871(), CallType.Get), StringTable.GetString216(), CallType.Get), StringTable.GetString877(), CallType.Get)), StringTable.GetString878(), StringTable.GetString81(), 1))
+                            _charactersWithSpaces = _charactersWithSpaces + Len(CallByName(CallByName(CallByName(CallByName(CallByName(shape, StringTable.GetString909(), CallType.Get), StringTable.GetString910(), CallType.Get, itemIndex), StringTable.GetString871(), CallType.Get), StringTable.GetString216(), CallType.Get), StringTable.GetString877(), CallType.Get))
 
                         Next
 

@@ -23,21 +23,21 @@ Partial Public Class frmMain
 
             For i As Integer = 1 To CInt(CallByName(CallByName(CallByName(_publisherApp, StringTable.GetString869(), CallType.Get), StringTable.GetString193(), CallType.Get), StringTable.GetString843(), CallType.Get))
 
-                For Each wr As Object In CallByName(CallByName(CallByName(_publisherApp, StringTable.GetString869(), CallType.Get), StringTable.GetString193(), CallType.Get, i), StringTable.GetString870(), CallType.Get)
+                For Each shape As Object In CallByName(CallByName(CallByName(_publisherApp, StringTable.GetString869(), CallType.Get), StringTable.GetString193(), CallType.Get, i), StringTable.GetString870(), CallType.Get)
                     ' Only ranges of type 1, 17 or 15 are counted. Any other type is skipped.
-                    If CallByName(wr, StringTable.GetString875(), CallType.Get) = 1 Or CallByName(wr, StringTable.GetString875(), CallType.Get) = 17 Then
+                    If CallByName(shape, StringTable.GetString875(), CallType.Get) = 1 Or CallByName(shape, StringTable.GetString875(), CallType.Get) = 17 Then
                         ' Words are the separators removed plus one. An 11-character text that is
                         ' 9 characters after removing a one-character separator counts 3 words.
                         ' Every counted range adds at least 1, even when empty.
-                        _totalWords = _totalWords + Len(CallByName(CallByName(CallByName(wr, StringTable.GetString871(), CallType.Get), StringTable.GetString873(), CallType.Get), StringTable.GetString877(), CallType.Get)) - Len(Replace(CallByName(CallByName(CallByName(wr, StringTable.GetString871(), CallType.Get), StringTable.GetString873(), CallType.Get), StringTable.GetString877(), CallType.Get), StringTable.GetString878(), StringTable.GetString81())) + 1
-                        _charactersNoSpaces = _charactersNoSpaces + Len(Replace(CallByName(CallByName(CallByName(wr, StringTable.GetString871(), CallType.Get), StringTable.GetString873(), CallType.Get), StringTable.GetString877(), CallType.Get), StringTable.GetString878(), StringTable.GetString81()))
-                        _charactersWithSpaces = _charactersWithSpaces + Len(CallByName(CallByName(CallByName(wr, StringTable.GetString871(), CallType.Get), StringTable.GetString873(), CallType.Get), StringTable.GetString877(), CallType.Get))
+                        _totalWords = _totalWords + Len(CallByName(CallByName(CallByName(shape, StringTable.GetString871(), CallType.Get), StringTable.GetString873(), CallType.Get), StringTable.GetString877(), CallType.Get)) - Len(Replace(CallByName(CallByName(CallByName(shape, StringTable.GetString871(), CallType.Get), StringTable.GetString873(), CallType.Get), StringTable.GetString877(), CallType.Get), StringTable.GetString878(), StringTable.GetString81())) + 1
+                        _charactersNoSpaces = _charactersNoSpaces + Len(Replace(CallByName(CallByName(CallByName(shape, StringTable.GetString871(), CallType.Get), StringTable.GetString873(), CallType.Get), StringTable.GetString877(), CallType.Get), StringTable.GetString878(), StringTable.GetString81()))
+                        _charactersWithSpaces = _charactersWithSpaces + Len(CallByName(CallByName(CallByName(shape, StringTable.GetString871(), CallType.Get), StringTable.GetString873(), CallType.Get), StringTable.GetString877(), CallType.Get))
                     End If
                     ' Type 15 reads its text through a different property than types 1 and 17.
-                    If CallByName(wr, StringTable.GetString875(), CallType.Get) = 15 Then
-                        _totalWords = _totalWords + Len(CallByName(CallByName(wr, StringTable.GetString876(), CallType.Get), StringTable.GetString877(), CallType.Get)) - Len(Replace(CallByName(CallByName(wr, StringTable.GetString876(), CallType.Get), StringTable.GetString877(), CallType.Get), StringTable.GetString878(), StringTable.GetString81())) + 1
-                        _charactersNoSpaces = _charactersNoSpaces + Len(Replace(CallByName(CallByName(wr, StringTable.GetString876(), CallType.Get), StringTable.GetString877(), CallType.Get), StringTable.GetString878(), StringTable.GetString81()))
-                        _charactersWithSpaces = _charactersWithSpaces + Len(CallByName(CallByName(wr, StringTable.GetString876(), CallType.Get), StringTable.GetString877(), CallType.Get))
+                    If CallByName(shape, StringTable.GetString875(), CallType.Get) = 15 Then
+                        _totalWords = _totalWords + Len(CallByName(CallByName(shape, StringTable.GetString876(), CallType.Get), StringTable.GetString877(), CallType.Get)) - Len(Replace(CallByName(CallByName(shape, StringTable.GetString876(), CallType.Get), StringTable.GetString877(), CallType.Get), StringTable.GetString878(), StringTable.GetString81())) + 1
+                        _charactersNoSpaces = _charactersNoSpaces + Len(Replace(CallByName(CallByName(shape, StringTable.GetString876(), CallType.Get), StringTable.GetString877(), CallType.Get), StringTable.GetString878(), StringTable.GetString81()))
+                        _charactersWithSpaces = _charactersWithSpaces + Len(CallByName(CallByName(shape, StringTable.GetString876(), CallType.Get), StringTable.GetString877(), CallType.Get))
                     End If
                 Next
 
@@ -59,23 +59,23 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub CountWithPdf(ByRef oWord As Object)
-        Dim str As String = StringTable.GetString81()
+    Private Sub CountWithPdf(ByRef stripper As Object)
+        Dim text As String = StringTable.GetString81()
 
         ResetTotals()
 
-        Dim oDoc As org.pdfbox.pdmodel.PDDocument = Nothing
+        Dim document As org.pdfbox.pdmodel.PDDocument = Nothing
         Try
             ' Totals were reset before the try, so a file that fails here leaves partial counts
             ' and skips the averages.
-            oDoc = org.pdfbox.pdmodel.PDDocument.load(_filePath)
+            document = org.pdfbox.pdmodel.PDDocument.load(_filePath)
 
-            Dim numberOfPages = oDoc.getNumberOfPages()
+            Dim numberOfPages = document.getNumberOfPages()
             Dim pagenum = 0
 
             While pagenum < numberOfPages
                 pagenum = pagenum + 1
-                CallByName(oWord, StringTable.GetString925(), CallType.Method, pagenum)
+                CallByName(stripper, StringTable.GetString925(), CallType.Method, pagenum)
                 ' Text is pulled in blocks of at most 100 pages. For 250 pages the blocks are
                 ' 1-100, 101-200 and 201-250.
                 If pagenum + 100 > numberOfPages Then
@@ -83,19 +83,19 @@ Partial Public Class frmMain
                 Else
                     pagenum = pagenum + 99
                 End If
-                CallByName(oWord, StringTable.GetString926(), CallType.Method, pagenum)
+                CallByName(stripper, StringTable.GetString926(), CallType.Method, pagenum)
 
-                str = CStr(CallByName(oWord, StringTable.GetString927(), CallType.Get, oDoc))
+                text = CStr(CallByName(stripper, StringTable.GetString927(), CallType.Get, document))
 
                 ' Character 160 (non-breaking space) becomes the separator so it splits words the
                 ' same way as an ordinary separator.
-                str = Replace(str, Chr(160), StringTable.GetString878())
+                text = Replace(text, Chr(160), StringTable.GetString878())
 
                 ' Each block adds its separator count plus one, so every block, even an empty one,
                 ' adds at least one word.
-                _totalWords += Len(str) - Len(Replace(str, StringTable.GetString878(), StringTable.GetString81())) + 1
-                _charactersNoSpaces += Len(Replace(str, StringTable.GetString878(), StringTable.GetString81()))
-                _charactersWithSpaces += Len(str)
+                _totalWords += Len(text) - Len(Replace(text, StringTable.GetString878(), StringTable.GetString81())) + 1
+                _charactersNoSpaces += Len(Replace(text, StringTable.GetString878(), StringTable.GetString81()))
+                _charactersWithSpaces += Len(text)
             End While
 
             UpdateLinesAndPages()
@@ -106,7 +106,7 @@ Partial Public Class frmMain
             _hasError = True
         Finally
             ' Closed after a count or a failure alike, so no document keeps its file.
-            If oDoc IsNot Nothing Then oDoc.close()
+            If document IsNot Nothing Then document.close()
         End Try
     End Sub
 #End Region

@@ -13,8 +13,8 @@ Partial Public Class frmMain
     Private Sub UpdateTabTotals(ByVal statsgroup As String)
         ' Stays True only when no category string matched; the fallback block at the end then uses
         ' lstOtherFiles and its labels.
-        Dim tb As Boolean = True
-        Dim CurrWC As Double = 0
+        Dim isOther As Boolean = True
+        Dim rowAmount As Double = 0
         Try
             SetControlText2(lblWords, _selectedItem.SubItems(2), CStr(_totalWords))
             ' CDbl parses the label text with the current culture and throws on empty or
@@ -33,21 +33,21 @@ Partial Public Class frmMain
             ' changes the word count added to the totals.
             UpdateRowTotal(_selectedItem)
             SetControlText2(lblAmount, lblAmount, CStr(CDbl(_selectedItem.SubItems(7).Text) + CDbl(lblAmount.Text)))
-            ' CurrWC holds the column 7 value so each category block can add it to its own
+            ' rowAmount holds the column 7 value so each category block can add it to its own
             ' word-count label.
-            CurrWC = CDbl(_selectedItem.SubItems(7).Text)
-            Dim nm As String = _selectedItem.Name
+            rowAmount = CDbl(_selectedItem.SubItems(7).Text)
+            Dim key As String = _selectedItem.Name
             If statsgroup = StringTable.GetString776() Then
-                SetItemValue(lstWordFiles, nm, 2, _totalWords)
-                SetItemValue(lstWordFiles, nm, 3, _totalLines)
-                SetItemValue(lstWordFiles, nm, 5, _totalPages)
-                SetItemValue(lstWordFiles, nm, 6, _charactersNoSpaces)
-                SetItemValue(lstWordFiles, nm, 8, _charactersWithSpaces)
-                UpdateTotalsColumn(lstWordFiles, nm)
+                SetItemValue(lstWordFiles, key, 2, _totalWords)
+                SetItemValue(lstWordFiles, key, 3, _totalLines)
+                SetItemValue(lstWordFiles, key, 5, _totalPages)
+                SetItemValue(lstWordFiles, key, 6, _charactersNoSpaces)
+                SetItemValue(lstWordFiles, key, 8, _charactersWithSpaces)
+                UpdateTotalsColumn(lstWordFiles, key)
                 ' A failure writing column 4 is swallowed so the label totals below are still
                 ' accumulated for this category.
                 Try
-                    SetItemText(lstWordFiles, nm, 4, StringTable.GetString929())
+                    SetItemText(lstWordFiles, key, 4, StringTable.GetString929())
                 Catch ex As Exception
 
                 End Try
@@ -56,18 +56,18 @@ Partial Public Class frmMain
                 SetControlText2(lblPagesDoc, lblPagesDoc, CStr(_totalPages + CDbl(lblPagesDoc.Text)))
                 SetControlText2(lblCharactersDoc, lblCharactersDoc, CStr(_charactersNoSpaces + CDbl(lblCharactersDoc.Text)))
                 SetControlText2(lblCharsSpDoc, lblCharsSpDoc, CStr(_charactersWithSpaces + CDbl(lblCharsSpDoc.Text)))
-                SetControlText2(lblAmountDoc, lblAmountDoc, CStr(CurrWC + CDbl(lblAmountDoc.Text)))
-                tb = False
+                SetControlText2(lblAmountDoc, lblAmountDoc, CStr(rowAmount + CDbl(lblAmountDoc.Text)))
+                isOther = False
             End If
             If statsgroup = StringTable.GetString777() Then
-                SetItemValue(lstExcelFiles, nm, 2, _totalWords)
-                SetItemValue(lstExcelFiles, nm, 3, _totalLines)
-                SetItemValue(lstExcelFiles, nm, 5, _totalPages)
-                SetItemValue(lstExcelFiles, nm, 6, _charactersNoSpaces)
-                SetItemValue(lstExcelFiles, nm, 8, _charactersWithSpaces)
-                UpdateTotalsColumn(lstExcelFiles, nm)
+                SetItemValue(lstExcelFiles, key, 2, _totalWords)
+                SetItemValue(lstExcelFiles, key, 3, _totalLines)
+                SetItemValue(lstExcelFiles, key, 5, _totalPages)
+                SetItemValue(lstExcelFiles, key, 6, _charactersNoSpaces)
+                SetItemValue(lstExcelFiles, key, 8, _charactersWithSpaces)
+                UpdateTotalsColumn(lstExcelFiles, key)
                 Try
-                    SetItemText(lstExcelFiles, nm, 4, StringTable.GetString929())
+                    SetItemText(lstExcelFiles, key, 4, StringTable.GetString929())
                 Catch ex As Exception
 
                 End Try
@@ -76,18 +76,18 @@ Partial Public Class frmMain
                 SetControlText2(lblPagesXls, lblPagesXls, CStr(_totalPages + CDbl(lblPagesXls.Text)))
                 SetControlText2(lblCharsXls, lblCharsXls, CStr(_charactersNoSpaces + CDbl(lblCharsXls.Text)))
                 SetControlText2(lblCharsSpXls, lblCharsSpXls, CStr(_charactersWithSpaces + CDbl(lblCharsSpXls.Text)))
-                SetControlText2(lblAmountXls, lblAmountXls, CStr(CurrWC + CDbl(lblAmountXls.Text)))
-                tb = False
+                SetControlText2(lblAmountXls, lblAmountXls, CStr(rowAmount + CDbl(lblAmountXls.Text)))
+                isOther = False
             End If
             If statsgroup = StringTable.GetString778() Then
-                SetItemValue(lstPowerPointFiles, nm, 2, _totalWords)
-                SetItemValue(lstPowerPointFiles, nm, 3, _totalLines)
-                SetItemValue(lstPowerPointFiles, nm, 5, _totalPages)
-                SetItemValue(lstPowerPointFiles, nm, 6, _charactersNoSpaces)
-                SetItemValue(lstPowerPointFiles, nm, 8, _charactersWithSpaces)
-                UpdateTotalsColumn(lstPowerPointFiles, nm)
+                SetItemValue(lstPowerPointFiles, key, 2, _totalWords)
+                SetItemValue(lstPowerPointFiles, key, 3, _totalLines)
+                SetItemValue(lstPowerPointFiles, key, 5, _totalPages)
+                SetItemValue(lstPowerPointFiles, key, 6, _charactersNoSpaces)
+                SetItemValue(lstPowerPointFiles, key, 8, _charactersWithSpaces)
+                UpdateTotalsColumn(lstPowerPointFiles, key)
                 Try
-                    SetItemText(lstPowerPointFiles, nm, 4, StringTable.GetString929())
+                    SetItemText(lstPowerPointFiles, key, 4, StringTable.GetString929())
                 Catch ex As Exception
 
                 End Try
@@ -96,18 +96,18 @@ Partial Public Class frmMain
                 SetControlText2(lblWordsPpt, lblPagesPpt, CStr(_totalPages + CDbl(lblPagesPpt.Text)))
                 SetControlText2(lblWordsPpt, lblCharsPpt, CStr(_charactersNoSpaces + CDbl(lblCharsPpt.Text)))
                 SetControlText2(lblWordsPpt, lblCharsSpPpt, CStr(_charactersWithSpaces + CDbl(lblCharsSpPpt.Text)))
-                SetControlText2(lblWordsPpt, lblAmountPpt, CStr(CurrWC + CDbl(lblAmountPpt.Text)))
-                tb = False
+                SetControlText2(lblWordsPpt, lblAmountPpt, CStr(rowAmount + CDbl(lblAmountPpt.Text)))
+                isOther = False
             End If
             If statsgroup = StringTable.GetString779() Then
-                SetItemValue(lstPublisherFiles, nm, 2, _totalWords)
-                SetItemValue(lstPublisherFiles, nm, 3, _totalLines)
-                SetItemValue(lstPublisherFiles, nm, 5, _totalPages)
-                SetItemValue(lstPublisherFiles, nm, 6, _charactersNoSpaces)
-                SetItemValue(lstPublisherFiles, nm, 8, _charactersWithSpaces)
-                UpdateTotalsColumn(lstPublisherFiles, nm)
+                SetItemValue(lstPublisherFiles, key, 2, _totalWords)
+                SetItemValue(lstPublisherFiles, key, 3, _totalLines)
+                SetItemValue(lstPublisherFiles, key, 5, _totalPages)
+                SetItemValue(lstPublisherFiles, key, 6, _charactersNoSpaces)
+                SetItemValue(lstPublisherFiles, key, 8, _charactersWithSpaces)
+                UpdateTotalsColumn(lstPublisherFiles, key)
                 Try
-                    SetItemText(lstPublisherFiles, nm, 4, StringTable.GetString929())
+                    SetItemText(lstPublisherFiles, key, 4, StringTable.GetString929())
                 Catch ex As Exception
 
                 End Try
@@ -116,18 +116,18 @@ Partial Public Class frmMain
                 SetControlText2(lblWordsPub, lblPagesPub, CStr(_totalPages + CDbl(lblPagesPub.Text)))
                 SetControlText2(lblWordsPub, lblCharsPub, CStr(_charactersNoSpaces + CDbl(lblCharsPub.Text)))
                 SetControlText2(lblWordsPub, lblCharsSpPub, CStr(_charactersWithSpaces + CDbl(lblCharsSpPub.Text)))
-                SetControlText2(lblWordsPub, lblAmountPub, CStr(CurrWC + CDbl(lblAmountPub.Text)))
-                tb = False
+                SetControlText2(lblWordsPub, lblAmountPub, CStr(rowAmount + CDbl(lblAmountPub.Text)))
+                isOther = False
             End If
             If statsgroup = StringTable.GetString780() Then
-                SetItemValue(lstPDFFiles, nm, 2, _totalWords)
-                SetItemValue(lstPDFFiles, nm, 3, _totalLines)
-                SetItemValue(lstPDFFiles, nm, 5, _totalPages)
-                SetItemValue(lstPDFFiles, nm, 6, _charactersNoSpaces)
-                SetItemValue(lstPDFFiles, nm, 8, _charactersWithSpaces)
-                UpdateTotalsColumn(lstPDFFiles, nm)
+                SetItemValue(lstPDFFiles, key, 2, _totalWords)
+                SetItemValue(lstPDFFiles, key, 3, _totalLines)
+                SetItemValue(lstPDFFiles, key, 5, _totalPages)
+                SetItemValue(lstPDFFiles, key, 6, _charactersNoSpaces)
+                SetItemValue(lstPDFFiles, key, 8, _charactersWithSpaces)
+                UpdateTotalsColumn(lstPDFFiles, key)
                 Try
-                    SetItemText(lstPDFFiles, nm, 4, StringTable.GetString929())
+                    SetItemText(lstPDFFiles, key, 4, StringTable.GetString929())
                 Catch ex As Exception
 
                 End Try
@@ -136,18 +136,18 @@ Partial Public Class frmMain
                 SetControlText2(lblPagesPdf, lblPagesPdf, CStr(_totalPages + CDbl(lblPagesPdf.Text)))
                 SetControlText2(lblCharsPdf, lblCharsPdf, CStr(_charactersNoSpaces + CDbl(lblCharsPdf.Text)))
                 SetControlText2(lblCharsSpPdf, lblCharsSpPdf, CStr(_charactersWithSpaces + CDbl(lblCharsSpPdf.Text)))
-                SetControlText2(lblAmountPdf, lblAmountPdf, CStr(CurrWC + CDbl(lblAmountPdf.Text)))
-                tb = False
+                SetControlText2(lblAmountPdf, lblAmountPdf, CStr(rowAmount + CDbl(lblAmountPdf.Text)))
+                isOther = False
             End If
-            If tb = True Then
-                SetItemValue(lstOtherFiles, nm, 2, _totalWords)
-                SetItemValue(lstOtherFiles, nm, 3, _totalLines)
-                SetItemValue(lstOtherFiles, nm, 5, _totalPages)
-                SetItemValue(lstOtherFiles, nm, 6, _charactersNoSpaces)
-                SetItemValue(lstOtherFiles, nm, 8, _charactersWithSpaces)
-                UpdateTotalsColumn(lstOtherFiles, nm)
+            If isOther = True Then
+                SetItemValue(lstOtherFiles, key, 2, _totalWords)
+                SetItemValue(lstOtherFiles, key, 3, _totalLines)
+                SetItemValue(lstOtherFiles, key, 5, _totalPages)
+                SetItemValue(lstOtherFiles, key, 6, _charactersNoSpaces)
+                SetItemValue(lstOtherFiles, key, 8, _charactersWithSpaces)
+                UpdateTotalsColumn(lstOtherFiles, key)
                 Try
-                    SetItemText(lstOtherFiles, nm, 4, StringTable.GetString929())
+                    SetItemText(lstOtherFiles, key, 4, StringTable.GetString929())
                 Catch ex As Exception
 
                 End Try
@@ -156,7 +156,7 @@ Partial Public Class frmMain
                 SetControlText2(lblPagesOther, lblPagesOther, CStr(_totalPages + CDbl(lblPagesOther.Text)))
                 SetControlText2(lblCharsOther, lblCharsOther, CStr(_charactersNoSpaces + CDbl(lblCharsOther.Text)))
                 SetControlText2(lblCharsSpOther, lblCharsSpOther, CStr(_charactersWithSpaces + CDbl(lblCharsSpOther.Text)))
-                SetControlText2(lblAmountOther, lblAmountOther, CStr(CurrWC + CDbl(lblAmountOther.Text)))
+                SetControlText2(lblAmountOther, lblAmountOther, CStr(rowAmount + CDbl(lblAmountOther.Text)))
             End If
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -206,58 +206,58 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub BuildReportText(ByVal title As String, ByVal stat1 As String, ByVal stat2 As String, ByVal stat3 As String, ByVal stat4 As String, ByVal stat5 As String, ByVal words As String)
         Try
-            ' Both fields are percentages of words, e.g. words 2000 with field 46 = 15 gives 300
-            ' per hour, and field 45 = 10 gives 200 per day.
-            Dim TotalWordsPerHr As Double = CDbl(words) * (CDbl(txtTax.Text) / 100)
-            Dim TotalWordsPerDay As Double = CDbl(words) * (CDbl(txtDiscount.Text) / 100)
-            ' The last figure is words + per-hour - per-day; with the numbers above that is 2000 +
+            ' Both fields are percentages of words, e.g. words 2000 with txtTax = 15 gives 300 and
+            ' txtDiscount = 10 gives 200.
+            Dim taxWords As Double = CDbl(words) * (CDbl(txtTax.Text) / 100)
+            Dim discountWords As Double = CDbl(words) * (CDbl(txtDiscount.Text) / 100)
+            ' The last figure is words + tax - discount; with the numbers above that is 2000 +
             ' 300 - 200 = 2100.
-            txtTemp.Text = StringTable.GetString932() + title + StringTable.GetString933() + stat1 + StringTable.GetString934() + stat2 + StringTable.GetString935() + stat3 + StringTable.GetString936() + stat4 + StringTable.GetString937() + stat5 + StringTable.GetString938() + words + StringTable.GetString939() + txtTax.Text + StringTable.GetString940() + CStr(TotalWordsPerHr) + StringTable.GetString941() + CStr(CDbl(words) + TotalWordsPerHr) + StringTable.GetString942() + txtDiscount.Text + StringTable.GetString940() + CStr(TotalWordsPerDay) + StringTable.GetString943() + CStr(CDbl(words) + TotalWordsPerHr - TotalWordsPerDay)
+            txtTemp.Text = StringTable.GetString932() + title + StringTable.GetString933() + stat1 + StringTable.GetString934() + stat2 + StringTable.GetString935() + stat3 + StringTable.GetString936() + stat4 + StringTable.GetString937() + stat5 + StringTable.GetString938() + words + StringTable.GetString939() + txtTax.Text + StringTable.GetString940() + CStr(taxWords) + StringTable.GetString941() + CStr(CDbl(words) + taxWords) + StringTable.GetString942() + txtDiscount.Text + StringTable.GetString940() + CStr(discountWords) + StringTable.GetString943() + CStr(CDbl(words) + taxWords - discountWords)
         Catch ex As Exception
             MsgBox(StringTable.GetString944())
         End Try
     End Sub
 
     ''' <summary>
-    ''' The radio buttons choose the format: RadioButton5 gives Unicode plain text, RadioButton3
+    ''' The radio buttons choose the format: optNotepadStats gives Unicode plain text, optWordStats
     ''' gives rich text, and anything else gives wrapped markup. Each file goes under the user's
     ''' local application data folder and is then opened with its associated program.
     ''' </summary>
     Private Sub OnSaveStatsClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
         panelStats.Visible = False
         tblMain.Enabled = True
-        Dim Pt As String = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData)
+        Dim folder As String = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData)
         If optNotepadStats.Checked Then
-            If Exists(Pt + StringTable.GetString945()) Then Delete(Pt + StringTable.GetString945())
-            txtTemp.SaveFile(Pt + StringTable.GetString945(), RichTextBoxStreamType.UnicodePlainText)
-            OpenWithDesktop(Pt + StringTable.GetString945())
+            If Exists(folder + StringTable.GetString945()) Then Delete(folder + StringTable.GetString945())
+            txtTemp.SaveFile(folder + StringTable.GetString945(), RichTextBoxStreamType.UnicodePlainText)
+            OpenWithDesktop(folder + StringTable.GetString945())
         Else
             If optWordStats.Checked Then
                 Try
-                    If Exists(Pt + StringTable.GetString946()) Then Delete(Pt + StringTable.GetString947())
+                    If Exists(folder + StringTable.GetString946()) Then Delete(folder + StringTable.GetString947())
                 Catch
                     MsgBox(StringTable.GetString948(), vbCritical)
                     Try
-                        Delete(Pt + StringTable.GetString949())
+                        Delete(folder + StringTable.GetString949())
                     Catch
                         MsgBox(StringTable.GetString950(), vbCritical)
                     End Try
                 End Try
                 Try
                     ' SaveFile without a stream type writes rich text format.
-                    txtTemp.SaveFile(Pt + StringTable.GetString946())
-                    OpenWithDesktop(Pt + StringTable.GetString946())
+                    txtTemp.SaveFile(folder + StringTable.GetString946())
+                    OpenWithDesktop(folder + StringTable.GetString946())
                 Catch
                     MsgBox(StringTable.GetString951(), vbCritical)
                 End Try
             Else
                 ' OpenOrCreate below does not truncate, so this delete keeps a shorter report from
                 ' leaving the old file's trailing bytes behind.
-                If Exists(Pt + StringTable.GetString952()) Then Delete(Pt + StringTable.GetString952())
+                If Exists(folder + StringTable.GetString952()) Then Delete(folder + StringTable.GetString952())
                 ' The wrapper is written into the text box itself, so the on-screen report keeps
                 ' it after saving.
                 txtTemp.Text = StringTable.GetString953() + txtTemp.Text + StringTable.GetString954()
-                Dim out As IO.FileStream = New System.IO.FileStream(Pt + StringTable.GetString952(), System.IO.FileMode.OpenOrCreate, System.IO.FileAccess.Write)
+                Dim out As IO.FileStream = New System.IO.FileStream(folder + StringTable.GetString952(), System.IO.FileMode.OpenOrCreate, System.IO.FileAccess.Write)
                 Dim fileOutStream As IO.StreamWriter = New System.IO.StreamWriter(out)
                 ' The replacement runs after wrapping, so it also applies to the added prefix and
                 ' suffix.
@@ -265,7 +265,7 @@ Partial Public Class frmMain
                 fileOutStream.Write(txtTemp.Text)
                 fileOutStream.Close()
                 out.Close()
-                OpenWithDesktop(Pt + StringTable.GetString952())
+                OpenWithDesktop(folder + StringTable.GetString952())
             End If
         End If
     End Sub
@@ -335,23 +335,23 @@ Partial Public Class frmMain
     ''' Labels here go in a different order than in BuildReportText: total words, average words per
     ''' page, average characters per page, characters without spaces, then _charactersWithSpaces.
     ''' </summary>
-    Private Sub WriteTabReport(ByVal isDupe As Boolean, ByVal lstname As String)
+    Private Sub WriteTabReport(ByVal asSpreadsheet As Boolean, ByVal lstname As String)
         Select Case lstname
             Case StringTable.GetString521()
                 ' CDbl throws on non-numeric label text, and nothing in this method catches it.
-                Me.exportProjectStats(isDupe, lstWordFiles, CDbl(lblAmountDoc.Text), lblWordsDoc.Text, lblLinesDoc.Text, lblPagesDoc.Text, lblCharactersDoc.Text, lblCharsSpDoc.Text)
+                Me.exportProjectStats(asSpreadsheet, lstWordFiles, CDbl(lblAmountDoc.Text), lblWordsDoc.Text, lblLinesDoc.Text, lblPagesDoc.Text, lblCharactersDoc.Text, lblCharsSpDoc.Text)
             Case StringTable.GetString524()
-                Me.exportProjectStats(isDupe, lstExcelFiles, CDbl(lblAmountXls.Text), lblWordsXls.Text, lblLinesXls.Text, lblPagesXls.Text, lblCharsXls.Text, lblCharsSpXls.Text)
+                Me.exportProjectStats(asSpreadsheet, lstExcelFiles, CDbl(lblAmountXls.Text), lblWordsXls.Text, lblLinesXls.Text, lblPagesXls.Text, lblCharsXls.Text, lblCharsSpXls.Text)
             Case StringTable.GetString527()
-                Me.exportProjectStats(isDupe, lstPowerPointFiles, CDbl(lblAmountPpt.Text), lblWordsPpt.Text, lblLinesPpt.Text, lblPagesPpt.Text, lblCharsPpt.Text, lblCharsSpPpt.Text)
+                Me.exportProjectStats(asSpreadsheet, lstPowerPointFiles, CDbl(lblAmountPpt.Text), lblWordsPpt.Text, lblLinesPpt.Text, lblPagesPpt.Text, lblCharsPpt.Text, lblCharsSpPpt.Text)
             Case StringTable.GetString530()
-                Me.exportProjectStats(isDupe, lstPublisherFiles, CDbl(lblAmountPub.Text), lblWordsPub.Text, lblLinesPub.Text, lblPagesPub.Text, lblCharsPub.Text, lblCharsSpPub.Text)
+                Me.exportProjectStats(asSpreadsheet, lstPublisherFiles, CDbl(lblAmountPub.Text), lblWordsPub.Text, lblLinesPub.Text, lblPagesPub.Text, lblCharsPub.Text, lblCharsSpPub.Text)
             Case StringTable.GetString533()
-                Me.exportProjectStats(isDupe, lstPDFFiles, CDbl(lblAmountPdf.Text), lblWordsPdf.Text, lblLinesPdf.Text, lblPagesPdf.Text, lblCharsPdf.Text, lblCharsSpPdf.Text)
+                Me.exportProjectStats(asSpreadsheet, lstPDFFiles, CDbl(lblAmountPdf.Text), lblWordsPdf.Text, lblLinesPdf.Text, lblPagesPdf.Text, lblCharsPdf.Text, lblCharsSpPdf.Text)
             Case StringTable.GetString536()
-                Me.exportProjectStats(isDupe, lstOtherFiles, CDbl(lblAmountOther.Text), lblWordsOther.Text, lblLinesOther.Text, lblPagesOther.Text, lblCharsOther.Text, lblCharsSpOther.Text)
+                Me.exportProjectStats(asSpreadsheet, lstOtherFiles, CDbl(lblAmountOther.Text), lblWordsOther.Text, lblLinesOther.Text, lblPagesOther.Text, lblCharsOther.Text, lblCharsSpOther.Text)
             Case StringTable.GetString501()
-                Me.exportProjectStats(isDupe, ResultsList, CDbl(lblAmount.Text), lblWords.Text, lblLines.Text, lblPages.Text, lblChars.Text, lblCharsSp.Text)
+                Me.exportProjectStats(asSpreadsheet, ResultsList, CDbl(lblAmount.Text), lblWords.Text, lblLines.Text, lblPages.Text, lblChars.Text, lblCharsSp.Text)
         End Select
     End Sub
 
@@ -365,8 +365,8 @@ Partial Public Class frmMain
         lblProcessStatus.Text = StringTable.GetString958()
         panelFileProcessing.Visible = True
         Application.DoEvents()
-        ' RadioButton2 exports with isDupe False and RadioButton1 with isDupe True. The two checks
-        ' are independent, so each checked button runs its own export.
+        ' optDocReport exports with asSpreadsheet False and optXlReport with asSpreadsheet True. The two
+        ' checks are independent, so each checked button runs its own export.
         If optDocReport.Checked Then
             ' With chkAllFilesReport checked, the overall ResultsList totals are exported whatever tab
             ' is selected.
@@ -390,17 +390,17 @@ Partial Public Class frmMain
 
     ''' <summary>
     ''' Writes every row of the list (each column) and the totals passed in to a file under the
-    ''' local application data folder and opens it: rich text for Word (isDupe False), or
-    ''' comma-separated values for Excel (isDupe True).
+    ''' local application data folder and opens it: rich text for Word (asSpreadsheet False), or
+    ''' comma-separated values for Excel (asSpreadsheet True).
     ''' </summary>
-    Private Sub exportProjectStats(ByVal isDupe As Boolean, ByVal list As ListView, ByVal amount As Double, ByVal words As String, ByVal lines As String, ByVal pages As String, ByVal characters As String, ByVal charactersWithSpaces As String)
-        Dim Pt As String = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData)
+    Private Sub exportProjectStats(ByVal asSpreadsheet As Boolean, ByVal list As ListView, ByVal amount As Double, ByVal words As String, ByVal lines As String, ByVal pages As String, ByVal characters As String, ByVal charactersWithSpaces As String)
+        Dim folder As String = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData)
         ' Both follow the list's columns; the totals have no path and no status.
         Dim captions As String() = {StringTable.GetString963(), StringTable.GetString964(), StringTable.GetString965(), StringTable.GetString966(), StringTable.GetString967(), StringTable.GetString968(), StringTable.GetString969(), StringTable.GetString971(), StringTable.GetString973()}
         Dim totals As String() = {StringTable.GetString974(), StringTable.GetString81(), words, lines, StringTable.GetString81(), pages, characters, CStr(amount), charactersWithSpaces}
         Dim report As String
         Dim fileName As String
-        If isDupe Then
+        If asSpreadsheet Then
             ' One quoted line per row: the captions, each row's nine columns (a row holds one more,
             ' empty), then the totals.
             Dim sep As String = StringTable.GetString977()
@@ -409,7 +409,7 @@ Partial Public Class frmMain
                 report = report + StringTable.GetString976() + String.Join(sep, row.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Take(captions.Length).Select(Function(cell) cell.Text)) + StringTable.GetString976() + StringTable.GetString975()
             Next
             report = report + StringTable.GetString976() + String.Join(sep, totals) + StringTable.GetString976() + StringTable.GetString975()
-            fileName = Pt + StringTable.GetString961()
+            fileName = folder + StringTable.GetString961()
         Else
             ' A title, then a block per row (file name, then a caption and value per column) and a
             ' block of the totals.
@@ -424,10 +424,10 @@ Partial Public Class frmMain
             For c As Integer = 2 To 8
                 If c <> 4 Then report = report + StringTable.GetString955() + captions(c) + StringTable.GetString972() + StringTable.GetString878() + totals(c)
             Next
-            fileName = Pt + StringTable.GetString960()
+            fileName = folder + StringTable.GetString960()
         End If
         Try
-            If isDupe Then
+            If asSpreadsheet Then
                 WriteAllText(fileName, report, System.Text.Encoding.UTF8)
             Else
                 ' SaveFile without a stream type writes rich text format.

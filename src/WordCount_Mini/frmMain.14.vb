@@ -73,9 +73,9 @@ Partial Public Class frmMain
 
 
     ''' <summary>
-    ''' Tab text must match the string table. Any tab but GetString501 checks 92 and 22, whose
-    ''' partners 10 and 1 are kept opposite by the Sync handlers. GetString501 checks 1 and 10
-    ''' instead.
+    ''' Tab text must match the string table. Any tab but GetString501 checks chkActiveListStats and
+    ''' chkActiveListReport, whose partners chkAllFilesStats and chkAllFilesReport are kept opposite
+    ''' by the Sync handlers. GetString501 checks those two instead.
     ''' </summary>
     Private Sub SelectedTabChanged(sender As Object, e As EventArgs)
         'view actives
@@ -104,7 +104,7 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Checking 10 clears 92 and jumps to the first tab. Setting Checked to its current value
+    ''' Checking chkAllFilesStats clears chkActiveListStats and jumps to the first tab. Setting Checked to its current value
     ''' raises no CheckedChanged, so the two handlers settle after one round.
     ''' </summary>
     Private Sub SyncAllFilesStats(sender As Object, e As EventArgs)
@@ -138,14 +138,14 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Recomputes column 3 (Active) and column 5 (Skip) for each row, then sums them into the two
+    ''' Recomputes column 3 (lines) and column 5 (pages) for each row, then sums them into the two
     ''' labels. For example, with cmbLineUnit on GetString216, column 6 = 1100 and txtLine =
-    ''' 55, column 3 becomes 20.00 and 20 is added to Label5.
+    ''' 55, column 3 becomes 20.00 and 20 is added to linesLabel.
     ''' </summary>
-    Private Overloads Sub UpdateTotals(ByVal lst As ListView, ByVal Label5 As Label, ByVal Label6 As Label)
+    Private Overloads Sub UpdateTotals(ByVal lst As ListView, ByVal linesLabel As Label, ByVal pagesLabel As Label)
         'return the total sum and averages from the listview/counts
-        Label5.Text = 0
-        Label6.Text = 0
+        linesLabel.Text = 0
+        pagesLabel.Text = 0
 
         ' A failed conversion skips only that statement, so a row with non-numeric text keeps its
         ' old value and the loop goes on. A zero divisor raises no error in Double division and
@@ -154,7 +154,7 @@ Partial Public Class frmMain
         Dim lstitem As ListViewItem
 
         For Each lstitem In lst.Items
-            '/* Active List
+            '/* Lines
             If Not lstitem.SubItems.Item(3).Text = StringTable.GetString81 Then
                 If cmbLineUnit.Text = StringTable.GetString216 Then
                     lstitem.SubItems.Item(3).Text = FormatNumber(lstitem.SubItems.Item(6).Text / CType(CType(txtLine, TextBox).Text, Double), 2, , , TriState.False)
@@ -164,10 +164,10 @@ Partial Public Class frmMain
                     lstitem.SubItems.Item(3).Text = FormatNumber(lstitem.SubItems.Item(2).Text / CType(CType(txtLine, TextBox).Text, Double), 2, , , TriState.False)
                 End If
 
-                Label5.Text = CType(Label5.Text, Double) + CType(lstitem.SubItems.Item(3).Text, Double)
+                linesLabel.Text = CType(linesLabel.Text, Double) + CType(lstitem.SubItems.Item(3).Text, Double)
             End If
 
-            '/* Skip List
+            '/* Pages
             If Not lstitem.SubItems.Item(5).Text = StringTable.GetString81 Then
                 If cmbPageUnit.Text = StringTable.GetString216 Then
                     lstitem.SubItems.Item(5).Text = FormatNumber(lstitem.SubItems.Item(6).Text / CType(CType(txtPage, TextBox).Text, Double), 2, , , TriState.False)
@@ -178,7 +178,7 @@ Partial Public Class frmMain
                 ElseIf cmbPageUnit.Text = StringTable.GetString220 Then
                     lstitem.SubItems.Item(5).Text = FormatNumber(lstitem.SubItems.Item(3).Text / CType(CType(txtPage, TextBox).Text, Double), 2, , , TriState.False)
                 End If
-                Label6.Text = CType(Label6.Text, Double) + CType(lstitem.SubItems.Item(5).Text, Double)
+                pagesLabel.Text = CType(pagesLabel.Text, Double) + CType(lstitem.SubItems.Item(5).Text, Double)
             End If
 
 
@@ -190,18 +190,18 @@ Partial Public Class frmMain
     ''' Sums column 7 of every row except those equal to GetString81. The single-item overload runs
     ''' first, so any value it writes to column 7 is the one that gets summed.
     ''' </summary>
-    Private Overloads Sub UpdateRowTotal(ByVal lst As ListView, ByVal Label5 As Label)
+    Private Overloads Sub UpdateRowTotal(ByVal lst As ListView, ByVal amountLabel As Label)
         'return the total sum from the listview/counts
         On Error Resume Next
-        Label5.Text = 0
+        amountLabel.Text = 0
 
-        Dim Temp As ListViewItem
-        For Each Temp In lst.Items
-            If Not Temp.SubItems.Item(7).Text = StringTable.GetString81 Then
+        Dim row As ListViewItem
+        For Each row In lst.Items
+            If Not row.SubItems.Item(7).Text = StringTable.GetString81 Then
 
-                UpdateRowTotal(Temp)
+                UpdateRowTotal(row)
 
-                Label5.Text = CType(Label5.Text, Double) + CType(Temp.SubItems.Item(7).Text, Double)
+                amountLabel.Text = CType(amountLabel.Text, Double) + CType(row.SubItems.Item(7).Text, Double)
             End If
         Next
 
@@ -412,7 +412,7 @@ Partial Public Class frmMain
 
     Private Sub ResetPageIfEmpty(sender As Object, e As EventArgs)
         If txtPage.TextLength = 0 Then
-            ' Same for the Skip divisor, which is reset to 1024 when empty.
+            ' Same for the page divisor, which is reset to 1024 when empty.
             txtPage.Text = CType(1024, String)
         End If
 
@@ -507,7 +507,7 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' A checked per-type box clears both 32 and 62. Unchecking it changes nothing.
+    ''' A checked per-type box clears both chkAllFilesSerOn and chkLoadOnly. Unchecking it changes nothing.
     ''' </summary>
     Public Sub allFileOff(chkAll As CheckBox)
         'Called when All file check box is checked
@@ -540,8 +540,8 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' 62 is exclusive with every per-type box, and cmbLoadOnly is enabled only while 62 is
-    ''' checked.
+    ''' chkLoadOnly is exclusive with every per-type box, and cmbLoadOnly is enabled only while
+    ''' chkLoadOnly is checked.
     ''' </summary>
     Private Sub OnLoadOnlyChecked(ByVal sender As Object, ByVal e As EventArgs)
         If chkLoadOnly.Checked Then
@@ -560,7 +560,7 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' 32 is exclusive with every other file-type box.
+    ''' chkAllFilesSerOn is exclusive with every other file-type box.
     ''' </summary>
     Private Sub OnAllFilesChecked(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If chkAllFilesSerOn.Checked Then

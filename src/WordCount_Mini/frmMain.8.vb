@@ -14,17 +14,16 @@ Partial Public Class frmMain
     Private _foundFiles As String()
 
     ''' <summary>
-    ''' Despite its name, colIndex picks a list item, not a column, and newText is appended to that
-    ''' item as a new subitem.
+    ''' rowIndex picks a list item, and newText is appended to that item as a new subitem.
     ''' </summary>
-    Private Sub UpdateListItemSafe(ByVal ctrl As Object, ByVal colIndex As Integer, ByVal newText As String)
+    Private Sub UpdateListItemSafe(ByVal ctrl As Object, ByVal rowIndex As Integer, ByVal newText As String)
         ' ctrl is late-bound, so any control exposing InvokeRequired and Items works; calls from a
         ' worker thread are re-sent to the UI thread through Invoke.
         If ctrl.InvokeRequired Then
             Dim d As New AddSubItemsTo(AddressOf UpdateListItemSafe)
-            Invoke(d, New Object() {ctrl, colIndex, newText})
+            Invoke(d, New Object() {ctrl, rowIndex, newText})
         Else
-            ctrl.Items(colIndex).SubItems.Add(newText)
+            ctrl.Items(rowIndex).SubItems.Add(newText)
         End If
     End Sub
 
@@ -119,7 +118,7 @@ Partial Public Class frmMain
     Private Sub ScanFolder()
         Dim DirectoryOption As Integer
 
-        Dim Searchdot As String
+        Dim searchPattern As String
         panelSearchDir.Visible = False
 
         lblStatus.Text = StringTable.GetString786()
@@ -138,42 +137,42 @@ Partial Public Class frmMain
 
         If Directory.Exists(lblSelectedDir.Text) Then
 
-            Searchdot = StringTable.GetString791()
+            searchPattern = StringTable.GetString791()
 
             ' With chkAllFilesSerOn unchecked, the pattern is built from the type options instead of
             ' the all-files pattern.
             If chkAllFilesSerOn.Checked = False Then
-                Searchdot = StringTable.GetString81()
+                searchPattern = StringTable.GetString81()
 
                 If chkWordFiles.Checked = True Then
                     ' Assigns rather than appends, so this option resets the pattern built so far.
-                    Searchdot = StringTable.GetString792()
+                    searchPattern = StringTable.GetString792()
                 End If
                 If chkExcelFiles.Checked = True Then
-                    Searchdot = Searchdot & StringTable.GetString793()
+                    searchPattern = searchPattern & StringTable.GetString793()
                 End If
                 If chkPowerpointFiles.Checked = True Then
-                    Searchdot = Searchdot & StringTable.GetString794()
+                    searchPattern = searchPattern & StringTable.GetString794()
                 End If
                 If chkPDFFiles.Checked = True Then
-                    Searchdot = Searchdot & StringTable.GetString795()
+                    searchPattern = searchPattern & StringTable.GetString795()
                 End If
                 If chkPublisherFiles.Checked = True Then
-                    Searchdot = Searchdot & StringTable.GetString796()
+                    searchPattern = searchPattern & StringTable.GetString796()
                 End If
                 If chkTextFiles.Checked = True Then
-                    Searchdot = Searchdot & StringTable.GetString797()
+                    searchPattern = searchPattern & StringTable.GetString797()
                 End If
                 If chkLoadOnly.Checked = True Then
                     ' Replaces the whole pattern with the combo box text, overriding every type
                     ' option above.
-                    Searchdot = StringTable.GetString798() & cmbLoadOnly.Text
+                    searchPattern = StringTable.GetString798() & cmbLoadOnly.Text
                 End If
                 ' If no type option added anything, fall back to all files and tick chkAllFilesSerOn
                 ' to match.
-                If Searchdot = StringTable.GetString81() Then
+                If searchPattern = StringTable.GetString81() Then
                     chkAllFilesSerOn.Checked = True
-                    Searchdot = StringTable.GetString791()
+                    searchPattern = StringTable.GetString791()
                 End If
             End If
             DirectoryOption = 0
@@ -181,7 +180,7 @@ Partial Public Class frmMain
                 ' The marker from GetString798 is swapped for GetString799 before the pattern
                 ' reaches GetFiles.
                 Try
-                    _foundFiles = GetAllFiles.CustomDirectory.GetFiles(lblSelectedDir.Text, Searchdot.Replace(StringTable.GetString798(), StringTable.GetString799()), DirectoryOption)
+                    _foundFiles = GetAllFiles.CustomDirectory.GetFiles(lblSelectedDir.Text, searchPattern.Replace(StringTable.GetString798(), StringTable.GetString799()), DirectoryOption)
                     If _foundFiles.Length > 0 Then
                         ' The worker's DoWork reads _foundFiles, so the field must not change until
                         ' the worker finishes.
@@ -198,14 +197,14 @@ Partial Public Class frmMain
                     ' A folder whose files cannot be read lists nothing.
                 End Try
             Else
-                ' Breadth-first walk: irMainArray works as a queue that grows as subfolders are
-                ' found, and initialListLength tracks its size, so the loop ends when index
+                ' Breadth-first walk: folderQueue works as a queue that grows as subfolders are
+                ' found, and folderCount tracks its size, so the loop ends when index
                 ' reaches the end.
-                Dim irMainArray As List(Of String) = New List(Of String)
+                Dim folderQueue As List(Of String) = New List(Of String)
                 Dim index As Integer = 0
-                Dim initialListLength As Integer = 0
-                irMainArray.Add(lblSelectedDir.Text)
-                initialListLength = 1
+                Dim folderCount As Integer = 0
+                folderQueue.Add(lblSelectedDir.Text)
+                folderCount = 1
                 index = 0
                 Do
                     ' Cancel is checked between each step so a request made during DoEvents takes
@@ -213,9 +212,9 @@ Partial Public Class frmMain
                     If _cancelRequested = True Then
                         Exit Do
                     End If
-                    Dim folderPath As String = irMainArray(index)
+                    Dim folderPath As String = folderQueue(index)
                     Try
-                        _foundFiles = GetAllFiles.CustomDirectory.GetFiles(folderPath, Searchdot.Replace(StringTable.GetString798(), StringTable.GetString799()), DirectoryOption)
+                        _foundFiles = GetAllFiles.CustomDirectory.GetFiles(folderPath, searchPattern.Replace(StringTable.GetString798(), StringTable.GetString799()), DirectoryOption)
                         If _foundFiles.Length > 0 Then
 
                             backgroundWorker1.RunWorkerAsync()
@@ -242,10 +241,10 @@ Partial Public Class frmMain
                         ' the worker has already finished above.
                         _foundFiles = Directory.GetDirectories(folderPath)
                         If _foundFiles.Length > 0 Then
-                            initialListLength = initialListLength + _foundFiles.Length
+                            folderCount = folderCount + _foundFiles.Length
                             ' New folders go to the end of the queue, so each level is scanned
                             ' before the one below it.
-                            irMainArray.AddRange(_foundFiles)
+                            folderQueue.AddRange(_foundFiles)
                         End If
                         _foundFiles = Nothing
 
@@ -257,7 +256,7 @@ Partial Public Class frmMain
                         Exit Do
                     End If
 
-                Loop Until index >= initialListLength
+                Loop Until index >= folderCount
 
             End If
 
@@ -317,83 +316,83 @@ Partial Public Class frmMain
     ''' It relies on VB converting label and subitem text to numbers, so every value must be numeric
     ''' text. Any failure is swallowed, which can leave the totals only partly updated.
     ''' </summary>
-    Private Sub RemoveItemCounts(ByVal Alstview As System.Windows.Forms.ListViewItem)
+    Private Sub RemoveItemCounts(ByVal row As System.Windows.Forms.ListViewItem)
         Try
             ' Subitems 2, 3, 5, 6, 8 and 7 map to the same label order in every group below; keep
             ' the order when adding groups.
-            lblWords.Text = lblWords.Text - Alstview.SubItems(2).Text
-            lblLines.Text = lblLines.Text - Alstview.SubItems(3).Text
-            lblPages.Text = lblPages.Text - Alstview.SubItems(5).Text
-            lblChars.Text = lblChars.Text - Alstview.SubItems(6).Text
-            lblCharsSp.Text = lblCharsSp.Text - Alstview.SubItems(8).Text
-            lblAmount.Text = lblAmount.Text - Alstview.SubItems(7).Text
+            lblWords.Text = lblWords.Text - row.SubItems(2).Text
+            lblLines.Text = lblLines.Text - row.SubItems(3).Text
+            lblPages.Text = lblPages.Text - row.SubItems(5).Text
+            lblChars.Text = lblChars.Text - row.SubItems(6).Text
+            lblCharsSp.Text = lblCharsSp.Text - row.SubItems(8).Text
+            lblAmount.Text = lblAmount.Text - row.SubItems(7).Text
 
             _handledByType = False
 
             ' GetExtension keeps the leading dot, so the key is the dot plus up to two lowercased
             ' characters. It must match the key used in RemoveItemFromTabList so counts and list
             ' rows stay in the same group.
-            Select Case Mid(System.IO.Path.GetExtension(Alstview.SubItems(1).Text).ToString, 1, 3).ToLower
+            Select Case Mid(System.IO.Path.GetExtension(row.SubItems(1).Text).ToString, 1, 3).ToLower
 
                 Case StringTable.GetString776()
 
-                    lblWordsDoc.Text = lblWordsDoc.Text - Alstview.SubItems(2).Text
-                    lblLinesDoc.Text = lblLinesDoc.Text - Alstview.SubItems(3).Text
-                    lblPagesDoc.Text = lblPagesDoc.Text - Alstview.SubItems(5).Text
-                    lblCharactersDoc.Text = lblCharactersDoc.Text - Alstview.SubItems(6).Text
-                    lblCharsSpDoc.Text = lblCharsSpDoc.Text - Alstview.SubItems(8).Text
-                    lblAmountDoc.Text = lblAmountDoc.Text - Alstview.SubItems(7).Text
+                    lblWordsDoc.Text = lblWordsDoc.Text - row.SubItems(2).Text
+                    lblLinesDoc.Text = lblLinesDoc.Text - row.SubItems(3).Text
+                    lblPagesDoc.Text = lblPagesDoc.Text - row.SubItems(5).Text
+                    lblCharactersDoc.Text = lblCharactersDoc.Text - row.SubItems(6).Text
+                    lblCharsSpDoc.Text = lblCharsSpDoc.Text - row.SubItems(8).Text
+                    lblAmountDoc.Text = lblAmountDoc.Text - row.SubItems(7).Text
 
                     _handledByType = True
                 Case StringTable.GetString777()
 
-                    lblWordsXls.Text = lblWordsXls.Text - Alstview.SubItems(2).Text
-                    lblLinesXls.Text = lblLinesXls.Text - Alstview.SubItems(3).Text
-                    lblPagesXls.Text = lblPagesXls.Text - Alstview.SubItems(5).Text
-                    lblCharsXls.Text = lblCharsXls.Text - Alstview.SubItems(6).Text
-                    lblCharsSpXls.Text = lblCharsSpXls.Text - Alstview.SubItems(8).Text
-                    lblAmountXls.Text = lblAmountXls.Text - Alstview.SubItems(7).Text
+                    lblWordsXls.Text = lblWordsXls.Text - row.SubItems(2).Text
+                    lblLinesXls.Text = lblLinesXls.Text - row.SubItems(3).Text
+                    lblPagesXls.Text = lblPagesXls.Text - row.SubItems(5).Text
+                    lblCharsXls.Text = lblCharsXls.Text - row.SubItems(6).Text
+                    lblCharsSpXls.Text = lblCharsSpXls.Text - row.SubItems(8).Text
+                    lblAmountXls.Text = lblAmountXls.Text - row.SubItems(7).Text
 
                     _handledByType = True
                 Case StringTable.GetString778()
 
-                    lblWordsPpt.Text = lblWordsPpt.Text - Alstview.SubItems(2).Text
-                    lblLinesPpt.Text = lblLinesPpt.Text - Alstview.SubItems(3).Text
-                    lblPagesPpt.Text = lblPagesPpt.Text - Alstview.SubItems(5).Text
-                    lblCharsPpt.Text = lblCharsPpt.Text - Alstview.SubItems(6).Text
-                    lblCharsSpPpt.Text = lblCharsSpPpt.Text - Alstview.SubItems(8).Text
-                    lblAmountPpt.Text = lblAmountPpt.Text - Alstview.SubItems(7).Text
+                    lblWordsPpt.Text = lblWordsPpt.Text - row.SubItems(2).Text
+                    lblLinesPpt.Text = lblLinesPpt.Text - row.SubItems(3).Text
+                    lblPagesPpt.Text = lblPagesPpt.Text - row.SubItems(5).Text
+                    lblCharsPpt.Text = lblCharsPpt.Text - row.SubItems(6).Text
+                    lblCharsSpPpt.Text = lblCharsSpPpt.Text - row.SubItems(8).Text
+                    lblAmountPpt.Text = lblAmountPpt.Text - row.SubItems(7).Text
                     _handledByType = True
 
                 Case StringTable.GetString779()
 
-                    lblWordsPub.Text = lblWordsPub.Text - Alstview.SubItems(2).Text
-                    lblLinesPub.Text = lblLinesPub.Text - Alstview.SubItems(3).Text
-                    lblPagesPub.Text = lblPagesPub.Text - Alstview.SubItems(5).Text
-                    lblCharsPub.Text = lblCharsPub.Text - Alstview.SubItems(6).Text
-                    lblCharsSpPub.Text = lblCharsSpPub.Text - Alstview.SubItems(8).Text
-                    lblAmountPub.Text = lblAmountPub.Text - Alstview.SubItems(7).Text
+                    lblWordsPub.Text = lblWordsPub.Text - row.SubItems(2).Text
+                    lblLinesPub.Text = lblLinesPub.Text - row.SubItems(3).Text
+                    lblPagesPub.Text = lblPagesPub.Text - row.SubItems(5).Text
+                    lblCharsPub.Text = lblCharsPub.Text - row.SubItems(6).Text
+                    lblCharsSpPub.Text = lblCharsSpPub.Text - row.SubItems(8).Text
+                    lblAmountPub.Text = lblAmountPub.Text - row.SubItems(7).Text
                     _handledByType = True
                 Case StringTable.GetString780()
 
-                    lblWordsPdf.Text = lblWordsPdf.Text - Alstview.SubItems(2).Text
-                    lblLinesPdf.Text = lblLinesPdf.Text - Alstview.SubItems(3).Text
-                    lblPagesPdf.Text = lblPagesPdf.Text - Alstview.SubItems(5).Text
-                    lblCharsPdf.Text = lblCharsPdf.Text - Alstview.SubItems(6).Text
-                    lblCharsSpPdf.Text = lblCharsSpPdf.Text - Alstview.SubItems(8).Text
-                    lblAmountPdf.Text = lblAmountPdf.Text - Alstview.SubItems(7).Text
+                    lblWordsPdf.Text = lblWordsPdf.Text - row.SubItems(2).Text
+                    lblLinesPdf.Text = lblLinesPdf.Text - row.SubItems(3).Text
+                    lblPagesPdf.Text = lblPagesPdf.Text - row.SubItems(5).Text
+                    lblCharsPdf.Text = lblCharsPdf.Text - row.SubItems(6).Text
+                    lblCharsSpPdf.Text = lblCharsSpPdf.Text - row.SubItems(8).Text
+                    lblAmountPdf.Text = lblAmountPdf.Text - row.SubItems(7).Text
                     _handledByType = True
 
             End Select
 
             ' Rows whose extension matches no group are counted in the "other" totals.
             If _handledByType = False Then
-                lblWordsOther.Text = lblWordsOther.Text - Alstview.SubItems(2).Text
-                lblLinesOther.Text = lblLinesOther.Text - Alstview.SubItems(3).Text
-                lblPagesOther.Text = lblPagesOther.Text - Alstview.SubItems(5).Text
-                lblCharsOther.Text = lblCharsOther.Text - Alstview.SubItems(6).Text
-                lblCharsSpOther.Text = lblCharsSpOther.Text - Alstview.SubItems(8).Text
-                lblAmountOther.Text = lblAmountOther.Text - Alstview.SubItems(7).Text
+                lblWordsOther.Text = lblWordsOther.Text - row.SubItems(2).Text
+                lblLinesOther.Text = lblLinesOther.Text - row.SubItems(3).Text
+                lblPagesOther.Text = lblPagesOther.Text - row.SubItems(5).Text
+                lblCharsOther.Text = lblCharsOther.Text - row.SubItems(6).Text
+                lblCharsSpOther.Text = lblCharsSpOther.Text - row.SubItems(8).Text
+                lblAmountOther.Text = lblAmountOther.Text - row.SubItems(7).Text
             Else
                 _handledByType = False
             End If
@@ -424,7 +423,7 @@ Partial Public Class frmMain
 
     End Sub
     Public Sub deleteSelList(ByVal lstSel As System.Windows.Forms.ListView)
-        Dim needtodel As MsgBoxResult
+        Dim answer As MsgBoxResult
         If lstSel.Items.Count = 0 Then
             MsgBox(StringTable.GetString802(), MsgBoxStyle.Information, StringTable.GetString803())
 
@@ -434,21 +433,21 @@ Partial Public Class frmMain
                 MsgBox(StringTable.GetString804(), MsgBoxStyle.Information, StringTable.GetString803())
                 Exit Sub
             Else
-                needtodel = MsgBox(StringTable.GetString805(), MsgBoxStyle.YesNo, StringTable.GetString806())
-                If needtodel = MsgBoxResult.Yes Then
+                answer = MsgBox(StringTable.GetString805(), MsgBoxStyle.YesNo, StringTable.GetString806())
+                If answer = MsgBoxResult.Yes Then
                     lblProcessStatus.Text = StringTable.GetString807()
                     panelFileProcessing.Visible = True
                     Application.DoEvents()
 
                     ' Each row is found by its Name key in the type list and in ResultsList, so a
                     ' file's rows must share one Name in every list.
-                    For Each datarow7 As ListViewItem In lstSel.SelectedItems
-                        RemoveItemCounts(datarow7)
+                    For Each row As ListViewItem In lstSel.SelectedItems
+                        RemoveItemCounts(row)
 
                         ' When the current tab is a type list, this call removes the row from that
                         ' list itself.
-                        RemoveItemFromTabList(datarow7.SubItems(1).Text, datarow7.Name)
-                        ResultsList.Items.RemoveByKey(datarow7.Name)
+                        RemoveItemFromTabList(row.SubItems(1).Text, row.Name)
+                        ResultsList.Items.RemoveByKey(row.Name)
 
                     Next
 
@@ -462,7 +461,7 @@ Partial Public Class frmMain
             End If
         End If
     End Sub
-    Private Sub RemoveItemFromTabList(ByVal ls1 As String, ByVal ls12 As String)
+    Private Sub RemoveItemFromTabList(ByVal path As String, ByVal key As String)
 
         Try
 
@@ -470,33 +469,33 @@ Partial Public Class frmMain
 
             ' The lists chosen here must follow the same extension-to-group mapping as
             ' RemoveItemCounts.
-            Select Case Mid(System.IO.Path.GetExtension(ls1).ToString, 1, 3).ToLower
+            Select Case Mid(System.IO.Path.GetExtension(path).ToString, 1, 3).ToLower
 
                 Case StringTable.GetString776()
                     ' A missing key gives Nothing and throws; the catch below reports it in a
                     ' message box.
-                    lstWordFiles.Items(ls12).Remove()
+                    lstWordFiles.Items(key).Remove()
                     _handledByType = True
 
                 Case StringTable.GetString777()
-                    lstExcelFiles.Items(ls12).Remove()
+                    lstExcelFiles.Items(key).Remove()
                     ' The 1 converts to True.
                     _handledByType = 1
                 Case StringTable.GetString778()
-                    lstPowerPointFiles.Items(ls12).Remove()
+                    lstPowerPointFiles.Items(key).Remove()
                     _handledByType = True
                 Case StringTable.GetString779()
-                    lstPublisherFiles.Items(ls12).Remove()
+                    lstPublisherFiles.Items(key).Remove()
                     _handledByType = True
                 Case StringTable.GetString780()
-                    lstPDFFiles.Items(ls12).Remove()
+                    lstPDFFiles.Items(key).Remove()
                     _handledByType = True
             End Select
 
             If _handledByType = False Then
 
                 ' Rows that match no group live in lstOtherFiles.
-                lstOtherFiles.Items(ls12).Remove()
+                lstOtherFiles.Items(key).Remove()
             Else
                 _handledByType = False
             End If

@@ -129,27 +129,27 @@ Partial Public Class frmMain
 
     End Function
     Private Sub ProcessFiles()
-        Dim boolEmuCheck As Boolean 'Hold return value from chkOfficeComp2007
+        Dim isOffice2007 As Boolean 'Hold return value from chkOfficeComp2007
 
         ' This check runs once per batch, and its result is reused for every file.
-        boolEmuCheck = chkOfficeComp2007()
+        isOffice2007 = chkOfficeComp2007()
         _filePath = StringTable.GetString81()
         _fileType = StringTable.GetString81()
         _convertedCount = 0
         _failedCount = 0
-        Dim iCounter As Integer
+        Dim wordVersion As Integer
         Dim objitem As ListViewItem
         Dim i As Integer = 0
 
         Button3.Enabled = False
         tabMain.Enabled = False
         Try
-            ' If this instance cannot be created, iCounter stays 0, which still satisfies the
-            ' iCounter <= 11 test further down.
-            Dim objWord = CreateObject(StringTable.GetString820(), StringTable.GetString81())
-            iCounter = CallByName(objWord, StringTable.GetString65(), CallType.Get)
-            CallByName(objWord, StringTable.GetString821(), CallType.Method, False)
-            objWord = Nothing
+            ' If this instance cannot be created, wordVersion stays 0, which still satisfies the
+            ' wordVersion <= 11 test further down.
+            Dim wordApp = CreateObject(StringTable.GetString820(), StringTable.GetString81())
+            wordVersion = CallByName(wordApp, StringTable.GetString65(), CallType.Get)
+            CallByName(wordApp, StringTable.GetString821(), CallType.Method, False)
+            wordApp = Nothing
             ' The stripper is only created up front when there are PDF entries. CountSelectedFile
             ' creates it on demand otherwise.
             If lstPDFFiles.Items.Count <> 0 Then
@@ -185,7 +185,7 @@ Partial Public Class frmMain
             _fileExtension = Path.GetExtension(_filePath)
             ' A length of 5 is the dot plus four letters. Files skipped here get a status text but
             ' count as neither converted nor failed.
-            If boolEmuCheck = False And iCounter <= 11 Then
+            If isOffice2007 = False And wordVersion <= 11 Then
                 If _fileExtension.Length = 5 And _fileExtension <> StringTable.GetString827() Then
                     objitem.SubItems(4).Text = StringTable.GetString828()
                     Continue For
@@ -294,24 +294,24 @@ Partial Public Class frmMain
     ''' "12345.68" rather than "12,345.68".
     ''' </summary>
     Private Sub UpdateLinesAndPages()
-        Dim strFirstSelection As String = ReadControlText(cmbLineUnit)
-        If strFirstSelection = StringTable.GetString216() Then
+        Dim lineUnit As String = ReadControlText(cmbLineUnit)
+        If lineUnit = StringTable.GetString216() Then
             _totalLines = CDbl(FormatNumber(_charactersNoSpaces / CDbl(txtLine.Text), 2, TriState.UseDefault, TriState.UseDefault, TriState.False))
-        ElseIf strFirstSelection = StringTable.GetString196() Then
+        ElseIf lineUnit = StringTable.GetString196() Then
             _totalLines = CDbl(FormatNumber(_charactersWithSpaces / CDbl(txtLine.Text), 2, TriState.UseDefault, TriState.UseDefault, TriState.False))
-        ElseIf strFirstSelection = StringTable.GetString190() Then
+        ElseIf lineUnit = StringTable.GetString190() Then
             ' For example, 1234 words divided by 250 gives 4.936, which is stored as 4.94.
             _totalLines = CDbl(FormatNumber(_totalWords / CDbl(txtLine.Text), 2, TriState.UseDefault, TriState.UseDefault, TriState.False))
         End If
 
-        Dim strSecondSelection As String = ReadControlText(cmbPageUnit)
-        If strSecondSelection = StringTable.GetString216() Then
+        Dim pageUnit As String = ReadControlText(cmbPageUnit)
+        If pageUnit = StringTable.GetString216() Then
             _totalPages = CDbl(FormatNumber(_charactersNoSpaces / CDbl(txtPage.Text), 2, TriState.UseDefault, TriState.UseDefault, TriState.False))
-        ElseIf strSecondSelection = StringTable.GetString196() Then
+        ElseIf pageUnit = StringTable.GetString196() Then
             _totalPages = CDbl(FormatNumber(_charactersWithSpaces / CDbl(txtPage.Text), 2, TriState.UseDefault, TriState.UseDefault, TriState.False))
-        ElseIf strSecondSelection = StringTable.GetString190() Then
+        ElseIf pageUnit = StringTable.GetString190() Then
             _totalPages = CDbl(FormatNumber(_totalWords / CDbl(txtPage.Text), 2, TriState.UseDefault, TriState.UseDefault, TriState.False))
-        ElseIf strSecondSelection = StringTable.GetString220() Then
+        ElseIf pageUnit = StringTable.GetString220() Then
             ' This branch divides the first average by the second field, so the first block must
             ' run before this one.
             _totalPages = CDbl(FormatNumber(_totalLines / CDbl(txtPage.Text), 2, TriState.UseDefault, TriState.UseDefault, TriState.False))
