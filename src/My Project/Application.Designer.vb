@@ -34,7 +34,7 @@ Namespace My
             Global.App.Licensing.AppState.IsOffline = Global.App.Licensing.LicenseManager.CheckLicenseStatus()
             If Not Global.App.Licensing.AppState.IsOffline Then
                 If Not Global.App.Licensing.LicenseManager.ValidateTrialDate(Global.App.Licensing.TrialChecker.ProductId, Global.App.Licensing.TrialChecker.ProductKey, Global.App.Licensing.TrialChecker.ClientSecret, Global.App.Licensing.TrialChecker.ClientVersion) Then
-                    Global.App.Licensing.LicenseManager.ShowBuyDialog(Global.App.Licensing.WindowFactory.GetBuyForm())
+                    Global.App.Licensing.LicenseManager.ShowBuyDialog(Global.My.Forms.BuyForm)
                     e.Cancel = True
                 End If
             End If

@@ -126,7 +126,7 @@ Partial Class SplashScreen1
         'pictureBox1
         '
         Me.pictureBox1.BackColor = System.Drawing.Color.Transparent
-        Me.pictureBox1.BackgroundImage = CType(App.Licensing.ImageCache.v(), System.Drawing.Image)
+        Me.pictureBox1.BackgroundImage = App.Licensing.ImageCache.SplashImage()
         Me.pictureBox1.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.pictureBox1.Location = New System.Drawing.Point(15, 19)
         Me.pictureBox1.Margin = New System.Windows.Forms.Padding(15, 19, 3, 3)

@@ -17,20 +17,20 @@ Public NotInheritable Class SplashScreen1
     Private Sub SplashScreen1_Load(sender As Object, e As EventArgs) Handles Me.Load
         'Set up the dialog text at runtime according to the application's assembly information.
 
-        If App.Licensing.B.AppMeta.Info.Title <> Localization.StringTable.GetString81() Then
+        If My.Application.Info.Title <> Localization.StringTable.GetString81() Then
 
-            TitleLabel.Text = App.Licensing.B.AppMeta.Info.Title
+            TitleLabel.Text = My.Application.Info.Title
 
         Else
 
-            TitleLabel.Text = IO.Path.GetFileNameWithoutExtension(App.Licensing.B.AppMeta.Info.AssemblyName)
+            TitleLabel.Text = IO.Path.GetFileNameWithoutExtension(My.Application.Info.AssemblyName)
 
         End If
 
         ' Label2 shows the assembly version through the format string from GetString1009().
-        Label2.Text = System.String.Format(Localization.StringTable.GetString1009(), App.Licensing.B.AppMeta.Info.Version.ToString)
+        Label2.Text = System.String.Format(Localization.StringTable.GetString1009(), My.Application.Info.Version.ToString)
 
-        CopyrightLabel.Text = App.Licensing.B.AppMeta.Info.Copyright
+        CopyrightLabel.Text = My.Application.Info.Copyright
 
     End Sub
 

@@ -392,7 +392,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub ShowHelpWindow(ByVal sender As Object, e As EventArgs)
-        WindowFactory.GetHelpForm().Show()
+        My.Forms.HelpForm.Show()
     End Sub
 
     Private Sub ResetRateIfEmpty(sender As Object, e As EventArgs)
@@ -632,12 +632,12 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub OnBuyClick(sender As Object, e As EventArgs)
-        LicenseManager.ShowBuyDialog(WindowFactory.GetBuyForm())
+        LicenseManager.ShowBuyDialog(My.Forms.BuyForm)
         ApplyLicenseVisibility()
     End Sub
 
     Private Sub OnEnterKeyClick(sender As Object, e As EventArgs)
-        LicenseManager.ShowBuyDialog(WindowFactory.GetBuyForm())
+        LicenseManager.ShowBuyDialog(My.Forms.BuyForm)
         ApplyLicenseVisibility()
     End Sub
 

@@ -5,7 +5,7 @@ Namespace App.Licensing
 ''' </summary>
 Friend Class ImageCache
 
-    Friend Shared Function v() As System.Drawing.Image
+    Friend Shared Function SplashImage() As System.Drawing.Image
         Return New System.Drawing.Bitmap(155, 217)
     End Function
 
