@@ -157,11 +157,11 @@ Partial Public Class frmMain
             '/* Lines
             If Not lstitem.SubItems.Item(3).Text = StringTable.GetString81 Then
                 If cmbLineUnit.Text = StringTable.GetString216 Then
-                    lstitem.SubItems.Item(3).Text = FormatNumber(lstitem.SubItems.Item(6).Text / CType(CType(txtLine, TextBox).Text, Double), 2, , , TriState.False)
+                    lstitem.SubItems.Item(3).Text = FormatNumber(lstitem.SubItems.Item(6).Text / CType(txtLine.Text, Double), 2, , , TriState.False)
                 ElseIf cmbLineUnit.Text = StringTable.GetString196 Then
-                    lstitem.SubItems.Item(3).Text = FormatNumber(lstitem.SubItems.Item(8).Text / CType(CType(txtLine, TextBox).Text, Double), 2, , , TriState.False)
+                    lstitem.SubItems.Item(3).Text = FormatNumber(lstitem.SubItems.Item(8).Text / CType(txtLine.Text, Double), 2, , , TriState.False)
                 ElseIf cmbLineUnit.Text = StringTable.GetString190 Then
-                    lstitem.SubItems.Item(3).Text = FormatNumber(lstitem.SubItems.Item(2).Text / CType(CType(txtLine, TextBox).Text, Double), 2, , , TriState.False)
+                    lstitem.SubItems.Item(3).Text = FormatNumber(lstitem.SubItems.Item(2).Text / CType(txtLine.Text, Double), 2, , , TriState.False)
                 End If
 
                 linesLabel.Text = CType(linesLabel.Text, Double) + CType(lstitem.SubItems.Item(3).Text, Double)
@@ -170,13 +170,13 @@ Partial Public Class frmMain
             '/* Pages
             If Not lstitem.SubItems.Item(5).Text = StringTable.GetString81 Then
                 If cmbPageUnit.Text = StringTable.GetString216 Then
-                    lstitem.SubItems.Item(5).Text = FormatNumber(lstitem.SubItems.Item(6).Text / CType(CType(txtPage, TextBox).Text, Double), 2, , , TriState.False)
+                    lstitem.SubItems.Item(5).Text = FormatNumber(lstitem.SubItems.Item(6).Text / CType(txtPage.Text, Double), 2, , , TriState.False)
                 ElseIf cmbPageUnit.Text = StringTable.GetString196 Then
-                    lstitem.SubItems.Item(5).Text = FormatNumber(lstitem.SubItems.Item(8).Text / CType(CType(txtPage, TextBox).Text, Double), 2, , , TriState.False)
+                    lstitem.SubItems.Item(5).Text = FormatNumber(lstitem.SubItems.Item(8).Text / CType(txtPage.Text, Double), 2, , , TriState.False)
                 ElseIf cmbPageUnit.Text = StringTable.GetString190 Then
-                    lstitem.SubItems.Item(5).Text = FormatNumber(lstitem.SubItems.Item(2).Text / CType(CType(txtPage, TextBox).Text, Double), 2, , , TriState.False)
+                    lstitem.SubItems.Item(5).Text = FormatNumber(lstitem.SubItems.Item(2).Text / CType(txtPage.Text, Double), 2, , , TriState.False)
                 ElseIf cmbPageUnit.Text = StringTable.GetString220 Then
-                    lstitem.SubItems.Item(5).Text = FormatNumber(lstitem.SubItems.Item(3).Text / CType(CType(txtPage, TextBox).Text, Double), 2, , , TriState.False)
+                    lstitem.SubItems.Item(5).Text = FormatNumber(lstitem.SubItems.Item(3).Text / CType(txtPage.Text, Double), 2, , , TriState.False)
                 End If
                 pagesLabel.Text = CType(pagesLabel.Text, Double) + CType(lstitem.SubItems.Item(5).Text, Double)
             End If

@@ -479,8 +479,7 @@ Partial Public Class frmMain
 
                 Case StringTable.GetString777()
                     lstExcelFiles.Items(key).Remove()
-                    ' The 1 converts to True.
-                    _handledByType = 1
+                    _handledByType = True
                 Case StringTable.GetString778()
                     lstPowerPointFiles.Items(key).Remove()
                     _handledByType = True

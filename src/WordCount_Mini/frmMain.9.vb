@@ -107,19 +107,16 @@ Partial Public Class frmMain
         grpButtons.Enabled = bln
     End Sub
     Public Function chkOfficeComp2007() As Boolean
-        Dim TWord, appWrd
+        Dim shell
         Dim strFindResults As Object
 
-        TWord = StringTable.GetString815()
-        appWrd = CreateObject(TWord, StringTable.GetString81())
+        shell = CreateObject(StringTable.GetString815(), StringTable.GetString81())
         Dim strFileTypeWord As String = StringTable.GetString816()
 
-        Dim strWord
-        strWord = strFileTypeWord
         ' Errors from here on are ignored, so a failed lookup returns False. A failure in
         ' CreateObject above still throws out of the function.
         On Error Resume Next
-        strFindResults = CallByName(appWrd, StringTable.GetString817(), CallType.Get, strWord & StringTable.GetString818())
+        strFindResults = CallByName(shell, StringTable.GetString817(), CallType.Get, strFileTypeWord & StringTable.GetString818())
 
         If strFindResults = StringTable.GetString819() Then
             Return True

@@ -34,7 +34,7 @@ Public Class integerTextBox
     Private Sub ControlKeyDisable(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
 
         'キーコード45(Insert)ならキーを無効にする
-        If e.KeyValue = 45 Then e.Handled = True
+        If e.KeyValue = Keys.Insert Then e.Handled = True
 
     End Sub
     ''' <summary>

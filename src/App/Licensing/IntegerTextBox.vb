@@ -40,7 +40,7 @@ Friend Class IntegerTextBox
     Private Sub TextBox_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
 
         'キーコード45(Insert)なら無効にする
-        If e.KeyValue = 45 Then e.Handled = True
+        If e.KeyValue = Keys.Insert Then e.Handled = True
 
     End Sub
     'キーが入力されたとき
