@@ -16,23 +16,23 @@ Partial Public Class frmMain
         Dim isOther As Boolean = True
         Dim rowAmount As Double = 0
         Try
-            SetControlText2(lblWords, _selectedItem.SubItems(2), CStr(_totalWords))
+            SetControlText(lblWords, _selectedItem.SubItems(2), CStr(_totalWords))
             ' CDbl parses the label text with the current culture and throws on empty or
             ' non-numeric text. The outer Catch then shows the message, and every label already
             ' updated above keeps its new total, so a failure leaves totals partly applied.
-            SetControlText2(lblWords, lblWords, CStr(_totalWords + CDbl(lblWords.Text)))
-            SetControlText2(lblLines, _selectedItem.SubItems(3), CStr(_totalLines))
-            SetControlText2(lblLines, lblLines, CStr(_totalLines + CDbl(lblLines.Text)))
-            SetControlText2(lblPages, _selectedItem.SubItems(5), CStr(_totalPages))
-            SetControlText2(lblPages, lblPages, CStr(_totalPages + CDbl(lblPages.Text)))
-            SetControlText2(lblChars, _selectedItem.SubItems(6), CStr(_charactersNoSpaces))
-            SetControlText2(lblChars, lblChars, CStr(_charactersNoSpaces + CDbl(lblChars.Text)))
-            SetControlText2(lblCharsSp, _selectedItem.SubItems(8), CStr(_charactersWithSpaces))
-            SetControlText2(lblCharsSp, lblCharsSp, CStr(_charactersWithSpaces + CDbl(lblCharsSp.Text)))
+            SetControlText(lblWords, lblWords, CStr(_totalWords + CDbl(lblWords.Text)))
+            SetControlText(lblLines, _selectedItem.SubItems(3), CStr(_totalLines))
+            SetControlText(lblLines, lblLines, CStr(_totalLines + CDbl(lblLines.Text)))
+            SetControlText(lblPages, _selectedItem.SubItems(5), CStr(_totalPages))
+            SetControlText(lblPages, lblPages, CStr(_totalPages + CDbl(lblPages.Text)))
+            SetControlText(lblChars, _selectedItem.SubItems(6), CStr(_charactersNoSpaces))
+            SetControlText(lblChars, lblChars, CStr(_charactersNoSpaces + CDbl(lblChars.Text)))
+            SetControlText(lblCharsSp, _selectedItem.SubItems(8), CStr(_charactersWithSpaces))
+            SetControlText(lblCharsSp, lblCharsSp, CStr(_charactersWithSpaces + CDbl(lblCharsSp.Text)))
             ' Column 7 is read only after this call, so moving UpdateRowTotal below the reads
             ' changes the word count added to the totals.
             UpdateRowTotal(_selectedItem)
-            SetControlText2(lblAmount, lblAmount, CStr(CDbl(_selectedItem.SubItems(7).Text) + CDbl(lblAmount.Text)))
+            SetControlText(lblAmount, lblAmount, CStr(CDbl(_selectedItem.SubItems(7).Text) + CDbl(lblAmount.Text)))
             ' rowAmount holds the column 7 value so each category block can add it to its own
             ' word-count label.
             rowAmount = CDbl(_selectedItem.SubItems(7).Text)
@@ -51,12 +51,12 @@ Partial Public Class frmMain
                 Catch ex As Exception
 
                 End Try
-                SetControlText2(lblWordsDoc, lblWordsDoc, CStr(_totalWords + CDbl(lblWordsDoc.Text)))
-                SetControlText2(lblLinesDoc, lblLinesDoc, CStr(_totalLines + CDbl(lblLinesDoc.Text)))
-                SetControlText2(lblPagesDoc, lblPagesDoc, CStr(_totalPages + CDbl(lblPagesDoc.Text)))
-                SetControlText2(lblCharactersDoc, lblCharactersDoc, CStr(_charactersNoSpaces + CDbl(lblCharactersDoc.Text)))
-                SetControlText2(lblCharsSpDoc, lblCharsSpDoc, CStr(_charactersWithSpaces + CDbl(lblCharsSpDoc.Text)))
-                SetControlText2(lblAmountDoc, lblAmountDoc, CStr(rowAmount + CDbl(lblAmountDoc.Text)))
+                SetControlText(lblWordsDoc, lblWordsDoc, CStr(_totalWords + CDbl(lblWordsDoc.Text)))
+                SetControlText(lblLinesDoc, lblLinesDoc, CStr(_totalLines + CDbl(lblLinesDoc.Text)))
+                SetControlText(lblPagesDoc, lblPagesDoc, CStr(_totalPages + CDbl(lblPagesDoc.Text)))
+                SetControlText(lblCharactersDoc, lblCharactersDoc, CStr(_charactersNoSpaces + CDbl(lblCharactersDoc.Text)))
+                SetControlText(lblCharsSpDoc, lblCharsSpDoc, CStr(_charactersWithSpaces + CDbl(lblCharsSpDoc.Text)))
+                SetControlText(lblAmountDoc, lblAmountDoc, CStr(rowAmount + CDbl(lblAmountDoc.Text)))
                 isOther = False
             End If
             If statsgroup = StringTable.GetString777() Then
@@ -71,12 +71,12 @@ Partial Public Class frmMain
                 Catch ex As Exception
 
                 End Try
-                SetControlText2(lblWordsXls, lblWordsXls, CStr(_totalWords + CDbl(lblWordsXls.Text)))
-                SetControlText2(lblLinesXls, lblLinesXls, CStr(_totalLines + CDbl(lblLinesXls.Text)))
-                SetControlText2(lblPagesXls, lblPagesXls, CStr(_totalPages + CDbl(lblPagesXls.Text)))
-                SetControlText2(lblCharsXls, lblCharsXls, CStr(_charactersNoSpaces + CDbl(lblCharsXls.Text)))
-                SetControlText2(lblCharsSpXls, lblCharsSpXls, CStr(_charactersWithSpaces + CDbl(lblCharsSpXls.Text)))
-                SetControlText2(lblAmountXls, lblAmountXls, CStr(rowAmount + CDbl(lblAmountXls.Text)))
+                SetControlText(lblWordsXls, lblWordsXls, CStr(_totalWords + CDbl(lblWordsXls.Text)))
+                SetControlText(lblLinesXls, lblLinesXls, CStr(_totalLines + CDbl(lblLinesXls.Text)))
+                SetControlText(lblPagesXls, lblPagesXls, CStr(_totalPages + CDbl(lblPagesXls.Text)))
+                SetControlText(lblCharsXls, lblCharsXls, CStr(_charactersNoSpaces + CDbl(lblCharsXls.Text)))
+                SetControlText(lblCharsSpXls, lblCharsSpXls, CStr(_charactersWithSpaces + CDbl(lblCharsSpXls.Text)))
+                SetControlText(lblAmountXls, lblAmountXls, CStr(rowAmount + CDbl(lblAmountXls.Text)))
                 isOther = False
             End If
             If statsgroup = StringTable.GetString778() Then
@@ -91,12 +91,12 @@ Partial Public Class frmMain
                 Catch ex As Exception
 
                 End Try
-                SetControlText2(lblWordsPpt, lblWordsPpt, CStr(_totalWords + CDbl(lblWordsPpt.Text)))
-                SetControlText2(lblWordsPpt, lblLinesPpt, CStr(_totalLines + CDbl(lblLinesPpt.Text)))
-                SetControlText2(lblWordsPpt, lblPagesPpt, CStr(_totalPages + CDbl(lblPagesPpt.Text)))
-                SetControlText2(lblWordsPpt, lblCharsPpt, CStr(_charactersNoSpaces + CDbl(lblCharsPpt.Text)))
-                SetControlText2(lblWordsPpt, lblCharsSpPpt, CStr(_charactersWithSpaces + CDbl(lblCharsSpPpt.Text)))
-                SetControlText2(lblWordsPpt, lblAmountPpt, CStr(rowAmount + CDbl(lblAmountPpt.Text)))
+                SetControlText(lblWordsPpt, lblWordsPpt, CStr(_totalWords + CDbl(lblWordsPpt.Text)))
+                SetControlText(lblWordsPpt, lblLinesPpt, CStr(_totalLines + CDbl(lblLinesPpt.Text)))
+                SetControlText(lblWordsPpt, lblPagesPpt, CStr(_totalPages + CDbl(lblPagesPpt.Text)))
+                SetControlText(lblWordsPpt, lblCharsPpt, CStr(_charactersNoSpaces + CDbl(lblCharsPpt.Text)))
+                SetControlText(lblWordsPpt, lblCharsSpPpt, CStr(_charactersWithSpaces + CDbl(lblCharsSpPpt.Text)))
+                SetControlText(lblWordsPpt, lblAmountPpt, CStr(rowAmount + CDbl(lblAmountPpt.Text)))
                 isOther = False
             End If
             If statsgroup = StringTable.GetString779() Then
@@ -111,12 +111,12 @@ Partial Public Class frmMain
                 Catch ex As Exception
 
                 End Try
-                SetControlText2(lblWordsPub, lblWordsPub, CStr(_totalWords + CDbl(lblWordsPub.Text)))
-                SetControlText2(lblWordsPub, lblLinesPub, CStr(_totalLines + CDbl(lblLinesPub.Text)))
-                SetControlText2(lblWordsPub, lblPagesPub, CStr(_totalPages + CDbl(lblPagesPub.Text)))
-                SetControlText2(lblWordsPub, lblCharsPub, CStr(_charactersNoSpaces + CDbl(lblCharsPub.Text)))
-                SetControlText2(lblWordsPub, lblCharsSpPub, CStr(_charactersWithSpaces + CDbl(lblCharsSpPub.Text)))
-                SetControlText2(lblWordsPub, lblAmountPub, CStr(rowAmount + CDbl(lblAmountPub.Text)))
+                SetControlText(lblWordsPub, lblWordsPub, CStr(_totalWords + CDbl(lblWordsPub.Text)))
+                SetControlText(lblWordsPub, lblLinesPub, CStr(_totalLines + CDbl(lblLinesPub.Text)))
+                SetControlText(lblWordsPub, lblPagesPub, CStr(_totalPages + CDbl(lblPagesPub.Text)))
+                SetControlText(lblWordsPub, lblCharsPub, CStr(_charactersNoSpaces + CDbl(lblCharsPub.Text)))
+                SetControlText(lblWordsPub, lblCharsSpPub, CStr(_charactersWithSpaces + CDbl(lblCharsSpPub.Text)))
+                SetControlText(lblWordsPub, lblAmountPub, CStr(rowAmount + CDbl(lblAmountPub.Text)))
                 isOther = False
             End If
             If statsgroup = StringTable.GetString780() Then
@@ -131,12 +131,12 @@ Partial Public Class frmMain
                 Catch ex As Exception
 
                 End Try
-                SetControlText2(lblWordsPdf, lblWordsPdf, CStr(_totalWords + CDbl(lblWordsPdf.Text)))
-                SetControlText2(lblLinesPdf, lblLinesPdf, CStr(_totalLines + CDbl(lblLinesPdf.Text)))
-                SetControlText2(lblPagesPdf, lblPagesPdf, CStr(_totalPages + CDbl(lblPagesPdf.Text)))
-                SetControlText2(lblCharsPdf, lblCharsPdf, CStr(_charactersNoSpaces + CDbl(lblCharsPdf.Text)))
-                SetControlText2(lblCharsSpPdf, lblCharsSpPdf, CStr(_charactersWithSpaces + CDbl(lblCharsSpPdf.Text)))
-                SetControlText2(lblAmountPdf, lblAmountPdf, CStr(rowAmount + CDbl(lblAmountPdf.Text)))
+                SetControlText(lblWordsPdf, lblWordsPdf, CStr(_totalWords + CDbl(lblWordsPdf.Text)))
+                SetControlText(lblLinesPdf, lblLinesPdf, CStr(_totalLines + CDbl(lblLinesPdf.Text)))
+                SetControlText(lblPagesPdf, lblPagesPdf, CStr(_totalPages + CDbl(lblPagesPdf.Text)))
+                SetControlText(lblCharsPdf, lblCharsPdf, CStr(_charactersNoSpaces + CDbl(lblCharsPdf.Text)))
+                SetControlText(lblCharsSpPdf, lblCharsSpPdf, CStr(_charactersWithSpaces + CDbl(lblCharsSpPdf.Text)))
+                SetControlText(lblAmountPdf, lblAmountPdf, CStr(rowAmount + CDbl(lblAmountPdf.Text)))
                 isOther = False
             End If
             If isOther = True Then
@@ -151,12 +151,12 @@ Partial Public Class frmMain
                 Catch ex As Exception
 
                 End Try
-                SetControlText2(lblWordsOther, lblWordsOther, CStr(_totalWords + CDbl(lblWordsOther.Text)))
-                SetControlText2(lblLinesOther, lblLinesOther, CStr(_totalLines + CDbl(lblLinesOther.Text)))
-                SetControlText2(lblPagesOther, lblPagesOther, CStr(_totalPages + CDbl(lblPagesOther.Text)))
-                SetControlText2(lblCharsOther, lblCharsOther, CStr(_charactersNoSpaces + CDbl(lblCharsOther.Text)))
-                SetControlText2(lblCharsSpOther, lblCharsSpOther, CStr(_charactersWithSpaces + CDbl(lblCharsSpOther.Text)))
-                SetControlText2(lblAmountOther, lblAmountOther, CStr(rowAmount + CDbl(lblAmountOther.Text)))
+                SetControlText(lblWordsOther, lblWordsOther, CStr(_totalWords + CDbl(lblWordsOther.Text)))
+                SetControlText(lblLinesOther, lblLinesOther, CStr(_totalLines + CDbl(lblLinesOther.Text)))
+                SetControlText(lblPagesOther, lblPagesOther, CStr(_totalPages + CDbl(lblPagesOther.Text)))
+                SetControlText(lblCharsOther, lblCharsOther, CStr(_charactersNoSpaces + CDbl(lblCharsOther.Text)))
+                SetControlText(lblCharsSpOther, lblCharsSpOther, CStr(_charactersWithSpaces + CDbl(lblCharsSpOther.Text)))
+                SetControlText(lblAmountOther, lblAmountOther, CStr(rowAmount + CDbl(lblAmountOther.Text)))
             End If
         Catch ex As Exception
             MsgBox(ex.Message)

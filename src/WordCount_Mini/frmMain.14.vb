@@ -9,12 +9,12 @@ Partial Public Class frmMain
 
     Private _comWorksheet As Object
 
-    Delegate Sub GetStatusControlObj(iControl As ListView, lstKeys As String, subIndex As Integer, textStr As String)
-    Delegate Sub GetControlObj(iControl As ListView, lstKeys As String, subIndex As Integer, textStr As Double)
-    Delegate Function ReadTextContol(iControl As Object) As String
-    Delegate Sub AddSubItemsTo(des_ctrl As Object, i As Integer, text As String)
-    Delegate Sub AddItemsTo(des_ctrl As Object, i As Integer, Filename As String, Filepath As String)
-    Delegate Sub SetControlText(iControl As Object, temp As Object, text As String)
+    Delegate Sub SetItemTextCallback(iControl As ListView, lstKeys As String, subIndex As Integer, textStr As String)
+    Delegate Sub SetItemValueCallback(iControl As ListView, lstKeys As String, subIndex As Integer, textStr As Double)
+    Delegate Function ReadControlTextCallback(iControl As Object) As String
+    Delegate Sub AddSubItemCallback(des_ctrl As Object, i As Integer, text As String)
+    Delegate Sub AddRowCallback(des_ctrl As Object, i As Integer, Filename As String, Filepath As String)
+    Delegate Sub SetControlTextCallback(iControl As Object, temp As Object, text As String)
 
     Private Sub OnExportStatsMenuClick(sender As Object, e As EventArgs)
         exportStats()

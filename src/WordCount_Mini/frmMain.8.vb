@@ -20,7 +20,7 @@ Partial Public Class frmMain
         ' ctrl is late-bound, so any control exposing InvokeRequired and Items works; calls from a
         ' worker thread are re-sent to the UI thread through Invoke.
         If ctrl.InvokeRequired Then
-            Dim d As New AddSubItemsTo(AddressOf UpdateListItemSafe)
+            Dim d As New AddSubItemCallback(AddressOf UpdateListItemSafe)
             Invoke(d, New Object() {ctrl, rowIndex, newText})
         Else
             ctrl.Items(rowIndex).SubItems.Add(newText)

@@ -113,8 +113,8 @@ Partial Public Class frmMain
                 End If
             End If
 
-            Call SetControlText2(lblProcessStatus, lblProcessStatus, Localization.StringTable.GetString773() & fileIndex & Localization.StringTable.GetString774())
-            Call SetControlText2(lblFiles, lblFiles, CStr(fileIndex))
+            Call SetControlText(lblProcessStatus, lblProcessStatus, Localization.StringTable.GetString773() & fileIndex & Localization.StringTable.GetString774())
+            Call SetControlText(lblFiles, lblFiles, CStr(fileIndex))
             ' The labels are updated first, so the last progress text stays visible after a
             ' cancel.
             If _cancelRequested Then
@@ -184,7 +184,7 @@ Partial Public Class frmMain
     Private Sub AddRowSafely(ByVal target As Object, ByVal imageIndex As Integer, ByVal text As String, ByVal key As String)
 
         If CBool(CallByName(target, Localization.StringTable.GetString781(), CallType.Get)) Then
-            Dim handler As New AddItemsTo(AddressOf AddRowSafely)
+            Dim handler As New AddRowCallback(AddressOf AddRowSafely)
             Invoke(handler, New Object() {target, imageIndex, text, key})
         Else
 

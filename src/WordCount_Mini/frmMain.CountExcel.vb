@@ -57,7 +57,7 @@ Partial Public Class frmMain
         Catch ex As Exception
             ' The error text goes into subitem 4 of the selected row, and the flag marks that file
             ' as failed.
-            SetControlText2(ResultsList, _selectedItem.SubItems(4), ex.Message)
+            SetControlText(ResultsList, _selectedItem.SubItems(4), ex.Message)
             _hasError = True
             ' A document the failure left open is released as after a count.
             releaseObjects()

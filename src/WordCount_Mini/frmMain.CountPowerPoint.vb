@@ -82,7 +82,7 @@ Namespace WordCount_Mini
             Catch ex As Exception
                 ' A failure outside the per-part guards writes its message to column 4 of the
                 ' selected row, so _selectedItem must be set before this runs.
-                SetControlText2(ResultsList, _selectedItem.SubItems(4), ex.Message)
+                SetControlText(ResultsList, _selectedItem.SubItems(4), ex.Message)
                 ' Only this outer handler sets the error flag; failures in single parts never mark
                 ' the file as failed.
                 _hasError = True

@@ -49,7 +49,7 @@ Partial Public Class frmMain
             CallByName(CallByName(_publisherApp, StringTable.GetString869(), CallType.Get), StringTable.GetString179(), CallType.Method)
         Catch ex As Exception
             ' The error goes into column 4 of the current row. The flag stays set for the caller.
-            Me.SetControlText2(ResultsList, _selectedItem.SubItems(4), ex.Message)
+            Me.SetControlText(ResultsList, _selectedItem.SubItems(4), ex.Message)
             _hasError = True
             ' A document the failure left open is closed, so none stays in the reused instance.
             Try
@@ -102,7 +102,7 @@ Partial Public Class frmMain
             Me.UpdateTabTotals(StringTable.GetString780())
 
         Catch ex As Exception
-            Me.SetControlText2(ResultsList, _selectedItem.SubItems(4), ex.Message)
+            Me.SetControlText(ResultsList, _selectedItem.SubItems(4), ex.Message)
             _hasError = True
         Finally
             ' Closed after a count or a failure alike, so no document keeps its file.
@@ -125,15 +125,15 @@ Partial Public Class frmMain
                 Case StringTable.GetString190()
                     ' Both operands are strings converted at run time. A non-numeric rate or count
                     ' throws and is shown in the message box.
-                    SetControlText2(lvw.ListView, lvw.SubItems(7), lvw.SubItems(2).Text * txtRate.Text)
+                    SetControlText(lvw.ListView, lvw.SubItems(7), lvw.SubItems(2).Text * txtRate.Text)
                 Case StringTable.GetString216()
-                    SetControlText2(lvw.ListView, lvw.SubItems(7), lvw.SubItems(6).Text * txtRate.Text)
+                    SetControlText(lvw.ListView, lvw.SubItems(7), lvw.SubItems(6).Text * txtRate.Text)
                 Case StringTable.GetString217()
-                    SetControlText2(lvw.ListView, lvw.SubItems(7), lvw.SubItems(8).Text * txtRate.Text)
+                    SetControlText(lvw.ListView, lvw.SubItems(7), lvw.SubItems(8).Text * txtRate.Text)
                 Case StringTable.GetString191()
-                    SetControlText2(lvw.ListView, lvw.SubItems(7), lvw.SubItems(3).Text * txtRate.Text)
+                    SetControlText(lvw.ListView, lvw.SubItems(7), lvw.SubItems(3).Text * txtRate.Text)
                 Case StringTable.GetString193()
-                    SetControlText2(lvw.ListView, lvw.SubItems(7), lvw.SubItems(5).Text * txtRate.Text)
+                    SetControlText(lvw.ListView, lvw.SubItems(7), lvw.SubItems(5).Text * txtRate.Text)
             End Select
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -170,21 +170,21 @@ Partial Public Class frmMain
 
     ''' <summary>
     ''' When called off the interface thread, this re-runs itself there. The value comes back
-    ''' through _lastMessage because the Invoke result is ignored.
+    ''' through _controlText because the Invoke result is ignored.
     ''' </summary>
     Private Function ReadControlText(ctrl As Object) As String
         If CallByName(ctrl, StringTable.GetString781(), CallType.Get) Then
-            Dim myDelegate As New ReadTextContol(AddressOf ReadControlText)
+            Dim myDelegate As New ReadControlTextCallback(AddressOf ReadControlText)
             Me.Invoke(myDelegate, ctrl)
         Else
-            _lastMessage = CallByName(ctrl, StringTable.GetString877(), CallType.Get)
+            _controlText = CallByName(ctrl, StringTable.GetString877(), CallType.Get)
         End If
-        Return _lastMessage
+        Return _controlText
     End Function
 
-    Private Sub SetControlText2(ctrl As Object, ctrlControl As Object, text As String)
+    Private Sub SetControlText(ctrl As Object, ctrlControl As Object, text As String)
         If CallByName(ctrl, StringTable.GetString781(), CallType.Get) Then
-            Dim myDelegate As New SetControlText(AddressOf SetControlText2)
+            Dim myDelegate As New SetControlTextCallback(AddressOf SetControlText)
             Me.Invoke(myDelegate, ctrl, ctrlControl, text)
         Else
             CallByName(ctrlControl, StringTable.GetString928(), CallType.Let, text)
@@ -193,7 +193,7 @@ Partial Public Class frmMain
 
     Private Sub SetItemValue(lvw As ListView, ItemName As String, Index As Integer, ItemText As Double)
         If lvw.InvokeRequired Then
-            Dim myDelegate As New GetControlObj(AddressOf SetItemValue)
+            Dim myDelegate As New SetItemValueCallback(AddressOf SetItemValue)
             Me.Invoke(myDelegate, lvw, ItemName, Index, ItemText)
         Else
             ' The Double is converted to text on assignment. An unknown ItemName gives a Nothing
@@ -204,7 +204,7 @@ Partial Public Class frmMain
 
     Private Sub SetItemText(lvw As ListView, ItemName As String, Index As Integer, ItemText As String)
         If lvw.InvokeRequired Then
-            Dim myDelegate As New GetStatusControlObj(AddressOf SetItemText)
+            Dim myDelegate As New SetItemTextCallback(AddressOf SetItemText)
             Me.Invoke(myDelegate, lvw, ItemName, Index, ItemText)
         Else
             lvw.Items(ItemName).SubItems(Index).Text = ItemText

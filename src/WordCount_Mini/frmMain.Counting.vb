@@ -385,7 +385,7 @@ Partial Public Class frmMain
         Catch ex As Exception
             ' A failure is shown in the item's status column and logged in the per-format error
             ' list. _hasError makes ProcessFiles count the file as failed.
-            SetControlText2(ResultsList, _selectedItem.SubItems(4), ex.Message)
+            SetControlText(ResultsList, _selectedItem.SubItems(4), ex.Message)
             LogError(_fileType, ex.Message)
             _hasError = True
             ' A document the failure left open is released as after a count.

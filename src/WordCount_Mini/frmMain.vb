@@ -32,7 +32,7 @@ Partial Public Class frmMain
     Private _selectedItem As ListViewItem = Nothing
 
 
-    Private _lastMessage As String = StringTable.GetString186()
+    Private _controlText As String = StringTable.GetString186()
 
     Dim _errorCount As Integer = 0
 
