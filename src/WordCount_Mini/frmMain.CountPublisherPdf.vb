@@ -6,7 +6,7 @@ Partial Public Class frmMain
 
     Private _publisherApp As Object
 
-#Region "MS Word Functions"
+#Region "Publisher and PDF Functions"
     Private Sub CountWithPublisher()
         ResetTotals()
 
