@@ -2,13 +2,13 @@ Namespace WordCount_Mini
 Partial Class frmMain
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents WordHeader As System.Windows.Forms.ColumnHeader
-    Friend WithEvents CountHeader As System.Windows.Forms.ColumnHeader
-    Friend WithEvents PercentHeader As System.Windows.Forms.ColumnHeader
-    Friend WithEvents LengthHeader As System.Windows.Forms.ColumnHeader
-    Friend WithEvents RankHeader As System.Windows.Forms.ColumnHeader
-    Friend WithEvents FrequencyHeader As System.Windows.Forms.ColumnHeader
-    Friend WithEvents ShareHeader As System.Windows.Forms.ColumnHeader
+    Friend WithEvents FileNameHeader As System.Windows.Forms.ColumnHeader
+    Friend WithEvents PathHeader As System.Windows.Forms.ColumnHeader
+    Friend WithEvents WordsHeader As System.Windows.Forms.ColumnHeader
+    Friend WithEvents LinesHeader As System.Windows.Forms.ColumnHeader
+    Friend WithEvents StatusHeader As System.Windows.Forms.ColumnHeader
+    Friend WithEvents PagesHeader As System.Windows.Forms.ColumnHeader
+    Friend WithEvents CharsHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents StatusText As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents ProgressBar As System.Windows.Forms.ToolStripProgressBar
     Friend WithEvents ExportSplitButton As System.Windows.Forms.ToolStripSplitButton
@@ -18,25 +18,25 @@ Partial Class frmMain
     Friend WithEvents ElapsedLabel As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents ResultsList As System.Windows.Forms.ListView
     Friend WithEvents cmbRateUnit As System.Windows.Forms.ComboBox
-    Friend WithEvents TitleLabel As System.Windows.Forms.Label
+    Friend WithEvents RateLabel As System.Windows.Forms.Label
     Friend WithEvents cmbLineUnit As System.Windows.Forms.ComboBox
-    Friend WithEvents FilterLabel As System.Windows.Forms.Label
+    Friend WithEvents LineUnitLabel As System.Windows.Forms.Label
     Friend WithEvents cmbPageUnit As System.Windows.Forms.ComboBox
-    Friend WithEvents SortLabel As System.Windows.Forms.Label
-    Friend WithEvents TotalLabel As System.Windows.Forms.Label
-    Friend WithEvents UniqueLabel As System.Windows.Forms.Label
-    Friend WithEvents LongestLabel As System.Windows.Forms.Label
-    Friend WithEvents AverageLabel As System.Windows.Forms.Label
-    Friend WithEvents WordsLabel As System.Windows.Forms.Label
-    Friend WithEvents LinesLabel As System.Windows.Forms.Label
-    Friend WithEvents CharsLabel As System.Windows.Forms.Label
+    Friend WithEvents PageUnitLabel As System.Windows.Forms.Label
+    Friend WithEvents WordsCaptionLabel As System.Windows.Forms.Label
+    Friend WithEvents LinesCaptionLabel As System.Windows.Forms.Label
+    Friend WithEvents PagesCaptionLabel As System.Windows.Forms.Label
+    Friend WithEvents CharsCaptionLabel As System.Windows.Forms.Label
+    Friend WithEvents CharsSpCaptionLabel As System.Windows.Forms.Label
+    Friend WithEvents AmountCaptionLabel As System.Windows.Forms.Label
+    Friend WithEvents FilesCaptionLabel As System.Windows.Forms.Label
     Friend WithEvents cmbCurrency As System.Windows.Forms.ComboBox
     Private WithEvents IgnoreCaseCheck As System.Windows.Forms.CheckBox
     Private WithEvents IgnorePunctuationCheck As System.Windows.Forms.CheckBox
     Private WithEvents IncludeNumbersCheck As System.Windows.Forms.CheckBox
     Friend WithEvents BackButton As System.Windows.Forms.Button
     Private WithEvents RecursiveCheck As System.Windows.Forms.CheckBox
-    Friend WithEvents OccurrenceHeader As System.Windows.Forms.ColumnHeader
+    Friend WithEvents AmountHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents FolderLabel As System.Windows.Forms.Label
     Friend WithEvents ResultsPanel As System.Windows.Forms.Panel
     Friend WithEvents PathLabel As System.Windows.Forms.Label
@@ -54,7 +54,7 @@ Partial Class frmMain
     Friend WithEvents HeaderPanel As System.Windows.Forms.Panel
     Friend WithEvents SidebarPanel As System.Windows.Forms.Panel
     Friend WithEvents FolderDialog As System.Windows.Forms.FolderBrowserDialog
-    Friend WithEvents TotalHeader As System.Windows.Forms.ColumnHeader
+    Friend WithEvents CharsSpHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents ChartPanel As System.Windows.Forms.Panel
     Friend WithEvents lblCharsSp As System.Windows.Forms.Label
     Friend WithEvents NoteLabel As System.Windows.Forms.Label
@@ -118,15 +118,15 @@ Partial Class frmMain
         Me.tabMain = New System.Windows.Forms.TabControl()
         Me.tabAllFile = New System.Windows.Forms.TabPage()
         Me.ResultsList = New System.Windows.Forms.ListView()
-        Me.WordHeader = New System.Windows.Forms.ColumnHeader()
-        Me.CountHeader = New System.Windows.Forms.ColumnHeader()
-        Me.PercentHeader = New System.Windows.Forms.ColumnHeader()
-        Me.LengthHeader = New System.Windows.Forms.ColumnHeader()
-        Me.RankHeader = New System.Windows.Forms.ColumnHeader()
-        Me.FrequencyHeader = New System.Windows.Forms.ColumnHeader()
-        Me.ShareHeader = New System.Windows.Forms.ColumnHeader()
-        Me.OccurrenceHeader = New System.Windows.Forms.ColumnHeader()
-        Me.TotalHeader = New System.Windows.Forms.ColumnHeader()
+        Me.FileNameHeader = New System.Windows.Forms.ColumnHeader()
+        Me.PathHeader = New System.Windows.Forms.ColumnHeader()
+        Me.WordsHeader = New System.Windows.Forms.ColumnHeader()
+        Me.LinesHeader = New System.Windows.Forms.ColumnHeader()
+        Me.StatusHeader = New System.Windows.Forms.ColumnHeader()
+        Me.PagesHeader = New System.Windows.Forms.ColumnHeader()
+        Me.CharsHeader = New System.Windows.Forms.ColumnHeader()
+        Me.AmountHeader = New System.Windows.Forms.ColumnHeader()
+        Me.CharsSpHeader = New System.Windows.Forms.ColumnHeader()
         Me.tabWordFiles = New System.Windows.Forms.TabPage()
         Me.lstWordFiles = New System.Windows.Forms.ListView()
         Me.columnHeader1 = New System.Windows.Forms.ColumnHeader()
@@ -195,19 +195,19 @@ Partial Class frmMain
         Me.columnHeader36 = New System.Windows.Forms.ColumnHeader()
         Me.SidePanel = New System.Windows.Forms.Panel()
         Me.grpStats = New System.Windows.Forms.GroupBox()
-        Me.TotalLabel = New System.Windows.Forms.Label()
+        Me.WordsCaptionLabel = New System.Windows.Forms.Label()
         Me.lblWords = New System.Windows.Forms.Label()
-        Me.UniqueLabel = New System.Windows.Forms.Label()
+        Me.LinesCaptionLabel = New System.Windows.Forms.Label()
         Me.lblLines = New System.Windows.Forms.Label()
-        Me.LongestLabel = New System.Windows.Forms.Label()
+        Me.PagesCaptionLabel = New System.Windows.Forms.Label()
         Me.lblPages = New System.Windows.Forms.Label()
-        Me.AverageLabel = New System.Windows.Forms.Label()
+        Me.CharsCaptionLabel = New System.Windows.Forms.Label()
         Me.lblChars = New System.Windows.Forms.Label()
-        Me.WordsLabel = New System.Windows.Forms.Label()
+        Me.CharsSpCaptionLabel = New System.Windows.Forms.Label()
         Me.lblCharsSp = New System.Windows.Forms.Label()
-        Me.LinesLabel = New System.Windows.Forms.Label()
+        Me.AmountCaptionLabel = New System.Windows.Forms.Label()
         Me.lblAmount = New System.Windows.Forms.Label()
-        Me.CharsLabel = New System.Windows.Forms.Label()
+        Me.FilesCaptionLabel = New System.Windows.Forms.Label()
         Me.lblFiles = New System.Windows.Forms.Label()
         Me.grpStatsDoc = New System.Windows.Forms.GroupBox()
         Me.label17 = New System.Windows.Forms.Label()
@@ -306,15 +306,15 @@ Partial Class frmMain
         Me.Button3 = New System.Windows.Forms.Button()
         Me.cmdExit = New System.Windows.Forms.Button()
         Me.groupBox2 = New System.Windows.Forms.GroupBox()
-        Me.FilterLabel = New System.Windows.Forms.Label()
+        Me.LineUnitLabel = New System.Windows.Forms.Label()
         Me.txtLine = New App.Licensing.IntegerTextBox()
         Me.cmbLineUnit = New System.Windows.Forms.ComboBox()
-        Me.SortLabel = New System.Windows.Forms.Label()
+        Me.PageUnitLabel = New System.Windows.Forms.Label()
         Me.txtPage = New App.Licensing.IntegerTextBox()
         Me.cmbPageUnit = New System.Windows.Forms.ComboBox()
         Me.cmdRefreshReport = New System.Windows.Forms.Button()
         Me.groupBox3 = New System.Windows.Forms.GroupBox()
-        Me.TitleLabel = New System.Windows.Forms.Label()
+        Me.RateLabel = New System.Windows.Forms.Label()
         Me.txtRate = New App.Licensing.IntegerTextBox()
         Me.label18 = New System.Windows.Forms.Label()
         Me.cmbRateUnit = New System.Windows.Forms.ComboBox()
@@ -696,57 +696,57 @@ Partial Class frmMain
         '
         'ResultsList
         '
-        Me.ResultsList.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.WordHeader, Me.CountHeader, Me.PercentHeader, Me.LengthHeader, Me.RankHeader, Me.FrequencyHeader, Me.ShareHeader, Me.OccurrenceHeader, Me.TotalHeader})
+        Me.ResultsList.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.FileNameHeader, Me.PathHeader, Me.WordsHeader, Me.LinesHeader, Me.StatusHeader, Me.PagesHeader, Me.CharsHeader, Me.AmountHeader, Me.CharsSpHeader})
         Me.ResultsList.Dock = System.Windows.Forms.DockStyle.Fill
         Me.ResultsList.FullRowSelect = True
         Me.ResultsList.HideSelection = False
         Me.ResultsList.SmallImageList = Me.imageList1
         Me.ResultsList.View = System.Windows.Forms.View.Details
         '
-        'WordHeader
+        'FileNameHeader
         '
-        Me.WordHeader.Text = Localization.StringTable.GetString20()
-        Me.WordHeader.Width = 200
+        Me.FileNameHeader.Text = Localization.StringTable.GetString20()
+        Me.FileNameHeader.Width = 200
         '
-        'CountHeader
+        'PathHeader
         '
-        Me.CountHeader.Text = Localization.StringTable.GetString21()
-        Me.CountHeader.Width = 220
+        Me.PathHeader.Text = Localization.StringTable.GetString21()
+        Me.PathHeader.Width = 220
         '
-        'PercentHeader
+        'WordsHeader
         '
-        Me.PercentHeader.Text = Localization.StringTable.GetString190()
-        Me.PercentHeader.Width = 70
+        Me.WordsHeader.Text = Localization.StringTable.GetString190()
+        Me.WordsHeader.Width = 70
         '
-        'LengthHeader
+        'LinesHeader
         '
-        Me.LengthHeader.Text = Localization.StringTable.GetString191()
-        Me.LengthHeader.Width = 60
+        Me.LinesHeader.Text = Localization.StringTable.GetString191()
+        Me.LinesHeader.Width = 60
         '
-        'RankHeader
+        'StatusHeader
         '
-        Me.RankHeader.Text = Localization.StringTable.GetString22()
-        Me.RankHeader.Width = 90
+        Me.StatusHeader.Text = Localization.StringTable.GetString22()
+        Me.StatusHeader.Width = 90
         '
-        'FrequencyHeader
+        'PagesHeader
         '
-        Me.FrequencyHeader.Text = Localization.StringTable.GetString193()
-        Me.FrequencyHeader.Width = 60
+        Me.PagesHeader.Text = Localization.StringTable.GetString193()
+        Me.PagesHeader.Width = 60
         '
-        'ShareHeader
+        'CharsHeader
         '
-        Me.ShareHeader.Text = Localization.StringTable.GetString216()
-        Me.ShareHeader.Width = 80
+        Me.CharsHeader.Text = Localization.StringTable.GetString216()
+        Me.CharsHeader.Width = 80
         '
-        'OccurrenceHeader
+        'AmountHeader
         '
-        Me.OccurrenceHeader.Text = Localization.StringTable.GetString23()
-        Me.OccurrenceHeader.Width = 70
+        Me.AmountHeader.Text = Localization.StringTable.GetString23()
+        Me.AmountHeader.Width = 70
         '
-        'TotalHeader
+        'CharsSpHeader
         '
-        Me.TotalHeader.Text = Localization.StringTable.GetString217()
-        Me.TotalHeader.Width = 80
+        Me.CharsSpHeader.Text = Localization.StringTable.GetString217()
+        Me.CharsSpHeader.Width = 80
         '
         'tabWordFiles
         '
@@ -1123,29 +1123,29 @@ Partial Class frmMain
         '
         'grpStats
         '
-        Me.grpStats.Controls.Add(Me.TotalLabel)
+        Me.grpStats.Controls.Add(Me.WordsCaptionLabel)
         Me.grpStats.Controls.Add(Me.lblWords)
-        Me.grpStats.Controls.Add(Me.UniqueLabel)
+        Me.grpStats.Controls.Add(Me.LinesCaptionLabel)
         Me.grpStats.Controls.Add(Me.lblLines)
-        Me.grpStats.Controls.Add(Me.LongestLabel)
+        Me.grpStats.Controls.Add(Me.PagesCaptionLabel)
         Me.grpStats.Controls.Add(Me.lblPages)
-        Me.grpStats.Controls.Add(Me.AverageLabel)
+        Me.grpStats.Controls.Add(Me.CharsCaptionLabel)
         Me.grpStats.Controls.Add(Me.lblChars)
-        Me.grpStats.Controls.Add(Me.WordsLabel)
+        Me.grpStats.Controls.Add(Me.CharsSpCaptionLabel)
         Me.grpStats.Controls.Add(Me.lblCharsSp)
-        Me.grpStats.Controls.Add(Me.LinesLabel)
+        Me.grpStats.Controls.Add(Me.AmountCaptionLabel)
         Me.grpStats.Controls.Add(Me.lblAmount)
-        Me.grpStats.Controls.Add(Me.CharsLabel)
+        Me.grpStats.Controls.Add(Me.FilesCaptionLabel)
         Me.grpStats.Controls.Add(Me.lblFiles)
         Me.grpStats.Location = New System.Drawing.Point(3, 3)
         Me.grpStats.Size = New System.Drawing.Size(234, 212)
         Me.grpStats.Text = Localization.StringTable.GetString501()
         '
-        'TotalLabel
+        'WordsCaptionLabel
         '
-        Me.TotalLabel.Location = New System.Drawing.Point(10, 22)
-        Me.TotalLabel.Size = New System.Drawing.Size(140, 20)
-        Me.TotalLabel.Text = Localization.StringTable.GetString190()
+        Me.WordsCaptionLabel.Location = New System.Drawing.Point(10, 22)
+        Me.WordsCaptionLabel.Size = New System.Drawing.Size(140, 20)
+        Me.WordsCaptionLabel.Text = Localization.StringTable.GetString190()
         '
         'lblWords
         '
@@ -1154,11 +1154,11 @@ Partial Class frmMain
         Me.lblWords.Text = Localization.StringTable.GetString186()
         Me.lblWords.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'UniqueLabel
+        'LinesCaptionLabel
         '
-        Me.UniqueLabel.Location = New System.Drawing.Point(10, 48)
-        Me.UniqueLabel.Size = New System.Drawing.Size(140, 20)
-        Me.UniqueLabel.Text = Localization.StringTable.GetString191()
+        Me.LinesCaptionLabel.Location = New System.Drawing.Point(10, 48)
+        Me.LinesCaptionLabel.Size = New System.Drawing.Size(140, 20)
+        Me.LinesCaptionLabel.Text = Localization.StringTable.GetString191()
         '
         'lblLines
         '
@@ -1167,11 +1167,11 @@ Partial Class frmMain
         Me.lblLines.Text = Localization.StringTable.GetString186()
         Me.lblLines.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'LongestLabel
+        'PagesCaptionLabel
         '
-        Me.LongestLabel.Location = New System.Drawing.Point(10, 74)
-        Me.LongestLabel.Size = New System.Drawing.Size(140, 20)
-        Me.LongestLabel.Text = Localization.StringTable.GetString193()
+        Me.PagesCaptionLabel.Location = New System.Drawing.Point(10, 74)
+        Me.PagesCaptionLabel.Size = New System.Drawing.Size(140, 20)
+        Me.PagesCaptionLabel.Text = Localization.StringTable.GetString193()
         '
         'lblPages
         '
@@ -1180,11 +1180,11 @@ Partial Class frmMain
         Me.lblPages.Text = Localization.StringTable.GetString186()
         Me.lblPages.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'AverageLabel
+        'CharsCaptionLabel
         '
-        Me.AverageLabel.Location = New System.Drawing.Point(10, 100)
-        Me.AverageLabel.Size = New System.Drawing.Size(140, 20)
-        Me.AverageLabel.Text = Localization.StringTable.GetString216()
+        Me.CharsCaptionLabel.Location = New System.Drawing.Point(10, 100)
+        Me.CharsCaptionLabel.Size = New System.Drawing.Size(140, 20)
+        Me.CharsCaptionLabel.Text = Localization.StringTable.GetString216()
         '
         'lblChars
         '
@@ -1193,11 +1193,11 @@ Partial Class frmMain
         Me.lblChars.Text = Localization.StringTable.GetString186()
         Me.lblChars.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'WordsLabel
+        'CharsSpCaptionLabel
         '
-        Me.WordsLabel.Location = New System.Drawing.Point(10, 126)
-        Me.WordsLabel.Size = New System.Drawing.Size(140, 20)
-        Me.WordsLabel.Text = Localization.StringTable.GetString217()
+        Me.CharsSpCaptionLabel.Location = New System.Drawing.Point(10, 126)
+        Me.CharsSpCaptionLabel.Size = New System.Drawing.Size(140, 20)
+        Me.CharsSpCaptionLabel.Text = Localization.StringTable.GetString217()
         '
         'lblCharsSp
         '
@@ -1206,11 +1206,11 @@ Partial Class frmMain
         Me.lblCharsSp.Text = Localization.StringTable.GetString186()
         Me.lblCharsSp.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'LinesLabel
+        'AmountCaptionLabel
         '
-        Me.LinesLabel.Location = New System.Drawing.Point(10, 152)
-        Me.LinesLabel.Size = New System.Drawing.Size(140, 20)
-        Me.LinesLabel.Text = Localization.StringTable.GetString23()
+        Me.AmountCaptionLabel.Location = New System.Drawing.Point(10, 152)
+        Me.AmountCaptionLabel.Size = New System.Drawing.Size(140, 20)
+        Me.AmountCaptionLabel.Text = Localization.StringTable.GetString23()
         '
         'lblAmount
         '
@@ -1219,11 +1219,11 @@ Partial Class frmMain
         Me.lblAmount.Text = Localization.StringTable.GetString186()
         Me.lblAmount.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'CharsLabel
+        'FilesCaptionLabel
         '
-        Me.CharsLabel.Location = New System.Drawing.Point(10, 178)
-        Me.CharsLabel.Size = New System.Drawing.Size(140, 20)
-        Me.CharsLabel.Text = Localization.StringTable.GetString19()
+        Me.FilesCaptionLabel.Location = New System.Drawing.Point(10, 178)
+        Me.FilesCaptionLabel.Size = New System.Drawing.Size(140, 20)
+        Me.FilesCaptionLabel.Text = Localization.StringTable.GetString19()
         '
         'lblFiles
         '
@@ -1947,10 +1947,10 @@ Partial Class frmMain
         '
         'groupBox2
         '
-        Me.groupBox2.Controls.Add(Me.FilterLabel)
+        Me.groupBox2.Controls.Add(Me.LineUnitLabel)
         Me.groupBox2.Controls.Add(Me.txtLine)
         Me.groupBox2.Controls.Add(Me.cmbLineUnit)
-        Me.groupBox2.Controls.Add(Me.SortLabel)
+        Me.groupBox2.Controls.Add(Me.PageUnitLabel)
         Me.groupBox2.Controls.Add(Me.txtPage)
         Me.groupBox2.Controls.Add(Me.cmbPageUnit)
         Me.groupBox2.Controls.Add(Me.cmdRefreshReport)
@@ -1958,11 +1958,11 @@ Partial Class frmMain
         Me.groupBox2.Size = New System.Drawing.Size(460, 130)
         Me.groupBox2.Text = Localization.StringTable.GetString25()
         '
-        'FilterLabel
+        'LineUnitLabel
         '
-        Me.FilterLabel.Location = New System.Drawing.Point(15, 30)
-        Me.FilterLabel.Size = New System.Drawing.Size(100, 20)
-        Me.FilterLabel.Text = Localization.StringTable.GetString26()
+        Me.LineUnitLabel.Location = New System.Drawing.Point(15, 30)
+        Me.LineUnitLabel.Size = New System.Drawing.Size(100, 20)
+        Me.LineUnitLabel.Text = Localization.StringTable.GetString26()
         '
         'txtLine
         '
@@ -1977,11 +1977,11 @@ Partial Class frmMain
         Me.cmbLineUnit.Location = New System.Drawing.Point(200, 27)
         Me.cmbLineUnit.Size = New System.Drawing.Size(240, 21)
         '
-        'SortLabel
+        'PageUnitLabel
         '
-        Me.SortLabel.Location = New System.Drawing.Point(15, 60)
-        Me.SortLabel.Size = New System.Drawing.Size(100, 20)
-        Me.SortLabel.Text = Localization.StringTable.GetString28()
+        Me.PageUnitLabel.Location = New System.Drawing.Point(15, 60)
+        Me.PageUnitLabel.Size = New System.Drawing.Size(100, 20)
+        Me.PageUnitLabel.Text = Localization.StringTable.GetString28()
         '
         'txtPage
         '
@@ -2004,7 +2004,7 @@ Partial Class frmMain
         '
         'groupBox3
         '
-        Me.groupBox3.Controls.Add(Me.TitleLabel)
+        Me.groupBox3.Controls.Add(Me.RateLabel)
         Me.groupBox3.Controls.Add(Me.txtRate)
         Me.groupBox3.Controls.Add(Me.label18)
         Me.groupBox3.Controls.Add(Me.cmbRateUnit)
@@ -2019,11 +2019,11 @@ Partial Class frmMain
         Me.groupBox3.Size = New System.Drawing.Size(460, 190)
         Me.groupBox3.Text = Localization.StringTable.GetString31()
         '
-        'TitleLabel
+        'RateLabel
         '
-        Me.TitleLabel.Location = New System.Drawing.Point(15, 30)
-        Me.TitleLabel.Size = New System.Drawing.Size(100, 20)
-        Me.TitleLabel.Text = Localization.StringTable.GetString32()
+        Me.RateLabel.Location = New System.Drawing.Point(15, 30)
+        Me.RateLabel.Size = New System.Drawing.Size(100, 20)
+        Me.RateLabel.Text = Localization.StringTable.GetString32()
         '
         'txtRate
         '
