@@ -283,9 +283,8 @@ Partial Public Class frmMain
             Dim tabname As String = tabMain.SelectedTab.Text
             Select Case tabname
                 Case StringTable.GetString521()
-                    ' Each tab passes its labels in this order: total words, characters without
-                    ' spaces, _charactersWithSpaces, average words per page, average characters per page,
-                    ' then the column 7 total as words.
+                    ' Each tab passes its labels in this order: files, words, characters without
+                    ' spaces, characters with spaces, lines, pages, then the column 7 total as words.
                     Me.BuildReportText(lblFilesDoc.Text, lblWordsDoc.Text, lblCharactersDoc.Text, lblCharsSpDoc.Text, lblLinesDoc.Text, lblPagesDoc.Text, lblAmountDoc.Text)
                 Case StringTable.GetString524()
                     Me.BuildReportText(lblFilesXls.Text, lblWordsXls.Text, lblCharsXls.Text, lblCharsSpXls.Text, lblLinesXls.Text, lblPagesXls.Text, lblAmountXls.Text)
@@ -332,8 +331,8 @@ Partial Public Class frmMain
 
     ''' <summary>
     ''' Maps the tab name to its list and labels; a name that matches no case exports nothing.
-    ''' Labels here go in a different order than in BuildReportText: total words, average words per
-    ''' page, average characters per page, characters without spaces, then _charactersWithSpaces.
+    ''' Labels here go in a different order than in BuildReportText: words, lines, pages, characters
+    ''' without spaces, then characters with spaces.
     ''' </summary>
     Private Sub WriteTabReport(ByVal asSpreadsheet As Boolean, ByVal lstname As String)
         Select Case lstname

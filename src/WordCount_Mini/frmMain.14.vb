@@ -143,7 +143,7 @@ Partial Public Class frmMain
     ''' 55, column 3 becomes 20.00 and 20 is added to linesLabel.
     ''' </summary>
     Private Overloads Sub UpdateTotals(ByVal lst As ListView, ByVal linesLabel As Label, ByVal pagesLabel As Label)
-        'return the total sum and averages from the listview/counts
+        'return the total lines and pages from the listview/counts
         linesLabel.Text = 0
         pagesLabel.Text = 0
 

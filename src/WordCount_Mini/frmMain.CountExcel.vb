@@ -148,7 +148,7 @@ Partial Public Class frmMain
 
         Next
 
-        ' Averages are computed even after the loop stops early.
+        ' Lines and pages are computed even after the loop stops early.
         UpdateLinesAndPages()
 
     End Sub

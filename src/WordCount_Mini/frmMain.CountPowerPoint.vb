@@ -73,7 +73,7 @@ Namespace WordCount_Mini
 
                 '-> Update totals
                 UpdateLinesAndPages()
-                ' Averages and report totals are updated only after every part has been added in.
+                ' Lines, pages and report totals are updated only after every part has been added in.
                 UpdateTabTotals(StringTable.GetString778())
 
                 '-> Close the document

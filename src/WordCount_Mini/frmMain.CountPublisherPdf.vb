@@ -67,7 +67,7 @@ Partial Public Class frmMain
         Dim document As org.pdfbox.pdmodel.PDDocument = Nothing
         Try
             ' Totals were reset before the try, so a file that fails here leaves partial counts
-            ' and skips the averages.
+            ' and skips the lines and pages.
             document = org.pdfbox.pdmodel.PDDocument.load(_filePath)
 
             Dim numberOfPages = document.getNumberOfPages()

@@ -309,7 +309,7 @@ Partial Public Class frmMain
         ElseIf pageUnit = StringTable.GetString190() Then
             _totalPages = CDbl(FormatNumber(_totalWords / CDbl(txtPage.Text), 2, TriState.UseDefault, TriState.UseDefault, TriState.False))
         ElseIf pageUnit = StringTable.GetString220() Then
-            ' This branch divides the first average by the second field, so the first block must
+            ' This branch divides the lines by the page field, so the first block must
             ' run before this one.
             _totalPages = CDbl(FormatNumber(_totalLines / CDbl(txtPage.Text), 2, TriState.UseDefault, TriState.UseDefault, TriState.False))
         End If
